@@ -1,0 +1,12 @@
+Namespace Enumerations
+''' <summary>
+''' Brackets escape VB keywords, and the members take values 0 to 4 in the order declared.
+''' </summary>
+Public Enum AccessModifiers
+    [Private]
+    [Public]
+    [Friend]
+    [Protected]
+    [ProtectedFriend]
+End Enum
+End Namespace

@@ -1,0 +1,16 @@
+Namespace Enumerations.Configuration
+''' <summary>
+''' Settings is 0, and new object types belong at the end to keep existing values.
+''' </summary>
+Public Enum ConfigurationObjectType
+    Settings
+    Form
+    Toolbar
+    Theme
+    Tasks
+    GenericXML
+    ToolsDesignMode
+    Tools
+    Stylesheet
+End Enum
+End Namespace

@@ -1,0 +1,3 @@
+Public Class ServiceEnumerations
+
+End Class
