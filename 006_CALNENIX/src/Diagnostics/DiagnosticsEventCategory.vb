@@ -26,6 +26,16 @@ Namespace Diagnostics
     Security = 15
     FileUploadDownload = 16
     PasskeyRequestResponse = 17
+    GenericTracing = 18
+    Other = 19
+    Application = 20
+    Cache = 21
+    WarningEvents = 22
+    SecuredSystem = 23
+    DataAccess = 24
+    Uploading = 25
+    ServerFunctionality = 26
+    Infrastructure = 27
   End Enum
 
 End Namespace

@@ -1,4 +1,3 @@
-Imports Milerel.Logging
 
 Namespace Diagnostics
 	''' <summary>
@@ -15,12 +14,11 @@ Namespace Diagnostics
 		''' <param name="message">The text.</param>
 		''' <param name="parameters">The message parameters.</param>
 		Public Sub [Error](ByVal category As DiagnosticsEventCategory, ByVal exception As Exception, ByVal message As String, ByVal ParamArray parameters As Object()) Implements IDiagnosticsLogging.[Error]
-			' Without an exception the parameters are passed as format arguments. With one, the
-			' exception takes their place and the parameters are not passed on.
+			' The parameters are format arguments, with or without an exception.
 			If exception Is Nothing Then
 				DiagnosticsServices.Logger.[Error](message, parameters)
 			Else
-				DiagnosticsServices.Logger.[Error](message, exception)
+				DiagnosticsServices.Logger.[Error](exception, message, parameters)
 			End If
 		End Sub
 
@@ -37,7 +35,7 @@ Namespace Diagnostics
 			If exception Is Nothing Then
 				DiagnosticsServices.Logger.[Error](message, parameters)
 			Else
-				DiagnosticsServices.Logger.[Error](message, exception)
+				DiagnosticsServices.Logger.[Error](exception, message, parameters)
 			End If
 		End Sub
 

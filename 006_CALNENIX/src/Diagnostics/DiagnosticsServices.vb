@@ -1,7 +1,6 @@
 Imports System.Runtime.CompilerServices
 Imports System.Text.RegularExpressions
 Imports System.Text
-Imports Milerel.Logging
 
 Namespace Diagnostics
 	''' <summary>

@@ -70,7 +70,7 @@ Namespace ExecutionEnvironment
                             setupStrategy.SetUp()
                         Else
                             ' otherwise, throw an exception
-                            Throw New InvalidConfigurationException([String].Format("The setup strategy {0} from assembly {1} must support either IEnvironmentSetupStrategy or IConfigurableSetupStrategy.", pathToAssembly, setUpStrategyName))
+                            Throw New InvalidConfigurationException([String].Format("The setup strategy {0} from assembly {1} must support either IEnvironmentSetupStrategy or IConfigurableSetupStrategy.", setUpStrategyName, pathToAssembly))
                         End If
                     End If
                 Catch ex As Exception

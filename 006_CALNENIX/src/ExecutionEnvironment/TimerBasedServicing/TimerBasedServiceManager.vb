@@ -1,7 +1,5 @@
 Imports System.Threading
 Imports CALNENIX.Diagnostics
-Imports Belikov.GenuineChannels
-Imports Belikov.GenuineChannels.Utilities
 
 Namespace ExecutionEnvironment.TimerBasedServicing
 	''' <summary>
@@ -85,7 +83,7 @@ Namespace ExecutionEnvironment.TimerBasedServicing
 						Me.ProcessIsInProgress = True
 
 						' delegate the work to another thread
-						GenuineThreadPool.QueueUserWorkItem(AddressOf Me.Process, Nothing, True)
+						System.Threading.ThreadPool.QueueUserWorkItem(AddressOf Me.Process, Nothing)
 
 						DiagnosticsServices.DiagnosticsLogging.Debug(DiagnosticsEventCategory.GenericTracing, "Timer-based service manager has scheduled ""{0}"" for execution.", Me._serviceName)
 					End If

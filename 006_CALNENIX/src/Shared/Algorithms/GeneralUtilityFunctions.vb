@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Security.Cryptography
-Imports Belikov.GenuineChannels
 Imports CALNENIX.ExecutionEnvironment.Security
 
 Namespace [Shared].Algorithms
@@ -60,7 +59,7 @@ Namespace [Shared].Algorithms
 		''' <param name="input">The input stream.</param>
 		''' <param name="output">The output stream.</param>
 		Public Shared Sub CopyStreamToStream(ByVal input As Stream, ByVal output As System.IO.Stream)
-			GenuineUtility.CopyStreamToStream(input, output)
+			input.CopyTo(output)
 		End Sub
 
 		''' <summary>
@@ -70,8 +69,16 @@ Namespace [Shared].Algorithms
 		''' <param name="output">The output stream.</param>
 		''' <param name="size">The expected size of the stream.</param>
 		Public Shared Sub CopyStreamToStream(ByVal input As Stream, ByVal output As System.IO.Stream, ByVal size As Long)
-			' CInt throws OverflowException for sizes above Integer.MaxValue (2,147,483,647).
-			GenuineUtility.CopyStreamToStream(input, output, CInt(size))
+			' Reads no further than size bytes, so the input may hold more data after them.
+			Dim buffer(8191) As Byte
+			While size > 0
+				Dim read As Integer = input.Read(buffer, 0, CInt(Math.Min(buffer.Length, size)))
+				If read <= 0 Then
+					Throw New EndOfStreamException()
+				End If
+				output.Write(buffer, 0, read)
+				size -= read
+			End While
 		End Sub
 
 		''' <summary>

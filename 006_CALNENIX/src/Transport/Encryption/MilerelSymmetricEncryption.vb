@@ -58,7 +58,8 @@ Namespace Transport.Encryption
                     Loop
                     CryptoStream.FlushFinalBlock()
 
-                    Decrypted = New MemoryStream(Encrypted.ToArray)
+                    Decrypted = New MemoryStream()
+                    Encrypted.WriteTo(Decrypted)
                     Decrypted.Position = 0
                 Finally
                     If (CryptoStream IsNot Nothing) Then CryptoStream.Dispose()

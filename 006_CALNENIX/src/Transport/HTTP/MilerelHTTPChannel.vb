@@ -38,7 +38,7 @@ Namespace Transport.HTTP
     Dim HTTPChannel As Channels.IChannel
     Dim CurrentEntry As DictionaryEntry
 
-    Properties = New Dictionary(Of String, String)
+    Properties = New Hashtable()
     Properties("port") = Port.ToString()
     Properties("name") = String.Format("{0}-{1}", "http", Port)
 
@@ -47,7 +47,7 @@ Namespace Transport.HTTP
     Next
 
     '--------- Server & Client Sinks --------
-    Dim SinkProperties As IDictionary = New Dictionary(Of String, String)()
+    Dim SinkProperties As IDictionary = New Hashtable()
     SinkProperties("includeVersions") = "False"
     S.AppendFormat("SINK {0} = {1}{2}", "includeVersions", "False", Environment.NewLine)
 

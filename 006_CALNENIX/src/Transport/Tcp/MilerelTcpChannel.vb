@@ -25,7 +25,7 @@ Public Class MilerelTcpChannel
       Dim serverFormatterSinkProvider As Runtime.Remoting.Channels.IServerFormatterSinkProvider
       Dim channel As Runtime.Remoting.Channels.IChannel
       Dim propertiesForSinks As System.Collections.IDictionary
-      Dim tcpProp As System.Collections.IDictionary = New System.Collections.Generic.Dictionary(Of String, String)
+      Dim tcpProp As System.Collections.IDictionary = New Hashtable()
 
       tcpProp("port") = Port.ToString
       tcpProp("name") = String.Format("{0}-{1}", "tcp", Port)
@@ -34,7 +34,7 @@ Public Class MilerelTcpChannel
          tcpProp(de.Key) = de.Value
       Next
 
-      propertiesForSinks = New System.Collections.Generic.Dictionary(Of String, String)
+      propertiesForSinks = New Hashtable()
       propertiesForSinks("includeVersions") = "False"
       log.AppendFormat("SINK {0} = {1}{2}", "includeVersions", "False", System.Environment.NewLine)
 

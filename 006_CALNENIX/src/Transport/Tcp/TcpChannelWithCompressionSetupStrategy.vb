@@ -17,15 +17,15 @@ Public Class TcpChannelWithCompressionSetupStrategy : Implements IConfigurableSe
       Dim clientSinkProvider As Runtime.Remoting.Channels.IClientChannelSinkProvider
       Dim serverSinkProvider As Runtime.Remoting.Channels.IServerChannelSinkProvider
       Dim serverFormatterSinkProvider As Runtime.Remoting.Channels.BinaryServerFormatterSinkProvider
-      Dim serverCompressionSinkProvider As Compression.CompressingServerChannelSinkProvider
-      Dim clientCompressionSinkProvider As Compression.CompressingClientChannelSinkProvider
+      Dim serverCompressionSinkProvider As Sink.Compression.CompressingServerChannelSinkProvider
+      Dim clientCompressionSinkProvider As Sink.Compression.CompressingClientChannelSinkProvider
       Dim channelProperties As System.Collections.IDictionary
       Dim channel As Runtime.Remoting.Channels.IChannel
       Dim propertiesForSinks As System.Collections.IDictionary
       Dim useCompression As Boolean, useEncryption As Boolean
       Dim clientClientChannelSinkStack As Runtime.Remoting.Channels.IClientChannelSinkProvider
 
-      channelProperties = New Collections.Generic.Dictionary(Of String, String)
+      channelProperties = New Hashtable()
       useCompression = True
       useEncryption = True
 
@@ -53,7 +53,7 @@ Public Class TcpChannelWithCompressionSetupStrategy : Implements IConfigurableSe
          channelProperties("password") = String.Empty
       End If
 
-      propertiesForSinks = New Generic.Dictionary(Of String, String)
+      propertiesForSinks = New Hashtable()
       propertiesForSinks("includeVersions") = "False"
       log.AppendFormat("SINK {0} = {1}{2}", "includeVersions", "False", Environment.NewLine)
 
@@ -63,7 +63,7 @@ Public Class TcpChannelWithCompressionSetupStrategy : Implements IConfigurableSe
 
       If useCompression Then
 
-         serverCompressionSinkProvider = New Compression.CompressingServerChannelSinkProvider
+         serverCompressionSinkProvider = New Sink.Compression.CompressingServerChannelSinkProvider
          serverCompressionSinkProvider.Next = serverSinkProvider
          serverSinkProvider = serverCompressionSinkProvider
 
@@ -75,7 +75,7 @@ Public Class TcpChannelWithCompressionSetupStrategy : Implements IConfigurableSe
 
       If useCompression Then
 
-         clientCompressionSinkProvider = New Compression.CompressingClientChannelSinkProvider()
+         clientCompressionSinkProvider = New Sink.Compression.CompressingClientChannelSinkProvider()
          clientClientChannelSinkStack.Next = clientCompressionSinkProvider
          clientClientChannelSinkStack = clientCompressionSinkProvider
 

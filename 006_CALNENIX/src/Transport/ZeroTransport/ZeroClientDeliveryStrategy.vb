@@ -10,7 +10,13 @@ Public Class ZeroClientDeliveryStrategy : Implements IMessageProcessor
 
    Public Sub ProcessAsync(ByVal message As IMessage, ByVal responseMessageHandler As IResponseMessageHandler) Implements IMessageProcessor.ProcessAsync
 
-      responseMessageHandler.Process(message, GlobalMessageDispatchingStrategyContainer.MessageProcessor.ProcessSync(message))
+      Dim provider As IMessageProvider
+      Try
+         provider = New MessageProvider(GlobalMessageDispatchingStrategyContainer.MessageProcessor.ProcessSync(message))
+      Catch ex As Exception
+         provider = New MessageProvider(ex)
+      End Try
+      responseMessageHandler.Process(message, provider)
 
    End Sub
 

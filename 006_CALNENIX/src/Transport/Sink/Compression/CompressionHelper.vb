@@ -1,7 +1,5 @@
 Imports System.IO
 Imports System.IO.Compression
-Imports Belikov.GenuineChannels
-Imports CALNENIX.IO
 
 Namespace Transport.Sink.Compression
 ''' <summary>
@@ -22,7 +20,7 @@ Public Class CompressionHelper
       Dim nonClosedOutputStream As NonClosedStream = New NonClosedStream(outputStream)
 
       Using gzipStream As Stream = New DeflateStream(nonClosedOutputStream, CompressionMode.Compress)
-         GenuineUtility.CopyStreamToStream(inputStream, gzipStream)
+         CALNENIX.Shared.Algorithms.GeneralUtilityFunctions.CopyStreamToStream(inputStream, gzipStream)
       End Using
 
       Return outputStream
@@ -40,5 +38,77 @@ Public Class CompressionHelper
 
    End Function
 
+End Class
+
+''' <summary>
+''' Wraps a stream so that closing the wrapper leaves the inner stream open.
+''' </summary>
+Public Class NonClosedStream
+   Inherits Stream
+
+   Private ReadOnly _inner As Stream
+
+   Public Sub New(ByVal inner As Stream)
+      _inner = inner
+   End Sub
+
+   Public Overrides ReadOnly Property CanRead As Boolean
+      Get
+         Return _inner.CanRead
+      End Get
+   End Property
+
+   Public Overrides ReadOnly Property CanSeek As Boolean
+      Get
+         Return _inner.CanSeek
+      End Get
+   End Property
+
+   Public Overrides ReadOnly Property CanWrite As Boolean
+      Get
+         Return _inner.CanWrite
+      End Get
+   End Property
+
+   Public Overrides ReadOnly Property Length As Long
+      Get
+         Return _inner.Length
+      End Get
+   End Property
+
+   Public Overrides Property Position As Long
+      Get
+         Return _inner.Position
+      End Get
+      Set(ByVal value As Long)
+         _inner.Position = value
+      End Set
+   End Property
+
+   Public Overrides Sub Flush()
+      _inner.Flush()
+   End Sub
+
+   Public Overrides Function Read(ByVal buffer() As Byte, ByVal offset As Integer, ByVal count As Integer) As Integer
+      Return _inner.Read(buffer, offset, count)
+   End Function
+
+   Public Overrides Function Seek(ByVal offset As Long, ByVal origin As SeekOrigin) As Long
+      Return _inner.Seek(offset, origin)
+   End Function
+
+   Public Overrides Sub SetLength(ByVal value As Long)
+      _inner.SetLength(value)
+   End Sub
+
+   Public Overrides Sub Write(ByVal buffer() As Byte, ByVal offset As Integer, ByVal count As Integer)
+      _inner.Write(buffer, offset, count)
+   End Sub
+
+   Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+      If disposing Then
+         _inner.Flush()
+      End If
+   End Sub
 End Class
 End Namespace

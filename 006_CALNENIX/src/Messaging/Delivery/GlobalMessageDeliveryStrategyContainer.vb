@@ -1,9 +1,9 @@
-Namespace Messaging.Dispatching
+Namespace Messaging.Delivery
     ''' <summary>
     ''' Only shared members; the private constructor blocks instances. The lock guards the reference
     ''' only, not calls made on the processor.
     ''' </summary>
-    Public Class GlobalMessageDeliveryStrategy
+    Public Class GlobalMessageDeliveryStrategyContainer
         Private Sub New()
         End Sub
 
