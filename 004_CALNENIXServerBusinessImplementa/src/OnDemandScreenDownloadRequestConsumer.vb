@@ -62,7 +62,8 @@ Public Class OnDemandScreenDownloadRequestConsumer
         Dim strFullRelativeUri As String = InstallationDatabase.InstallationInfoHelper.GetFullRelativeUri(TheSeat)
         'Build the Full Path
         strFullFilePath = Path.Combine(strAutoUpdaterRootPath, strFullRelativeUri)
-        strFullFilePath = Path.Combine(strFullFilePath, RelativePath)
+        ' the client names the sub-folder with Windows separators (Config\Forms\Custom)
+        strFullFilePath = Path.Combine(strFullFilePath, RelativePath.Replace("\"c, Path.DirectorySeparatorChar))
 
         Return strFullFilePath
 

@@ -386,9 +386,9 @@ Public Class JetPay
             If Not String.IsNullOrEmpty(MerchantPassword) Then
                 Connection.Password = Me.MerchantPassword
             End If
-            ' Timeouts of 30 seconds or less become 30. The gateway timeout is in milliseconds,
-            ' e.g. 45 gives 45000.
-            If Me.TransactionTimeOut <= 30 Then
+            ' Timeouts of 30 seconds or less, or none configured, become 30. The gateway timeout
+            ' is in milliseconds, e.g. 45 gives 45000.
+            If Val(Me.TransactionTimeOut) <= 30 Then
                 Me.TransactionTimeOut = 30
             End If
             Connection.GatewayTimeout = Me.TransactionTimeOut * 1000
@@ -485,11 +485,11 @@ Public Class JetPay
             ' Tests the internal transaction type, not the connection's, so only eCheckTransaction
             ' takes this branch.
             If Me.TransactionType = "CHECK" Then
-                Connection.ACHAccountType = "CHECKING"
+                Connection.ACHAccountType = If(String.IsNullOrEmpty(Me.AccountType), "CHECKING", Me.AccountType.ToUpper())
                 Connection.ACHSECType = "CCD"
-                Connection.ABA = "123456780"
-                Connection.ACHAccountNumber = "115555999"
-                Connection.CheckNumber = "1234"
+                Connection.ABA = Me.RoutingNumber
+                Connection.ACHAccountNumber = Me.AccountNumber
+                Connection.CheckNumber = Me.CheckNumber
 
             ElseIf _cardPresent = True Then
                 ' Card-present requests send reader and track data instead of the card number,

@@ -405,6 +405,7 @@ Public Class SSOLoginManager
 
         result = _wsLoginSSO.VendorSSOCustomerIdentifierSet(_SSOVendorUserName, _SSOVendorPassword, CustomerToken, CustomerIdentifier)
 
+        Return result.CustomerIdentifier IsNot Nothing AndAlso result.CustomerIdentifier = CustomerIdentifier
     End Function
 
     ''' <summary>

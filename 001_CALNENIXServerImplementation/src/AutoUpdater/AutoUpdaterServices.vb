@@ -17,7 +17,7 @@ Namespace AutoUpdater
             MyBase.New()
         End Sub
 
-        Public Shared Sub GetResourceDiscoveryStrategy(ByVal seatInformation As Network.SeatInformation, ByRef snapshotDescriptor As SnapshotDescriptor, ByRef resourceDiscoveryStrategy As IResourceDiscoveryStrategy)
+        Public Shared Sub GetResourceDiscoveryStrategy(ByVal seatInformation As CALNENIX.Security.Network.SeatInformation, ByRef snapshotDescriptor As SnapshotDescriptor, ByRef resourceDiscoveryStrategy As IResourceDiscoveryStrategy)
             Dim document As XmlDocument
             Dim assemblyName As String
             Dim className As String

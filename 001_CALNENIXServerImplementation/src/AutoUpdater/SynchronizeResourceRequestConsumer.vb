@@ -18,7 +18,7 @@ Public Class SynchronizeResourceRequestConsumer
         Dim synchronizeResourceResponse As SynchronizeResourceResponse
         Dim ResourceToSynchronize As IResourceDescriptor
         Dim ResourceDiscoveryStrategy As IResourceDiscoveryStrategy
-        Dim seatInformation As Network.SeatInformation
+        Dim seatInformation As CALNENIX.Security.Network.SeatInformation
         Dim snapshotDescriptor As SnapshotDescriptor
 
         synchronizeResourceRequest = CType(message, SynchronizeResourceRequest)

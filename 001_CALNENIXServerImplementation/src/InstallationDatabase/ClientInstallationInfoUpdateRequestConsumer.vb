@@ -35,7 +35,7 @@ Namespace InstallationDatabase
 
             Try
                 UserDatabaseRow =
-                        InstallationInfoHelper.FindDatabaseInstanceBySeatInformation(CType(ClientInstallationInfoUpdateRequest.NetworkAccessToken, Network.IMilerelUserToken).SeatInformation)
+                        InstallationInfoHelper.FindDatabaseInstanceBySeatInformation(CType(ClientInstallationInfoUpdateRequest.NetworkAccessToken, CALNENIX.Security.Network.IMilerelUserToken).SeatInformation)
                 Installation = GlobalInstallationInfoContainer.Instance.DataSet_Installation
                 crit = String.Format("AssociationID = {0} AND EnvironmentID = {1} AND VersionID = {2} AND DatabaseID = '{3}' AND USER_ID = '{4}'",
                                                      UserDatabaseRow.AssociationID, UserDatabaseRow.EnvironmentID,

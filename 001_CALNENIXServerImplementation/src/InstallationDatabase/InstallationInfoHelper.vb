@@ -175,7 +175,7 @@ Namespace InstallationDatabase
 
         Private Shared Function FindAppInstanceBySeatInformation( _
             ByVal dataSet_Installation As DataSet_Installation, _
-            ByVal seatInformation As Security.Network.SeatInformation) _
+            ByVal seatInformation As CALNENIX.Security.Network.SeatInformation) _
             As DataSet_Installation.DataTable_AppInstanceRow
             ' Each step throws on a miss, so the error names the first unknown level of the seat.
             Dim associationRow As DataSet_Installation.DataTable_AssociationRow = InstallationInfoHelper.FindOrganizationByName( _
@@ -241,7 +241,7 @@ Namespace InstallationDatabase
         ''' <summary>
         ''' Uses the same lookup chain as GetDbConnectionString but returns the whole database row.
         ''' </summary>
-        Public Shared Function FindDatabaseInstanceBySeatInformation(ByVal seatInformation As Security.Network.SeatInformation) As DataSet_Installation.DataTable_DatabaseRow
+        Public Shared Function FindDatabaseInstanceBySeatInformation(ByVal seatInformation As CALNENIX.Security.Network.SeatInformation) As DataSet_Installation.DataTable_DatabaseRow
             Dim dataSet_Installation As DataSet_Installation = GlobalInstallationInfoContainer.Instance.DataSet_Installation
 
             With seatInformation
@@ -262,7 +262,7 @@ Namespace InstallationDatabase
         ''' Returns the salt content for checking a signature. The salt must exist and belong to the
         ''' seat's environment.
         ''' </summary>
-        Public Shared Function GetSaltThatWasUsedForSigning(seatInformation As Security.Network.SeatInformation, saltID As Integer) As Byte()
+        Public Shared Function GetSaltThatWasUsedForSigning(seatInformation As CALNENIX.Security.Network.SeatInformation, saltID As Integer) As Byte()
             Dim dataSet_Installation As DataSet_Installation = GlobalInstallationInfoContainer.Instance.DataSet_Installation
 
             Dim associationRow As DataSet_Installation.DataTable_AssociationRow = InstallationInfoHelper.FindOrganizationByName( _
@@ -287,7 +287,7 @@ Namespace InstallationDatabase
         ''' Chooses the salt for signing new tokens. Any salt of the seat's environment qualifies.
         ''' </summary>
         Public Shared Function FindSaltToBeUsedForSigning( _
-            ByVal seatInformation As Security.Network.SeatInformation) _
+            ByVal seatInformation As CALNENIX.Security.Network.SeatInformation) _
             As DataSet_Installation.DataTable_SaltRow
             Dim dataSet_Installation As DataSet_Installation = GlobalInstallationInfoContainer.Instance.DataSet_Installation
 
@@ -312,7 +312,7 @@ Namespace InstallationDatabase
         ''' <summary>
         ''' The result comes from the application instance matched by version and application type.
         ''' </summary>
-        Public Shared Function GetFullRelativeUri(ByVal seatInformation As Security.Network.SeatInformation) As String
+        Public Shared Function GetFullRelativeUri(ByVal seatInformation As CALNENIX.Security.Network.SeatInformation) As String
             Dim dataSet_Installation As DataSet_Installation = GlobalInstallationInfoContainer.Instance.DataSet_Installation
 
             Dim appInstanceRow As DataSet_Installation.DataTable_AppInstanceRow = FindAppInstanceBySeatInformation(dataSet_Installation, seatInformation)
@@ -330,7 +330,7 @@ Namespace InstallationDatabase
         ''' <summary>
         ''' The ServerConfig column holds XML text. A new document is built on every call.
         ''' </summary>
-        Public Shared Function GetServerConfig(ByVal seatInformation As Security.Network.SeatInformation) As XmlDocument
+        Public Shared Function GetServerConfig(ByVal seatInformation As CALNENIX.Security.Network.SeatInformation) As XmlDocument
             Dim ds As DataSet_Installation = GlobalInstallationInfoContainer.Instance.DataSet_Installation
             Dim appInstanceRow As DataSet_Installation.DataTable_AppInstanceRow = FindAppInstanceBySeatInformation(ds, seatInformation)
 

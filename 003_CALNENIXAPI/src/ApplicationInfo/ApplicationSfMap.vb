@@ -29,6 +29,8 @@ Namespace ApplicationInfo
 
     End Interface
 
+    ' IApplicationSfMaps is built from IApplicationSfMapObject.vb, beside IApplicationSfMap; this copy stays out of the build.
+#If False Then
     ''' <summary>
     ''' Business collection of IApplicationSfMap objects
     ''' </summary>
@@ -47,5 +49,6 @@ Namespace ApplicationInfo
         Sub Fill(ByVal ApplicationSfMapId As Long)
 
     End Interface
+#End If
 
 End Namespace

@@ -16,6 +16,7 @@ Namespace NotificationServiceInfo
 		''' NotificationId or by TemplateKey.
 		''' </summary>
 		Overloads Sub Fill( AlternateTemplateId as Long)
+		Overloads Sub Fill(ByVal OrganizationId As String, ByVal OrganizationUnitId As String, ByVal NotificationId As String)
 
 	End Interface 
 

@@ -16,17 +16,17 @@ Public Interface IOrderFreeShipping
     ''' ActiveFlag is ReadOnly, while the audit fields and ConcurrencyId below are settable here.
     ''' </summary>
     ReadOnly Property ActiveFlag As Boolean
-    Property ValidFromDate As [Date]
-    Property ValidToDate As [Date]
+    Property ValidFromDate As Date
+    Property ValidToDate As Date
     Property MembersOnlyFlag As Boolean
     Property MarketCodeOnlyFlag As Boolean
     Property CouponOnlyFlag As Boolean
     Property OrderTotalAmount As Decimal
     Property MembersOnlyOrderTotalAmount As Decimal
     Property AddedBy As String
-    Property AddedOn As [Date]
+    Property AddedOn As Date
     Property ChangedBy As String
-    Property ChangedOn As [Date]
+    Property ChangedOn As Date
     Property ConcurrencyId As Long
 
     ReadOnly Property OrgUnitInfo As IApplicationOrganizationUnit

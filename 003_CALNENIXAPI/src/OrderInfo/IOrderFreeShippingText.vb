@@ -16,8 +16,8 @@ Public Interface IOrderFreeShippingText
     ''' WebDisplayEndDate.
     ''' </summary>
     ReadOnly Property ActiveFlag As Boolean
-    Property WebDisplayBeginDate As [Date]
-    Property WebDisplayEndDate As [Date]
+    Property WebDisplayBeginDate As Date
+    Property WebDisplayEndDate As Date
     Property WebLine1Text As String
     Property WebLine2Text As String
     Property WebShippingDetailUrl As String
@@ -26,9 +26,9 @@ Public Interface IOrderFreeShippingText
     Property MobileLine2Text As String
     Property MobileShippingDetailUrl As String
     Property AddedBy As String
-    Property AddedOn As [Date]
+    Property AddedOn As Date
     Property ChangedBy As String
-    Property ChangedOn As [Date]
+    Property ChangedOn As Date
     Property ConcurrencyId As Long
 
     ReadOnly Property OrgUnitInfo As IApplicationOrganizationUnit

@@ -222,6 +222,8 @@ Namespace OrderInfo
     End Interface
 
 
+    ' IOrderMasterAsyncs is built from CALNENIX.API.Interfaces.vb (the full contract); this copy stays out of the build.
+#If False Then
     ''' <summary>
     ''' Typed collection of IOrderMasterAsync. Shadows hides the base collection's Item, so the
     ''' typed result is reached only through a variable of this interface. A reference held as
@@ -240,6 +242,7 @@ Namespace OrderInfo
 
 
     End Interface
+#End If
 
 
 End Namespace

@@ -51,7 +51,7 @@ Namespace BroadcastingServices
 			If PersistentBroadcastingSyncFrequencyMinutes > 0 Then
 				If Not _PersistentBroadcastingSyncStarted Then
 					'Sync the messages and revive tracking
-					_MessageTracker = New System.Threading.Timer(AddressOf SyncBroadcastMessages, ReceiveRequest.NetworkAccessToken, 0, _PersistentBroadcastingSyncFrequencyMinutes * 60000)
+					_SyncTimer = New System.Threading.Timer(Sub(state) SyncBroadcastMessagesOnTimer(CType(state, INetworkAccessToken)), ReceiveRequest.NetworkAccessToken, 0, _PersistentBroadcastingSyncFrequencyMinutes * 60000)
 					_PersistentBroadcastingSyncStarted = True
 				End If
 			End If
@@ -138,7 +138,7 @@ Namespace BroadcastingServices
 
 			Dim result As CALNENIX.SqlObjects.IQueryResult = Nothing
 			Using edc As ISqlContext = QueryDataAccessServices.ExecutionContextBuilder.BuildExecutionContext(NetworkAccessToken, Nothing, IsolationLevel.Unspecified)
-				result = edc.Execute(New CALNENIX.SqlObjects.QueryRequest(request, Nothing), True)
+				result = edc.Execute(New CALNENIX.SqlObjects.QueryRequest(request), True)
 			End Using
 
 			If result.Success Then
@@ -173,13 +173,13 @@ Namespace BroadcastingServices
 				.Tables(tableName).ResultColumns.Add("RECEIVER")
 				.Tables(tableName).ResultColumns.Add("TIME_SENT")
 				If Not FullSync Then
-					.Parameters.Add(tableName, "BROADCAST_MESSAGE_ID", "BROADCAST_MESSAGE_ID", messageId, ParameterDirection.Input, CALNENIX.SqlObjects.QueryOperatorType.MoreThan)
+					.Parameters.Add(tableName, "BROADCAST_MESSAGE_ID", "BROADCAST_MESSAGE_ID", messageId, ParameterDirection.Input, CALNENIX.SqlObjects.QueryOperatorType.GreaterThan)
 				End If
 			End With
 
 			Dim result As CALNENIX.SqlObjects.IQueryResult = Nothing
 			Using edc As ISqlContext = QueryDataAccessServices.ExecutionContextBuilder.BuildExecutionContext(NetworkAccessToken, Nothing, IsolationLevel.Unspecified)
-				result = edc.Execute(New CALNENIX.SqlObjects.QueryRequest(request, Nothing), True)
+				result = edc.Execute(New CALNENIX.SqlObjects.QueryRequest(request), True)
 			End Using
 
 			SyncLock _MessageLock
@@ -206,6 +206,26 @@ Namespace BroadcastingServices
 
 		''' -----------------------------------------------------------------------------
 		''' <summary>
+		''' Full sync on the timer: an error there must not end the process, the next tick retries
+		''' </summary>
+		''' -----------------------------------------------------------------------------
+		Private Shared Sub SyncBroadcastMessagesOnTimer(ByVal NetworkAccessToken As INetworkAccessToken)
+			Try
+				SyncBroadcastMessages(NetworkAccessToken)
+			Catch ex As Exception
+				CALNENIX.Diagnostics.DiagnosticsServices.DiagnosticsLogging.Error(CALNENIX.Diagnostics.DiagnosticsEventCategory.Database, ex, "The broadcast messages could not be read from the database.")
+			End Try
+		End Sub
+
+		''' -----------------------------------------------------------------------------
+		''' <summary>
+		''' Timer of the periodic sync with the permanent storage (the expiry timer is kept apart)
+		''' </summary>
+		''' -----------------------------------------------------------------------------
+		Private Shared _SyncTimer As System.Threading.Timer
+
+		''' -----------------------------------------------------------------------------
+		''' <summary>
 		''' Start tracking the messages to expire them if server doesn't pick them for a long time
 		''' </summary>
 		''' -----------------------------------------------------------------------------
@@ -219,7 +239,7 @@ Namespace BroadcastingServices
 		Private Shared ReadOnly Property PersistentBroadcastingSyncFrequencyMinutes() As Integer
 			Get
 				If _PersistentBroadcastingSyncFrequencyMinutes <= 0 Then
-					If ApplicationSettings.GlobalConfigurationSettingsContainer.ConfigurationSettings.GetValue("PersistentBroadcasting.Enabled").ToLower = "true" Then
+					If String.Equals(ApplicationSettings.GlobalConfigurationSettingsContainer.ConfigurationSettings.GetValue("PersistentBroadcasting.Enabled"), "true", StringComparison.OrdinalIgnoreCase) Then
 						Try
 							_PersistentBroadcastingSyncFrequencyMinutes = CInt(ApplicationSettings.GlobalConfigurationSettingsContainer.ConfigurationSettings.GetValue("PersistentBroadcasting.SyncFrequencyMinutes"))
 							If _PersistentBroadcastingSyncFrequencyMinutes <= 0 Then

@@ -62,7 +62,7 @@ Namespace DataAccess
             End If
 
             Dim pwd As String
-            pwd = Encryption.Decrypt(requestMsg.Password, Enumerations.Cryptography.EncyryptionAlgorithms.TripleDES)
+            pwd = Common.Encryption.Decrypt(requestMsg.Password, Enumerations.Cryptography.EncyryptionAlgorithms.TripleDES)
             If configuredServer.IsActiveDirectory Then
               ldapConn.Credential = New NetworkCredential(requestMsg.UserName, pwd, requestMsg.Domain) 'Supply UserId, Password 
             Else

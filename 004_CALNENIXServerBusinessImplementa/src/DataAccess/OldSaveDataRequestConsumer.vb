@@ -100,7 +100,7 @@ Namespace DataAccess
 
             ' create a connection to the database and a command object that will be used to execute all 
             ' the queries in the provided request set
-            SqlConnection = New SqlClient.SqlConnection(Server.Implementation.InstallationDatabase.InstallationInfoHelper.GetDbConnectionString(DirectCast(QueryRequest, Messaging.Authentication.MessageWithAccessToken).NetworkAccessToken.SeatInformation))
+            SqlConnection = New SqlClient.SqlConnection(Server.Implementation.InstallationDatabase.InstallationInfoHelper.GetDbConnectionString(CType(DirectCast(QueryRequest, Messaging.Authentication.MessageWithAccessToken).NetworkAccessToken, Security.Network.IMilerelUserToken).SeatInformation))
 
             ' open a connection
             SqlConnection.Open()
@@ -132,7 +132,7 @@ Namespace DataAccess
                             SqlCommand.CommandTimeout = SQLCommandTimeoutManager.GetCommandTimeout(Request.SQL.Trim())
 
                             ' Log the SQL trace
-                            PADSSAuditLogging.PADSSAuditLoggingService.LogSQLEvent(DirectCast(QueryRequest, Messaging.Authentication.MessageWithAccessToken).NetworkAccessToken.SeatInformation, Request.SQL)
+                            PADSSAuditLogging.PADSSAuditLoggingService.LogSQLEvent(CType(DirectCast(QueryRequest, Messaging.Authentication.MessageWithAccessToken).NetworkAccessToken, Security.Network.IMilerelUserToken).SeatInformation, Request.SQL)
 
                             ' map the sql command to same transaction object, in this case enlist the command to the
                             ' transaction so that any fault in the transaction could be canceled

@@ -23,7 +23,7 @@ Namespace DataAccess
             Dim queryResultCollection As SqlObjects.IQueryResult = Nothing
 
             Using executionContext As Server.DataAccess.SQLObjects.ISqlContext = Server.DataAccess.SQLObjects.QueryDataAccessServices.ExecutionContextBuilder.BuildExecutionContext(request.NetworkAccessToken, Nothing, IsolationLevel.Unspecified)
-                PADSSAuditLogging.PADSSAuditLoggingService.LogSQLEvent(DirectCast(message, Messaging.Authentication.MessageWithAccessToken).NetworkAccessToken.SeatInformation, request.QueryRequestCollection)
+                PADSSAuditLogging.PADSSAuditLoggingService.LogSQLEvent(CType(DirectCast(message, Messaging.Authentication.MessageWithAccessToken).NetworkAccessToken, Security.Network.IMilerelUserToken).SeatInformation, request.QueryRequestCollection)
                 response.QueryResultCollection = executionContext.Execute(request.QueryRequestCollection, True)
             End Using
 

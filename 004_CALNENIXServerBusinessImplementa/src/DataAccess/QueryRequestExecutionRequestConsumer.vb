@@ -23,7 +23,7 @@ Namespace DataAccess
             Dim queryResult As SqlObjects.IQueryResult = Nothing
 
             Using executionContext As Server.DataAccess.SQLObjects.ISqlContext = Server.DataAccess.SQLObjects.QueryDataAccessServices.ExecutionContextBuilder.BuildExecutionContext(request.NetworkAccessToken, Nothing, IsolationLevel.Unspecified)
-                PADSSAuditLogging.PADSSAuditLoggingService.LogSQLEvent(DirectCast(message, Messaging.Authentication.MessageWithAccessToken).NetworkAccessToken.SeatInformation, request.QueryRequest)
+                PADSSAuditLogging.PADSSAuditLoggingService.LogSQLEvent(CType(DirectCast(message, Messaging.Authentication.MessageWithAccessToken).NetworkAccessToken, Security.Network.IMilerelUserToken).SeatInformation, request.QueryRequest)
                 response.QueryResult = executionContext.Execute(request.QueryRequest, True)
             End Using
 

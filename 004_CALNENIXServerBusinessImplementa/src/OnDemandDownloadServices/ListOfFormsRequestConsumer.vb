@@ -44,17 +44,17 @@ Namespace OnDemandDownloadServices
             Dim FileSearch As String = [String].Empty
 
             Select Case FileLocation
-                Case ConfigurationLayerType.CustomForms
-                    FilePath = GetFormsFilePath(CurrentSeatInfo, "Config\Forms\Custom")
+                Case ConfigurationLayerType.Custom
+                    FilePath = GetFormsFilePath(CurrentSeatInfo, Path.Combine("Config", "Forms", "Custom"))
                     FileSearch = "*.dll"
-                Case ConfigurationLayerType.OutOfTheBoxForms
-                    FilePath = GetFormsFilePath(CurrentSeatInfo, "Config\Forms\")
+                Case ConfigurationLayerType.Base
+                    FilePath = GetFormsFilePath(CurrentSeatInfo, Path.Combine("Config", "Forms"))
                     FileSearch = "*.dll"
-                Case ConfigurationLayerType.CustomWebForms
-                    FilePath = GetFormsFilePath(CurrentSeatInfo, "Config\WebForms\Custom")
+                Case ConfigurationLayerType.WebCustom
+                    FilePath = GetFormsFilePath(CurrentSeatInfo, Path.Combine("Config", "WebForms", "Custom"))
                     FileSearch = "*.dll"
-                Case ConfigurationLayerType.OutOfTheBoxWebForms
-                    FilePath = GetFormsFilePath(CurrentSeatInfo, "Config\WebForms")
+                Case ConfigurationLayerType.WebBase
+                    FilePath = GetFormsFilePath(CurrentSeatInfo, Path.Combine("Config", "WebForms"))
                     FileSearch = "*.dll"
             End Select
 

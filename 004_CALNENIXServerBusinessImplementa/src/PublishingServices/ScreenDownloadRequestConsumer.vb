@@ -45,7 +45,7 @@ Namespace PublishingServices
             Dim cssDefinitionFilePath As String = String.Empty
 
             Try
-                ResponseMessage.ConfigurationLayerType = ConfigurationLayerType.OutOfTheBoxForms
+                ResponseMessage.ConfigurationLayerType = ConfigurationLayerType.Base
                 If objScreenDownloadRequest.PublishingSource = PublishingSourceType.Web Then
                     screenDefinitionFilePath = GetWebFilePath(Path.Combine(strScreenRootFolderPath, strFullRelativePath), Path.ChangeExtension(objScreenDownloadRequest.ScreenName, "XML"))
                     taskDefinitiontaskDefinitionFilePath = GetWebFilePath(Path.Combine(strScreenRootFolderPath, strFullRelativePath), Path.ChangeExtension(objScreenDownloadRequest.ScreenName, "TASKS"))
@@ -59,8 +59,8 @@ Namespace PublishingServices
 
                 If screenDefinitionFilePath.Length > 0 Then
                     ResponseMessage.ScreenDefinition = File.ReadAllBytes(screenDefinitionFilePath)
-                    If screenDefinitionFilePath.Contains("\Custom\") Then
-                        ResponseMessage.ConfigurationLayerType = ConfigurationLayerType.CustomForms
+                    If screenDefinitionFilePath.Contains(Path.DirectorySeparatorChar & "Custom" & Path.DirectorySeparatorChar) Then
+                        ResponseMessage.ConfigurationLayerType = ConfigurationLayerType.Custom
                     End If
                 End If
 
@@ -105,10 +105,10 @@ Namespace PublishingServices
         Private Function GetFilePath(ByVal RootPath As String, ByVal FileName As String) As String
             Dim ListRootPath As String
 
-            ListRootPath = Path.Combine(Path.Combine(RootPath, "Config\Forms\Custom"), FileName)
+            ListRootPath = FindFileIgnoringCase(Path.Combine(RootPath, "Config", "Forms", "Custom"), FileName)
             If File.Exists(ListRootPath) Then Return ListRootPath
 
-            ListRootPath = Path.Combine(Path.Combine(RootPath, "Config\Forms"), FileName)
+            ListRootPath = FindFileIgnoringCase(Path.Combine(RootPath, "Config", "Forms"), FileName)
             If File.Exists(ListRootPath) Then Return ListRootPath
 
             Return String.Empty
@@ -117,17 +117,30 @@ Namespace PublishingServices
         Private Function GetWebFilePath(ByVal RootPath As String, ByVal FileName As String) As String
             Dim listRootPath As String
 
-            listRootPath = Path.Combine(Path.Combine(RootPath, "Config\WebForms\Custom"), FileName)
+            listRootPath = FindFileIgnoringCase(Path.Combine(RootPath, "Config", "WebForms", "Custom"), FileName)
             If File.Exists(listRootPath) Then
                 Return listRootPath
             End If
 
-            listRootPath = Path.Combine(Path.Combine(RootPath, "Config\WebForms"), FileName)
+            listRootPath = FindFileIgnoringCase(Path.Combine(RootPath, "Config", "WebForms"), FileName)
             If File.Exists(listRootPath) Then
                 Return listRootPath
             End If
 
             Return String.Empty
+        End Function
+
+        ''' <summary>
+        ''' The extension asked for (XML, DLL...) may differ in case from the stored file's on a case-sensitive file system
+        ''' </summary>
+        Private Shared Function FindFileIgnoringCase(ByVal Folder As String, ByVal FileName As String) As String
+            Dim candidate As String = Path.Combine(Folder, FileName)
+            If Not File.Exists(candidate) AndAlso Directory.Exists(Folder) Then
+                For Each existing As String In Directory.GetFiles(Folder)
+                    If String.Equals(Path.GetFileName(existing), FileName, StringComparison.OrdinalIgnoreCase) Then Return existing
+                Next
+            End If
+            Return candidate
         End Function
 
 #End Region

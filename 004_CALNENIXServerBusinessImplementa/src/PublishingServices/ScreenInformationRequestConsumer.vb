@@ -34,9 +34,9 @@ Namespace PublishingServices
             Dim upgradeTarget = Path.Combine(sourceRoot, installName)
 
             If screenInfoRequest.PublishingSource = PublishingSourceType.LayoutDesigner Then
-                SystemSourceFolder = Path.Combine(upgradeTarget, "Config\WebForms")
+                SystemSourceFolder = Path.Combine(upgradeTarget, "Config", "WebForms")
             Else
-                SystemSourceFolder = Path.Combine(upgradeTarget, "Config\Forms")
+                SystemSourceFolder = Path.Combine(upgradeTarget, "Config", "Forms")
             End If
 
             Dim CustomSourceFolder As String = Path.Combine(SystemSourceFolder, "Custom")
@@ -122,7 +122,7 @@ Namespace PublishingServices
                 contentAsBytes = IO.File.ReadAllBytes(FileName)
 
                 'hash the bytes from the file
-                Dim md5 = New Security.Cryptography.MD5CryptoServiceProvider()
+                Dim md5 = New System.Security.Cryptography.MD5CryptoServiceProvider()
                 hashResult = md5.ComputeHash(contentAsBytes)
 
                 'convert the resulting byte[] to hex

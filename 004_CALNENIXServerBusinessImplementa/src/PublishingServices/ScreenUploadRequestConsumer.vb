@@ -33,9 +33,9 @@ Namespace PublishingServices
                 targetFolder = Path.Combine(sourceRoot, installName)
 
                 If uploadRequest.PublishingSource = PublishingSourceType.LayoutDesigner Then
-                    targetFolder = Path.Combine(targetFolder, "Config\WebForms\Custom")
+                    targetFolder = Path.Combine(targetFolder, "Config", "WebForms", "Custom")
                 ElseIf uploadRequest.PublishingSource <> PublishingSourceType.Other Then
-                    targetFolder = Path.Combine(targetFolder, "Config\Forms\Custom")
+                    targetFolder = Path.Combine(targetFolder, "Config", "Forms", "Custom")
                 End If
 
                 Dim screenFolder As String = targetFolder

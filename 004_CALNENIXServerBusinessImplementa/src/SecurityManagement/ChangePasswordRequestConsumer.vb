@@ -65,9 +65,10 @@ Namespace SecurityManagement
             ServerUtilityFunctions.CreateCommandParameter(credentialsUpdateCmd, DbType.Binary,
                                                           ParameterDirection.Input, "@Password", 512,
                                                           RSAService.Decrypt(request.NewPasswordHashsumEncrypted, False))
+            ' the password checked above is the token's user's, so it is that user's password that changes
             ServerUtilityFunctions.CreateCommandParameter(credentialsUpdateCmd, DbType.String,
                                                           ParameterDirection.Input, "@USER_ID", 512,
-                                                          request.Login)
+                                                          DirectCast(request.NetworkAccessToken, Security.Network.IMilerelUserToken).SeatInformation.Login)
             'Execute the query and see how many rows were affected.
             rowsAffected = ExecuteQuery(credentialsUpdateCmd, 0)
             If rowsAffected <> 1 Then
@@ -78,7 +79,7 @@ Namespace SecurityManagement
             End If
 
 
-            'Now, let's add the previous password to the history table
+            'Now, let's add the new password to the history table
             historyInsertCmd = dbConnection.CreateCommand()
             historyInsertCmd.CommandType = CommandType.Text
             historyInsertCmd.CommandText = "INSERT INTO PSM_USER_PASSWORD_HISTORY " +
@@ -89,7 +90,7 @@ Namespace SecurityManagement
                                                           RSAService.Decrypt(request.NewPasswordHashsumEncrypted, False))
             ServerUtilityFunctions.CreateCommandParameter(historyInsertCmd, DbType.String,
                                                           ParameterDirection.Input, "@USER_ID", 512,
-                                                          request.Login)
+                                                          DirectCast(request.NetworkAccessToken, Security.Network.IMilerelUserToken).SeatInformation.Login)
             ServerUtilityFunctions.CreateCommandParameter(historyInsertCmd, DbType.String,
                                                           ParameterDirection.Input, "@ADDOPER", 512,
                                                           request.LoginUser)

@@ -43,7 +43,7 @@ Namespace SecurityManagement
 
             dbConnection = New SqlConnection(
                InstallationDatabase.InstallationInfoHelper.GetDbConnectionString(
-                  DirectCast(request.NetworkAccessToken, Network.IMilerelUserToken).SeatInformation))
+                  DirectCast(request.NetworkAccessToken, Security.Network.IMilerelUserToken).SeatInformation))
             dbConnection.Open()
 
             Dim RSAService As RSACryptoServiceProvider = PasswordChangingService.CreateRSACryptoServiceProvider()
@@ -116,7 +116,7 @@ Namespace SecurityManagement
          End Try
 
          PADSSAuditLoggingService.LogPasswordResetEvent(DirectCast(request.NetworkAccessToken,
-                                                                    Network.IMilerelUserToken).SeatInformation,
+                                                                    Security.Network.IMilerelUserToken).SeatInformation,
                                                         request.Login)
 
          response = New CreateNewPasswordResponse()

@@ -27,6 +27,8 @@ Namespace SecurityManagement
          Dim cspParameters As New CspParameters()
          cspParameters.Flags = CspProviderFlags.UseMachineKeyStore
          CreateRSACryptoServiceProvider = New RSACryptoServiceProvider(1024, cspParameters)
+         ' the key pair lives in PSM_PASSWORD_KEY; a key container file would be left behind on each call
+         CreateRSACryptoServiceProvider.PersistKeyInCsp = False
       End Function
 
       ''' <summary>

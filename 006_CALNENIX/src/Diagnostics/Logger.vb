@@ -55,7 +55,7 @@ Namespace Diagnostics
 		''' Returns the logger of the class whose method is the given number of frames above this call.
 		''' </summary>
 		Public Shared Function GetCurrentClassLogger(ByVal skipFrames As Integer) As Logger
-			Dim method = New StackFrame(skipFrames, False).GetMethod()
+			Dim method = New StackFrame(skipFrames + 1, False).GetMethod()
 			Return New Logger(If(method Is Nothing OrElse method.DeclaringType Is Nothing, "CALNENIX", method.DeclaringType.FullName))
 		End Function
 	End Class

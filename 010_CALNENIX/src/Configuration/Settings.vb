@@ -115,7 +115,7 @@ Public Class Settings
     ''' <param name="Property">The name of the property.</param>
     ''' <param name="PropertyType">The type of the property.</param>
     ''' <returns>The value of the setting as a <see cref="System.Object" />.</returns>
-    Public Shared Function GetValue(ByVal Item As String,
+    Public Overloads Shared Function GetValue(ByVal Item As String,
                                     ByVal [Property] As String,
                                     Optional ByVal PropertyType As SettingsPropertyTypeEnum = SettingsPropertyTypeEnum.String) As Object
 
@@ -123,7 +123,7 @@ Public Class Settings
 
     End Function
 
-    Public Shared Function GetValue(ByVal Address As String,
+    Public Overloads Shared Function GetValue(ByVal Address As String,
                                     Optional ByVal PropertyType As SettingsPropertyTypeEnum = SettingsPropertyTypeEnum.String) As Object
 
         Dim sValue As String = Nothing

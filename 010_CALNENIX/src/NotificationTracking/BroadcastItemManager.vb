@@ -72,10 +72,44 @@ Namespace NotificationTracking
     ''' DayOfWeek.
     ''' </summary>
     Public Class NotificationInterval
-        Public Property DaysOfWeek() As IList
-        Public Property WithinDay_From() As TimeSpan
-        Public Property WithinDay_To() As TimeSpan
-        Public Property PollWithinDay() As TimeSpan
+        Public Property DaysOfWeek() As IList = New ArrayList()
+        Public Property WithinDay_From() As TimeSpan = TimeSpan.MinValue
+        Public Property WithinDay_To() As TimeSpan = TimeSpan.MinValue
+        Public Property PollWithinDay() As TimeSpan = TimeSpan.MinValue
+
+        Public Sub New()
+        End Sub
+
+        ''' <summary>
+        ''' Reads the text format described at Test_NotificationInterval, e.g. "SAT,SUN|1h|0800,1600".
+        ''' </summary>
+        Public Sub New(ByVal spec As String)
+            For Each part As String In spec.Split("|"c)
+                part = part.Trim()
+                If part.Length = 0 Then Continue For
+                Dim times As String() = part.Split(","c)
+                If Global.System.Text.RegularExpressions.Regex.IsMatch(part, "^\d+[dDhHmMsS]$") Then
+                    Dim amount As Integer = CInt(part.Substring(0, part.Length - 1))
+                    Select Case Char.ToLower(part(part.Length - 1))
+                        Case "d"c : PollWithinDay = TimeSpan.FromDays(amount)
+                        Case "h"c : PollWithinDay = TimeSpan.FromHours(amount)
+                        Case "m"c : PollWithinDay = TimeSpan.FromMinutes(amount)
+                        Case Else : PollWithinDay = TimeSpan.FromSeconds(amount)
+                    End Select
+                ElseIf Global.System.Text.RegularExpressions.Regex.IsMatch(part, "^\d{4}(,\d{4})?$") Then
+                    WithinDay_From = New TimeSpan(CInt(times(0).Substring(0, 2)), CInt(times(0).Substring(2, 2)), 0)
+                    If times.Length > 1 Then WithinDay_To = New TimeSpan(CInt(times(1).Substring(0, 2)), CInt(times(1).Substring(2, 2)), 0)
+                Else
+                    For Each dayName As String In times
+                        For Each day As DayOfWeek In [Enum].GetValues(GetType(DayOfWeek))
+                            If dayName.Trim().Length >= 3 AndAlso String.Compare(day.ToString().Substring(0, 3), dayName.Trim().Substring(0, 3), True) = 0 Then
+                                If Not DaysOfWeek.Contains(day) Then DaysOfWeek.Add(day)
+                            End If
+                        Next
+                    Next
+                End If
+            Next
+        End Sub
     End Class
 
     ''' <summary>
@@ -151,7 +185,7 @@ Namespace NotificationTracking
     ''' </summary>
     <TestFixture()> _
     Public Class Test_NotificationInterval
-        Public Sub TestIntervals()
+        <Test()> Public Sub TestIntervals()
             Dim interval1 As New NotificationInterval("1D|2100")
             Assert.AreEqual(TimeSpan.FromDays(1), interval1.PollWithinDay)
             Assert.AreEqual(New TimeSpan(21, 0, 0), interval1.WithinDay_From)
@@ -229,7 +263,7 @@ Namespace NotificationTracking
 
     <TestFixture()> _
     Public Class Test_NotificationTracker
-        Public Sub CheckSpecificIntervals()
+        <Test()> Public Sub CheckSpecificIntervals()
             Dim interval As New NotificationInterval("1231")
             Dim tracker As New NotificationTracker(New DateTime(2005, 7, 30, 5, 0, 0))
 
@@ -247,7 +281,7 @@ Namespace NotificationTracking
             Assert.IsTrue(tracker.IsOccurredAt(interval, New DateTime(2005, 8, 6, 12, 31, 0)))
         End Sub
 
-        Public Sub CheckPollTimeWithinInterval()
+        <Test()> Public Sub CheckPollTimeWithinInterval()
             Dim interval As New NotificationInterval("1200,1900|1h")
             Dim tracker As New NotificationTracker(New DateTime(2005, 7, 30, 5, 0, 0))
 

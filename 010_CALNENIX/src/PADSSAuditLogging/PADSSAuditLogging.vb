@@ -305,20 +305,20 @@ Namespace PADSSAuditLogging
         Private Sub Initialize()
 
             Dim CheckLogging As String
-            Dim xnConfig As Xml.XmlNode
+            Dim xnConfig As Xml.XmlElement
 
             xnConfig = CALNENIX.ApplicationSettings.GlobalConfigurationSettingsContainer.ConfigurationSettings.GetSection("PADSSAuditLogging")
 
             If xnConfig Is Nothing Then
                 'Not configured to log PADSS Audit
             Else
-                ' Text that Boolean.TryParse cannot read turns logging off.
-                CheckLogging = xnConfig.Attributes(("Enabled")).Value
+                ' Text that Boolean.TryParse cannot read, or a missing attribute, turns logging off.
+                CheckLogging = xnConfig.GetAttribute("Enabled")
 
                 If Not Boolean.TryParse(CheckLogging, _LoggingEnabled) Then _LoggingEnabled = False
 
-                _WebServiceURI = xnConfig.Attributes(("WebServiceURI")).Value
-                ' An empty URI turns logging off before the ping is tried.
+                _WebServiceURI = xnConfig.GetAttribute("WebServiceURI")
+                ' An empty or missing URI turns logging off before the ping is tried.
                 If _WebServiceURI.Length = 0 Then _LoggingEnabled = False
 
                 'Make sure TLS1.2 protocol is supported.  The protocol should be found in the registry as described in the following knowledgebase article https://support.microsoft.com/en-us/kb/3140245

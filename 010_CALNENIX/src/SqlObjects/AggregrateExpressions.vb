@@ -61,7 +61,7 @@ Namespace SqlObjects
         ''' Both TableName and ColumnName must be non-empty. Otherwise the result is "". Each part
         ''' is bracketed as given, for example "[m].[Dues]".
         ''' </summary>
-        Protected ReadOnly Property FunctionArgument As String
+        Public ReadOnly Property FunctionArgument As String Implements IAggregrateExpression.FunctionArgument
             Get
                 If _TableName IsNot Nothing AndAlso _TableName.Length > 0 AndAlso _
                    _ColumnName IsNot Nothing AndAlso _ColumnName.Length > 0 _

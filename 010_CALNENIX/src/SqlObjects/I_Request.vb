@@ -30,6 +30,8 @@ Namespace SqlObjects
         Overloads Sub Remove(Name As String)
         Overloads Sub Remove(Name As String, [Alias] As String)
         Overloads Sub Remove(Item As ISelectTable)
+        Default Overloads ReadOnly Property Item(Index As Integer) As ISelectTable
+        Default Overloads ReadOnly Property Item(TableName As String) As ISelectTable
     End Interface
 
     ''' <summary>
@@ -45,6 +47,7 @@ Namespace SqlObjects
         Overloads Function Add(JoinName As String, Table1TableName As String, Table1TableAlias As String, Table2TableName As String, Table2TableAlias As String) As Integer
         Overloads Sub Remove(Item As ITableJoin)
         Overloads Sub Remove(JoinName As String)
+        Default ReadOnly Property Item(Index As Integer) As ITableJoin
     End Interface
 
     Public Interface IColumnJoins
@@ -60,6 +63,7 @@ Namespace SqlObjects
         Overloads Sub Remove(Table1ColumnName As String, Table2ColumnName As String, QueryOperator As QueryOperatorType)
         Overloads Sub Remove(Table1ColumnName As String, Table1ColumnAlias As String, Table2ColumnName As String, Table2ColumnAlias As String)
         Overloads Sub Remove(Table1ColumnName As String, Table1ColumnAlias As String, Table2ColumnName As String, Table2ColumnAlias As String, QueryOperator As QueryOperatorType)
+        Default ReadOnly Property Item(Index As Integer) As IColumnJoin
     End Interface
 
     Public Interface IColumns
@@ -124,6 +128,7 @@ Namespace SqlObjects
 
         Overloads Function Add(Item As IAggregrateExpression) As Integer
         Overloads Sub Remove(Item As IAggregrateExpression)
+        ReadOnly Property Item(Index As Integer) As IAggregrateExpression
     End Interface
 
     ''' <summary>
@@ -231,6 +236,7 @@ Namespace SqlObjects
         ReadOnly Property Request As IBaseRequest
         ReadOnly Property MetadataTableName As String
         ReadOnly Property DiscardMetadata As Boolean
+        ReadOnly Property Parameters As IRequestParameters
     End Interface
 
     ''' <summary>
@@ -375,6 +381,7 @@ Namespace SqlObjects
         Overloads Function Add(ParameterName As String, Value As Object) As Integer
         Overloads Sub Remove(Item As IRequestParameter)
         Overloads Sub Remove(ParameterName As String)
+        Default ReadOnly Property Item(ParameterName As String) As IRequestParameter
     End Interface
 
     ''' <summary>
@@ -655,6 +662,7 @@ Namespace SqlObjects
         Overloads Function Add(TableName As String, ColumnName As String, ParameterName As String, Value As Object, QueryParameterDirection As ParameterDirection, QueryOperator As QueryOperatorType) As Integer
         Overloads Sub Remove(ParameterName As String)
         Overloads Sub Remove(Item As IParameterItem)
+        Default ReadOnly Property Item(Index As Integer) As IParameterItem
     End Interface
 
     Public Interface IColumnJoin
@@ -709,6 +717,7 @@ Namespace SqlObjects
         Property ColumnName As String
         ReadOnly Property AggregrateExpression As String
         Property [Alias] As String
+        ReadOnly Property FunctionArgument As String
     End Interface
 
     Public Interface IGroupByColumn
@@ -834,6 +843,7 @@ Namespace SqlObjects
         Overloads Function Add(Item As IStoredProcedureParameterItem) As Integer
         Overloads Sub Remove(Item As IStoredProcedureParameterItem)
         Overloads Sub Remove(ParameterName As String)
+        Default ReadOnly Property Item(Index As Integer) As IStoredProcedureParameterItem
     End Interface
 
 #End Region

@@ -201,7 +201,7 @@ Public Class ParameterItems
     '''   An exception is thrown if the specified <paramref name="Index"/> is out of container 
     '''   bounds.
     ''' </remarks>
-    Default Public ReadOnly Property Item(ByVal Index As Integer) As IParameterItem
+    Default Public ReadOnly Property Item(ByVal Index As Integer) As IParameterItem Implements IParameterItems.Item
         Get
             ' An out-of-range index throws IndexOutOfRangeException. With Count 0 the message
             ' reads "between 0 and -1".

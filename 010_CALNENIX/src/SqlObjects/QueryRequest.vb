@@ -26,7 +26,7 @@ Namespace SqlObjects
             End If
         End Sub
 
-        Public Sub New(request As IBaseRequest, parameters As IRequestParameters, Optional metadataTableName As String = Nothing)
+        Public Sub New(request As IBaseRequest, parameters As IRequestParameters, metadataTableName As String)
             _val_Request = request
             ' The collection is used as passed and may be Nothing. The other constructor always
             ' creates an empty one.
@@ -37,11 +37,7 @@ Namespace SqlObjects
             End If
         End Sub
 
-        ''' <summary>
-        ''' Not part of IQueryRequest, so callers holding only the interface cannot reach the
-        ''' parameters.
-        ''' </summary>
-        Public ReadOnly Property Parameters As IRequestParameters
+        Public ReadOnly Property Parameters As IRequestParameters Implements IQueryRequest.Parameters
             <DebuggerStepThrough()> Get
                 Return _val_Parameters
             End Get

@@ -91,7 +91,7 @@ Public Class RequestParameters
 	''' <value>
     '''   An instance of <see cref="CALNENIX.SqlObjects.IRequestParameter"/>.
 	''' </value>
-	Default Public ReadOnly Property Item(ByVal ParameterName As String) As IRequestParameter
+	Default Public ReadOnly Property Item(ByVal ParameterName As String) As IRequestParameter Implements IRequestParameters.Item
 		Get
             Dim PItem As IRequestParameter
 			For Each PItem In MyBase.List

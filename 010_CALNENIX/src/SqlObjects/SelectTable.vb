@@ -182,7 +182,7 @@ Public Class AggregrateExpressions
             List.Remove(Item)
         End If
     End Sub
-    Public ReadOnly Property Item(ByVal Index As Integer) As IAggregrateExpression
+    Public ReadOnly Property Item(ByVal Index As Integer) As IAggregrateExpression Implements IAggregrateExpressions.Item
         Get
             ' Same range rule as the other indexers: 0 to Count - 1, with IndexOutOfRangeException
             ' otherwise.
@@ -966,7 +966,7 @@ Public Class ColumnJoins
     Public Sub New()
     End Sub
 
-    Default Public ReadOnly Property Item(ByVal Index As Integer) As IColumnJoin
+    Default Public ReadOnly Property Item(ByVal Index As Integer) As IColumnJoin Implements IColumnJoins.Item
         Get
             If Index >= 0 AndAlso Index <= List.Count - 1 Then
                 Return CType(List.Item(Index), IColumnJoin)

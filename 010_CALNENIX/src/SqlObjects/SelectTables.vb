@@ -127,7 +127,7 @@ Public Class SelectTables
     ''' <remarks>
     '''   An exception is thrown if the specified <paramref name="Index"/> is out of <see cref="CALNENIX.SqlObjects.SelectTables"/> container bounds.
     ''' </remarks>
-    Public Default ReadOnly Property Item(ByVal Index As Integer) As ISelectTable
+    Public Default ReadOnly Property Item(ByVal Index As Integer) As ISelectTable Implements ISelectTables.Item
         Get
             ' An out-of-range index throws IndexOutOfRangeException. With Count 0 the message
             ' reads "between 0 and -1".
@@ -151,7 +151,7 @@ Public Class SelectTables
     ''' <remarks>
     '''   If there are no instances with the specified name in the container a <b>null</b> reference is returned.
     ''' </remarks>
-    Public Default ReadOnly Property Item(ByVal TableName As String) As ISelectTable
+    Public Default ReadOnly Property Item(ByVal TableName As String) As ISelectTable Implements ISelectTables.Item
         Get
             Dim TableItem As ISelectTable
             ' All names are searched before any alias. With tables [A aliased "b", B aliased "x"],

@@ -27,7 +27,7 @@ Public Class StoredProcedureParameterItems
 	'''   An exception is thrown if the specified <paramref name="Index"/> is out of container 
 	'''   bounds.
 	''' </remarks>
-	Default Public ReadOnly Property Item(ByVal Index As Integer) As IStoredProcedureParameterItem
+	Default Public ReadOnly Property Item(ByVal Index As Integer) As IStoredProcedureParameterItem Implements IStoredProcedureParameterItems.Item
 		Get
 			' Unlike the other containers, an out-of-range index throws ArgumentException naming
 			' "Index", not IndexOutOfRangeException.

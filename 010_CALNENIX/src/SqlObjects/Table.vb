@@ -977,7 +977,7 @@ Namespace SqlObjects
         ''' Shadows hides the base property only when the object is reached through a
         ''' TableSchemaRequest reference. Through a base type, the inherited Parameters is used.
         ''' </summary>
-        Public Shadows ReadOnly Property Parameters As IRequestParameters
+        Public Shadows ReadOnly Property Parameters As IRequestParameters Implements IQueryRequest.Parameters
             Get
                 Return Nothing
             End Get

@@ -115,7 +115,7 @@ Public Class TableJoins
 	''' <remarks>
 	'''   An exception is thrown if the specified <paramref name="Index"/> is out of <see cref="CALNENIX.SqlObjects.TableJoins"/> container bounds.
 	''' </remarks>
-	Default Public ReadOnly Property Item(ByVal Index As Integer) As ITableJoin
+	Default Public ReadOnly Property Item(ByVal Index As Integer) As ITableJoin Implements ITableJoins.Item
 		Get
 			' An out-of-range index throws IndexOutOfRangeException. With Count 0 the message
 			' reads "between 0 and -1".

@@ -47,7 +47,7 @@ Namespace Security.Authentication
         ''' again.
         ''' </summary>
         Private val_CurrentNetworkAccessToken As INetworkAccessToken
-        Public Property CurrentNetworkAccessToken As INetworkAccessToken Implements INetworkAccessTokenStorage.CurrentNetworkAccessToken
+        Public Property CurrentNetworkAccessToken As INetworkAccessToken
             Get
                 SyncLock SyncRoot
                     Return val_CurrentNetworkAccessToken
@@ -121,7 +121,7 @@ Namespace Security.Authentication
         ''' Every lock in this class uses the proxy instance itself, so outside code that locks this
         ''' object contends with token access.
         ''' </summary>
-        Public ReadOnly Property SyncRoot As Object Implements Messaging.IMessageProcessor.SyncRoot
+        Public ReadOnly Property SyncRoot As Object
             Get
                 Return Me
             End Get
@@ -163,7 +163,7 @@ Namespace Security.Authentication
         ''' Gets the current network access token, but provides shared assess to the authentication process caused by the lack of valid token.
         ''' This is the only function that anybody should use to get the actual current network access token.
         ''' </summary>
-        Public Function GetNetworkAccessToken() As INetworkAccessToken
+        Public Function GetNetworkAccessToken() As INetworkAccessToken Implements INetworkAccessTokenStorage.GetNetworkAccessToken
             ' Only one thread signs in at a time. The first caller without a token becomes the
             ' owner and authenticates outside the lock. The others wait on the same event and then
             ' read the shared result.
@@ -237,7 +237,7 @@ Namespace Security.Authentication
         ''' <summary>
         ''' Invalidates the current network access token forcing it to be renewed on the next call to the GetNetworkAccessToken function.
         ''' </summary>
-        Public Sub ResetNetworkAccessToken()
+        Public Sub ResetNetworkAccessToken() Implements INetworkAccessTokenStorage.ResetNetworkAccessToken
             ' The next message that needs a token triggers a new sign-in.
             CurrentNetworkAccessToken = Nothing
         End Sub

@@ -18,7 +18,13 @@ Namespace Security.Authentication
             ' The current global processor is wrapped and the proxy is installed in its place, so
             ' messages sent through the container get token handling. Each call to SetUp adds
             ' another wrapping layer.
-            Dim proxy = New ClientSideAuthenticationProxy(GlobalMessageDeliveryStrategyContainer.MessageProcessor)
+            ' The proxy reads the seat provider from its context; the seat provider setup strategy
+            ' (run before this one) leaves it in GlobalSeatInformationProviderContainer.
+            Dim remotingContext As New CALNENIX.Messaging.RemotingContext.BaseRemotingContext()
+            remotingContext.MessageProcessor = GlobalMessageDeliveryStrategyContainer.MessageProcessor
+            remotingContext.Contexts(CALNENIX.Messaging.RemotingContext.KnownRemotingContexts.ISeatInformationProvider) = GlobalSeatInformationProviderContainer.SeatInformationProvider
+            Dim proxy = New ClientSideAuthenticationProxy(remotingContext)
+            remotingContext.NetworkAccessTokenStorage = proxy
             GlobalMessageDeliveryStrategyContainer.MessageProcessor = proxy
         End Sub
     End Class

@@ -44,7 +44,7 @@ Namespace Security.Authentication
             ' or any other value gives False.
             If Not String.IsNullOrEmpty(UserId) Then
                 If UserId.Contains("\") Then
-                    Dim EnableLDAP As String = Settings.GetValue("UserInterface.EnableLDAPIntegration", SettingsPropertyTypeEnum.Application)
+                    Dim EnableLDAP As String = Settings.GetValue("UserInterface.EnableLDAPIntegration", SettingsPropertyTypeEnum.String)
                     If String.IsNullOrEmpty(EnableLDAP) OrElse String.Compare(EnableLDAP, "true", True) <> 0 Then
                         Return False
                     End If
@@ -68,7 +68,7 @@ Namespace Security.Authentication
             ' UserInterface.EnableActiveDirectoryIntegration.
             If Not String.IsNullOrEmpty(UserId) Then
                 If UserId.Contains("\") Then
-                    Dim EnableAD As String = Settings.GetValue("UserInterface.EnableActiveDirectoryIntegration", SettingsPropertyTypeEnum.Application)
+                    Dim EnableAD As String = Settings.GetValue("UserInterface.EnableActiveDirectoryIntegration", SettingsPropertyTypeEnum.String)
                     If String.IsNullOrEmpty(EnableAD) OrElse String.Compare(EnableAD, "true", True) <> 0 Then
                         Return False
                     End If
@@ -94,7 +94,8 @@ Namespace Security.Authentication
             ' Active Directory Authentication
             Dim adAuthenticationRequest As New ADAuthenticationRequest()
             adAuthenticationRequest.NetworkAccessToken = eSignInVersion.NetworkAccessToken
-            adAuthenticationRequest.HashedPassword = Encryption.Encrypt(password)
+            ' The server reads the password as the second '|'-separated part of the decrypted value.
+            adAuthenticationRequest.HashedPassword = CALNENIX.Common.Encryption.Encrypt(seatInformation.Login & "|" & password)
             Dim authenticatedUserResult As AuthenticationResponse = CType(messageProcessor.ProcessSync(adAuthenticationRequest), AuthenticationResponse)
 
             Return authenticatedUserResult.NetworkAccessToken
@@ -137,7 +138,7 @@ Namespace Security.Authentication
             ldapAuthenticationRequest.NetworkAccessToken = eSignInVersion.NetworkAccessToken
             Dim info = seatInformation.Login.Split("\"c)
             ldapAuthenticationRequest.UserName = info(1)
-            ldapAuthenticationRequest.Password = Encryption.Encrypt(password)
+            ldapAuthenticationRequest.Password = CALNENIX.Common.Encryption.Encrypt(password)
             ldapAuthenticationRequest.Domain = info(0)
             Dim authenticatedUserResult As AuthenticationResponse = CType(messageProcessor.ProcessSync(ldapAuthenticationRequest), AuthenticationResponse)
 

@@ -147,7 +147,7 @@ Namespace Transport.Encryption
         PerfMonitors.TotalPublicKeyRequests.Increment()
         PerfMonitors.PublicKeyRequestsPerSecond.Increment()
 
-        ResponseStream = SerializeRSAKey(AsymmetricEncryptor.ReadServerKeys)
+        ResponseStream = SerializeRSAKey(ServerPublicKey.ExportCspBlob(False))
 
         Return ResponseStream
     End Function

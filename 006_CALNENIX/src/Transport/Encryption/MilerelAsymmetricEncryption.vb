@@ -85,9 +85,10 @@ Namespace Transport.Encryption
             Dim Encryptor As RSACryptoServiceProvider
             Dim FS As FileStream
 
-            Encryptor = CreateRSAEncryptor(False)
-            Encryptor.PersistKeyInCsp = True
-            Keys = Encryptor.ExportCspBlob(False)
+            ' A new key pair, kept only in keys.dat: the server needs its private part to decrypt the clients' keys.
+            Encryptor = New RSACryptoServiceProvider(1024)
+            Encryptor.PersistKeyInCsp = False
+            Keys = Encryptor.ExportCspBlob(True)
 
             Formatter1 = New BinaryFormatter()
             FS = New FileStream(KeyFileName, FileMode.Create, FileAccess.ReadWrite)

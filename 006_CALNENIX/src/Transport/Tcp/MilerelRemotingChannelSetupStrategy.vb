@@ -27,7 +27,7 @@ Namespace Transport.Tcp
     Port = 0
     Protocol = "TCP"
 
-    ConfiguredChannelProperties = New Dictionary(Of String, String)
+    ConfiguredChannelProperties = New Hashtable()
 
     For Each ChannelNode In xmlNode.SelectNodes("./*")
       If (String.Compare("Port", ChannelNode.Name, True) = 0) Then

@@ -10,7 +10,7 @@ Namespace Server.ResourceStorage.InstallationDatabase
   ''' </summary>
   <Serializable()> _
   Public Class ClientInstallationInfoRequest
-    Implements IMessage, Authentication.IMessageWithoutSign
+    Implements IMessage, Messaging.Authentication.IMessageWithoutSign
 
     Public Property AssociationName As String
     Public Property EnvironmentName As String
@@ -20,7 +20,7 @@ Namespace Server.ResourceStorage.InstallationDatabase
 
   <Serializable()> _
   Public Class ClientInstallationInfoResponse
-    Implements IMessage, Authentication.IMessageWithoutSign
+    Implements IMessage, Messaging.Authentication.IMessageWithoutSign
 
     Public Property InstallationInfo As DataSet_Installation
 
@@ -32,7 +32,7 @@ Namespace Server.ResourceStorage.InstallationDatabase
   ''' </summary>
   <Serializable()> _
   Public Class ClientInstallationInfoUpdateRequest
-    Inherits Authentication.MessageWithAccessToken
+    Inherits Messaging.Authentication.MessageWithAccessToken
 
     Private val_UserId As String
     Private val_Operation As String
@@ -68,7 +68,7 @@ Namespace Server.ResourceStorage.InstallationDatabase
 
   <Serializable()> _
   Public Class ClientInstallationInfoUpdateResponse
-    Inherits Authentication.MessageWithAccessToken
+    Inherits Messaging.Authentication.MessageWithAccessToken
     Implements Asynchronous.IMessageProvider
 
     Public ReadOnly Property Success As Boolean

@@ -1,0 +1,137 @@
+Imports System.IO
+Imports System.Threading
+Imports CALNENIX.ApplicationSettings
+Imports CALNENIX.ExecutionEnvironment
+Imports CALNENIX.ExecutionEnvironment.Security
+Imports CALNENIX.Messaging
+Imports CALNENIX.Messaging.Asynchronous
+Imports CALNENIX.Messaging.Delivery
+Imports CALNENIX.Messaging.Dispatching
+Imports CALNENIX.Remoting
+Imports CALNENIX.Transport.RemoteTransport
+
+Public Class WaitingHandler
+  Implements IResponseMessageHandler
+  Public ReadOnly Done As New ManualResetEvent(False)
+  Public Provider As IMessageProvider
+  Public Sub Process(ByVal message As IMessage, ByVal responseProvider As IMessageProvider) Implements IResponseMessageHandler.Process
+    Provider = responseProvider
+    Done.Set()
+  End Sub
+End Class
+
+''' <summary>
+''' Runs the server's setup strategies in this process, with a TCP and an HTTP channel on free loopback ports, and sends
+''' messages to it through the client's remote delivery strategy.
+''' </summary>
+<TestFixture()> Public Class RemotingTests
+  Private _tcpPort, _httpPort As Integer
+
+  <TestFixtureSetUp()> Public Sub StartServer()
+    Call New DispatchingTests().RegisterConsumers()
+    Call New CALNENIX.Transport.Encryption.MilerelAsymmetricEncryption().GeneratePublicKey()
+    _tcpPort = TestSettings.FreePort()
+    _httpPort = TestSettings.FreePort()
+    Dim settings As New TestSettings("<MilerelSettings><ExecutionEnvironment>" &
+      "<SetupStrategy Path='CALNENIX.dll' Name='CALNENIX.Messaging.Dispatching.DictionaryBasedMessageDispatchingStrategySetupStrategy'/>" &
+      "<SetupStrategy Path='CALNENIX.dll' Name='CALNENIX.Transport.Tcp.MilerelRemotingChannelSetupStrategy'><Port>" & _tcpPort & "</Port><bindTo>127.0.0.1</bindTo></SetupStrategy>" &
+      "<SetupStrategy Path='CALNENIX.dll' Name='CALNENIX.Transport.Tcp.MilerelRemotingChannelSetupStrategy'><Protocol>HTTP</Protocol><Port>" & _httpPort & "</Port><bindTo>127.0.0.1</bindTo></SetupStrategy>" &
+      "<SetupStrategy Path='CALNENIX.dll' Name='CALNENIX.Messaging.ServerSideImplementation.SimpleMessagingServerSetupStrategy'/>" &
+      "<SetupStrategy Path='CALNENIX.dll' Name='CALNENIX.Transport.RemoteTransport.RemoteClientDeliveryStrategySetupStrategy'/>" &
+      "</ExecutionEnvironment></MilerelSettings>")
+    settings.Values("Remoting.ApplicationServer.URI") = "tcp://127.0.0.1:" & _tcpPort & "/MessagingService.rem"
+    Dim previous = GlobalConfigurationSettingsContainer.ConfigurationSettings
+    GlobalConfigurationSettingsContainer.ConfigurationSettings = settings
+    SecureAssemblyLoadingUtility.SecureAssemblyLoadingStrategy = New DummyAssemblyLoadingStrategy()
+    Try
+      SetUpEnvironmentUtility.SetUp()
+    Finally
+      GlobalConfigurationSettingsContainer.ConfigurationSettings = previous
+    End Try
+  End Sub
+
+  <TearDown()> Public Sub PlainWire()
+    Globals.Encrypt = False
+    Globals.Compress = False
+  End Sub
+
+  <TestCase(False, False), TestCase(True, False), TestCase(False, True), TestCase(True, True)>
+  Public Sub PingOverTcp(ByVal encrypt As Boolean, ByVal compress As Boolean)
+    Globals.Encrypt = encrypt
+    Globals.Compress = compress
+    Dim reply = GlobalMessageDeliveryStrategyContainer.MessageProcessor.ProcessSync(New Dispatched.Echo With {.Text = "ping"})
+    Assert.AreEqual("echo:ping", CType(reply, Dispatched.Echo).Text)
+  End Sub
+
+  <Test()> Public Sub PingOverHttp()
+    Dim reply = New RemoteClientDeliveryStrategy("http://127.0.0.1:" & _httpPort & "/MessagingService.rem").ProcessSync(New Dispatched.LoudEcho With {.Text = "ping"})
+    Assert.AreEqual("LOUD:ping", CType(reply, Dispatched.Echo).Text)
+  End Sub
+
+  <Test()> Public Sub AsyncDeliveryAnswersThroughTheHandlerAndCarriesServerErrors()
+    Dim handler As New WaitingHandler()
+    GlobalMessageDeliveryStrategyContainer.MessageProcessor.ProcessAsync(New Dispatched.Echo With {.Text = "later"}, handler)
+    Assert.IsTrue(handler.Done.WaitOne(10000))
+    Assert.AreEqual("echo:later", CType(handler.Provider.GetResponseOrRaiseException(), Dispatched.Echo).Text)
+
+    handler = New WaitingHandler()
+    GlobalMessageDeliveryStrategyContainer.MessageProcessor.ProcessAsync(New Messaging.Authentication.MessageWithAccessToken(), handler)
+    Assert.IsTrue(handler.Done.WaitOne(10000))
+    Assert.Throws(Of ConsumerNotFoundException)(Sub() handler.Provider.GetResponseOrRaiseException())
+  End Sub
+
+  <Test()> Public Sub ZeroTransportDeliversInProcess()
+    Dim zero As New CALNENIX.Transport.ZeroTransport.ZeroClientDeliveryStrategy()
+    Assert.AreEqual("echo:here", CType(zero.ProcessSync(New Dispatched.Echo With {.Text = "here"}), Dispatched.Echo).Text)
+    Dim handler As New WaitingHandler()
+    zero.ProcessAsync(New Dispatched.Echo With {.Text = "there"}, handler)
+    Assert.AreEqual("echo:there", CType(handler.Provider.GetResponseOrRaiseException(), Dispatched.Echo).Text)
+  End Sub
+End Class
+
+''' <summary>
+''' Starts the server program itself from a configuration written for the test, and sends it a message it has no consumer for.
+''' </summary>
+<TestFixture()> Public Class HostTests
+
+  Private Shared Function StartHost(ByVal folder As String, ByVal strategies As String) As Process
+    Directory.CreateDirectory(folder)
+    For Each name In New String() {"CALNENIXServer.exe", "CALNENIX.dll"}
+      File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name), Path.Combine(folder, name), True)
+    Next
+    File.WriteAllText(Path.Combine(folder, "CALNENIXServer.exe.config"),
+      "<configuration><configSections><section name='MilerelSettings' type='CALNENIX.ApplicationSettings.DotNetConfigurationSettingsProxy.ApplicationSettingsReader, CALNENIX'/></configSections>" &
+      "<MilerelSettings><ExecutionEnvironment>" & strategies & "</ExecutionEnvironment></MilerelSettings></configuration>")
+    Dim info As New ProcessStartInfo("mono", "CALNENIXServer.exe") With {.WorkingDirectory = folder, .UseShellExecute = False,
+      .RedirectStandardInput = True, .RedirectStandardOutput = True, .RedirectStandardError = True}
+    Return Process.Start(info)
+  End Function
+
+  <Test()> Public Sub ServerStartsFromItsConfigAndAnswers()
+    Dim port = TestSettings.FreePort()
+    Dim host = StartHost(Path.Combine(Path.GetTempPath(), "calnenix-host-" & port),
+      "<SetupStrategy Path='CALNENIX.dll' Name='CALNENIX.Messaging.Dispatching.DictionaryBasedMessageDispatchingStrategySetupStrategy'/>" &
+      "<SetupStrategy Path='CALNENIX.dll' Name='CALNENIX.Transport.Tcp.MilerelRemotingChannelSetupStrategy'><Port>" & port & "</Port><bindTo>127.0.0.1</bindTo><machineName>127.0.0.1</machineName></SetupStrategy>" &
+      "<SetupStrategy Path='CALNENIX.dll' Name='CALNENIX.Messaging.ServerSideImplementation.SimpleMessagingServerSetupStrategy'/>")
+    ' The client's own channel, as its configuration would register it.
+    Call New CALNENIX.Transport.Tcp.MilerelTcpChannel().Setup(New Hashtable(), 0, CALNENIX.Transport.MESSAGE_FORMATTER.BINARY)
+    Try
+      Assert.AreEqual("CALNENIX server ready at tcp://127.0.0.1:" & port & "/MessagingService.rem", host.StandardOutput.ReadLine())
+      Dim client As New RemoteClientDeliveryStrategy("tcp://127.0.0.1:" & port & "/MessagingService.rem")
+      Assert.Throws(Of ConsumerNotFoundException)(Sub() client.ProcessSync(New Messaging.Authentication.MessageWithAccessToken()))
+    Finally
+      host.StandardInput.Close()
+      Assert.IsTrue(host.WaitForExit(10000))
+    End Try
+    Assert.AreEqual(0, host.ExitCode)
+  End Sub
+
+  <Test()> Public Sub MissingStrategyClassStopsTheStartWithItsName()
+    Dim host = StartHost(Path.Combine(Path.GetTempPath(), "calnenix-host-bad"),
+      "<SetupStrategy Path='CALNENIX.dll' Name='CALNENIX.NoSuchSetupStrategy'/>")
+    Dim errors = host.StandardError.ReadToEnd()
+    Assert.IsTrue(host.WaitForExit(10000))
+    Assert.AreEqual(1, host.ExitCode)
+    StringAssert.Contains("CALNENIX.NoSuchSetupStrategy", errors)
+  End Sub
+End Class
