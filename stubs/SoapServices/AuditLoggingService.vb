@@ -7,7 +7,7 @@ Public Class AuditLoggingService
     Public Shared ReadOnly Ns As XNamespace = "http://tempuri.org/"
 
     ''' <summary>
-    ''' The logged events, each the request's elements by name (UserID, EventTypeCode, ...).
+    ''' The logged events, each the request's elements by name (UserID, EventTypeCode, ...); lock the list to read it.
     ''' </summary>
     Public ReadOnly Events As New List(Of SoapArgs)
 
@@ -18,7 +18,9 @@ Public Class AuditLoggingService
             Case "LogEnterpriseEvent"
                 ' An event needs its type and the user it is about to be kept.
                 If String.IsNullOrEmpty(a("EventTypeCode")) OrElse String.IsNullOrEmpty(a("UserID")) Then Return False
-                Events.Add(a)
+                SyncLock Events
+                    Events.Add(a)
+                End SyncLock
                 Console.WriteLine("PADSS event: " & String.Join("; ", a.Select(Function(p) p.Key & "=" & p.Value)))
                 Return True
         End Select

@@ -23,6 +23,8 @@ Namespace AutoUpdater
             downloadResourceRequestConsumer = New DownloadResourceRequestConsumer
             DictionaryBasedMessageDispatchingStrategy.Instance.Associate(downloadResourceRequestConsumer, GetType(DownloadResourceRequest).FullName)
 
+            DictionaryBasedMessageDispatchingStrategy.Instance.Associate(New SynchronizeResourceRequestConsumer, GetType(SynchronizeResourceRequest).FullName)
+
         End Sub
     End Class
 End Namespace

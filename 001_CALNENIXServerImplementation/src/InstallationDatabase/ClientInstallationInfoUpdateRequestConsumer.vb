@@ -153,9 +153,13 @@ Namespace InstallationDatabase
         End Function
 
         Public Sub ProcessAsync(message As Messaging.IMessage, responseMessageHandler As Messaging.Asynchronous.IResponseMessageHandler) Implements Messaging.IMessageProcessor.ProcessAsync
-            Dim Response As Messaging.IMessage
+            Dim Response As IMessageProvider
 
-            Response = GlobalMessageDispatchingStrategyContainer.MessageProcessor.ProcessSync(message)
+            Try
+                Response = New MessageProvider(GlobalMessageDispatchingStrategyContainer.MessageProcessor.ProcessSync(message))
+            Catch ex As Exception
+                Response = New MessageProvider(ex)
+            End Try
             responseMessageHandler.Process(message, Response)
         End Sub
 #End Region

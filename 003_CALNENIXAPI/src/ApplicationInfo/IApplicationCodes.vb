@@ -19,6 +19,6 @@ Namespace ApplicationInfo
 		''' <param name="Subsystem">Required. String. Subsystem Code (ex. "AC") </param>
 		''' <param name="Type">Required. String. Type Code (ex. "CUSTNAMEOPTION") </param>
 		''' <param name="Code">Optional. String. Code (ex. "AC001") </param>
-		Sub Fill(ByVal Subsystem As String, ByVal Type As String, ByVal Code As String)
+		Overloads Sub Fill(ByVal Subsystem As String, ByVal Type As String, ByVal Code As String)
 	End Interface
 End Namespace

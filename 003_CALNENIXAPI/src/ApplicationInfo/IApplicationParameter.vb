@@ -9,7 +9,7 @@ Namespace ApplicationInfo
     Public Interface IApplicationParameters
         Inherits IBusinessObjectCollection
 
-        ReadOnly Property Item(
+        Default ReadOnly Property Item(
             ByVal nIndex As Integer
         ) As IApplicationParameter
 

@@ -2,7 +2,7 @@ Option Explicit On
 Option Strict On 
 
 Imports CALNENIX.API.ApplicationInfo
-Imports CALNENIX.Server.CDQP.Messages  'CodeReview-crossproject
+Imports CALNENIX.RemotingMessages.Components.AddressValidation  'CodeReview-crossproject
 
 Namespace CustomerInfo
 
@@ -113,12 +113,12 @@ Namespace CustomerInfo
 
         Sub BuildFormattedAddress()
         ''' <summary>
-        ''' Returns a type from CALNENIX.Server.CDQP.Messages, so every user of this contract also
+        ''' Returns a type from CALNENIX.RemotingMessages.Components.AddressValidation, so every user of this contract also
         ''' depends on that namespace.
         ''' </summary>
         Function ValidateAddress() As ValidateAddressResponse 'CodeReview-crossproject
         ''' <summary>
-        ''' Returns a GeoCodeAddressResponse from the same CDQP messages namespace as
+        ''' Returns a GeoCodeAddressResponse from the same address validation messages namespace as
         ''' ValidateAddress.
         ''' </summary>
         Function GeoCodeAdddress() As GeoCodeAddressResponse 'CodeReview-crossproject

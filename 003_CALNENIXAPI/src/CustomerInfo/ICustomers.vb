@@ -15,7 +15,7 @@ Namespace CustomerInfo
         Function AddNew() As ICustomer
         Function Add(Item As ICustomer) As Integer
         Sub Remove(Item As ICustomer)
-        Sub Fill(MasterCustomerId As String, SubCustomerId As Integer)
+        Overloads Sub Fill(MasterCustomerId As String, SubCustomerId As Integer)
         ''' <summary>
         ''' No SubCustomerId is passed, so the caller does not choose the new sub customer number.
         ''' </summary>

@@ -1,6 +1,6 @@
 Option Strict Off
 Option Explicit On
-Imports CALNENIX.Server.CDQP.Messages
+Imports CALNENIX.RemotingMessages.Components.AddressValidation
 
 
 Namespace MarketingInfo
@@ -129,7 +129,7 @@ Namespace MarketingInfo
         ''' </summary>
         Function ConvertProspectToCustomer(ByVal ProspectID As String, ByVal ListCode As String) As String
         ''' <summary>
-        ''' ValidateAddressResponse comes from CALNENIX.Server.CDQP.Messages, so any project
+        ''' ValidateAddressResponse comes from CALNENIX.RemotingMessages.Components.AddressValidation, so any project
         ''' compiling against this interface must reference the assembly that defines it.
         ''' </summary>
         Function ValidateAddress() As ValidateAddressResponse

@@ -138,7 +138,7 @@ Namespace BroadcastingServices
 
 			Dim result As CALNENIX.SqlObjects.IQueryResult = Nothing
 			Using edc As ISqlContext = QueryDataAccessServices.ExecutionContextBuilder.BuildExecutionContext(NetworkAccessToken, Nothing, IsolationLevel.Unspecified)
-				result = edc.Execute(New CALNENIX.SqlObjects.QueryRequest(request), True)
+				result = edc.Execute(New CALNENIX.SqlObjects.QueryRequest(request, Nothing), True)
 			End Using
 
 			If result.Success Then
@@ -179,7 +179,7 @@ Namespace BroadcastingServices
 
 			Dim result As CALNENIX.SqlObjects.IQueryResult = Nothing
 			Using edc As ISqlContext = QueryDataAccessServices.ExecutionContextBuilder.BuildExecutionContext(NetworkAccessToken, Nothing, IsolationLevel.Unspecified)
-				result = edc.Execute(New CALNENIX.SqlObjects.QueryRequest(request), True)
+				result = edc.Execute(New CALNENIX.SqlObjects.QueryRequest(request, Nothing), True)
 			End Using
 
 			SyncLock _MessageLock

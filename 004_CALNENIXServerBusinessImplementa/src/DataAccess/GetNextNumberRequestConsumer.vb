@@ -62,7 +62,7 @@ Namespace DataAccess
 			Using execContext As Server.DataAccess.SQLObjects.ISqlContext = Server.DataAccess.SQLObjects.QueryDataAccessServices.ExecutionContextBuilder.BuildExecutionContext(CType(impMessage, Authentication.MessageWithAccessToken).NetworkAccessToken, Nothing, IsolationLevel.Unspecified)
 
 
-				sdr = execContext.Execute(New QueryRequest(spr), True)
+				sdr = execContext.Execute(New QueryRequest(spr, Nothing), True)
 
 			End Using
 

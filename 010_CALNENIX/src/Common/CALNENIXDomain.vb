@@ -32,8 +32,8 @@ Namespace Common
 
             ' BaseDirectory may lack a trailing backslash. Without one, concatenation would give
             ' "C:\AppTemp" instead of "C:\App\Temp".
-            If Not sApplicationRoot.EndsWith("\") Then
-                sApplicationRoot += "\"
+            If Not sApplicationRoot.EndsWith(System.IO.Path.DirectorySeparatorChar) Then
+                sApplicationRoot += System.IO.Path.DirectorySeparatorChar
             End If
 
             If Environment.GetEnvironmentVariable("Temp") = "" Then
@@ -75,8 +75,8 @@ Namespace Common
 
             Dim sTalleVikCompanyPath As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
 
-            If Not sTalleVikCompanyPath.EndsWith("\") Then
-                sTalleVikCompanyPath += "\"
+            If Not sTalleVikCompanyPath.EndsWith(System.IO.Path.DirectorySeparatorChar) Then
+                sTalleVikCompanyPath += System.IO.Path.DirectorySeparatorChar
             End If
 
             'Get company folder
@@ -94,8 +94,8 @@ Namespace Common
             ' joined onto its name.
             sTalleVikCompanyPath += "TalleVik"
 
-            If Not sTalleVikCompanyPath.EndsWith("\") Then
-                sTalleVikCompanyPath += "\"
+            If Not sTalleVikCompanyPath.EndsWith(System.IO.Path.DirectorySeparatorChar) Then
+                sTalleVikCompanyPath += System.IO.Path.DirectorySeparatorChar
             End If
 
             'Get CALNENIX application folder
@@ -120,8 +120,8 @@ Namespace Common
 
             Dim sApplicationRoot As String = System.AppDomain.CurrentDomain.BaseDirectory
 
-            If Not sApplicationRoot.EndsWith("\") Then
-                sApplicationRoot += "\"
+            If Not sApplicationRoot.EndsWith(System.IO.Path.DirectorySeparatorChar) Then
+                sApplicationRoot += System.IO.Path.DirectorySeparatorChar
             End If
 
             If Not System.IO.Directory.Exists(sApplicationRoot + "Assemblies") Then
@@ -146,8 +146,8 @@ Namespace Common
 
             Dim sApplicationRoot As String = System.AppDomain.CurrentDomain.BaseDirectory
 
-            If Not sApplicationRoot.EndsWith("\") Then
-                sApplicationRoot += "\"
+            If Not sApplicationRoot.EndsWith(System.IO.Path.DirectorySeparatorChar) Then
+                sApplicationRoot += System.IO.Path.DirectorySeparatorChar
             End If
 
             If Not System.IO.Directory.Exists(sApplicationRoot + "Assemblies") Then
@@ -172,8 +172,8 @@ Namespace Common
 
             Dim sApplicationRoot As String = System.AppDomain.CurrentDomain.BaseDirectory
 
-            If Not sApplicationRoot.EndsWith("\") Then
-                sApplicationRoot += "\"
+            If Not sApplicationRoot.EndsWith(System.IO.Path.DirectorySeparatorChar) Then
+                sApplicationRoot += System.IO.Path.DirectorySeparatorChar
             End If
 
             InitializeConfigurationFile = sApplicationRoot + System.Reflection.Assembly.GetEntryAssembly().GetName().Name + ".config"
@@ -195,8 +195,8 @@ Namespace Common
             Dim sApplicationRoot As String = System.AppDomain.CurrentDomain.BaseDirectory
             Dim newDomain As System.AppDomain
 
-            If Not sApplicationRoot.EndsWith("\") Then
-                sApplicationRoot += "\"
+            If Not sApplicationRoot.EndsWith(System.IO.Path.DirectorySeparatorChar) Then
+                sApplicationRoot += System.IO.Path.DirectorySeparatorChar
             End If
 
 

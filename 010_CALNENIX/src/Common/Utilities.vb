@@ -101,19 +101,16 @@ Public Class Utilities
   ''' when none of them has the file.
   ''' </summary>
   Public Shared Function GetAssemblyPath(ByVal AssemblyFileName As String) As String
-    Dim ApplicationRoot As String = AppDomain.CurrentDomain.BaseDirectory.Replace("/", "\")
-    If Not ApplicationRoot.ToString.EndsWith("\") Then
-      ApplicationRoot &= "\"
-    End If
+    Dim ApplicationRoot As String = AppDomain.CurrentDomain.BaseDirectory
 
     Dim strAssemblyFileName As String = AssemblyFileName
 
-    If File.Exists(ApplicationRoot & strAssemblyFileName) Then
-      Return ApplicationRoot & strAssemblyFileName
-    ElseIf File.Exists(ApplicationRoot & "bin\" & strAssemblyFileName) Then
-      Return ApplicationRoot & "bin\" & strAssemblyFileName
-    ElseIf File.Exists(ApplicationRoot & "..\" & strAssemblyFileName) Then
-      Return ApplicationRoot & "..\" & strAssemblyFileName
+    If File.Exists(Path.Combine(ApplicationRoot, strAssemblyFileName)) Then
+      Return Path.Combine(ApplicationRoot, strAssemblyFileName)
+    ElseIf File.Exists(Path.Combine(ApplicationRoot, "bin", strAssemblyFileName)) Then
+      Return Path.Combine(ApplicationRoot, "bin", strAssemblyFileName)
+    ElseIf File.Exists(Path.Combine(ApplicationRoot, "..", strAssemblyFileName)) Then
+      Return Path.Combine(ApplicationRoot, "..", strAssemblyFileName)
     Else
       Return ""
     End If

@@ -38,9 +38,9 @@ Public Class AssemblyReader
         If Not _bUseOnDemandScreens AndAlso Not _bUseUServerScreens AndAlso Source.Name.ToLower = "forms" Then
             Select Case Source.Layer
                 Case ConfigurationLayerType.Base
-                    _subFolder = "Config\Forms"
+                    _subFolder = Path.Combine("Config", "Forms")
                 Case ConfigurationLayerType.Custom
-                    _subFolder = "Config\Forms\Custom"
+                    _subFolder = Path.Combine("Config", "Forms", "Custom")
                 Case Else
                     _subFolder = String.Empty
             End Select

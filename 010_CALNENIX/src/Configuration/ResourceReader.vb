@@ -16,7 +16,7 @@ Public Class ResourceReader : Inherits ReaderBase
             Name = Path.GetFileName(Name) & ".xml"
         End If
 
-        Dim filePath As String = Source.URI.LocalPath.Replace("/", "\")
+        Dim filePath As String = Source.URI.LocalPath.Replace("/", Path.DirectorySeparatorChar)
 
         If Not File.Exists(filePath) Then Return Nothing
 

@@ -272,7 +272,7 @@ Public Class SimpleEncryption
             If hashAlgorithm = Enumerations.Cryptography.EncyryptionAlgorithms.MD5 Then
                 passwordDerived =
                     New PasswordDeriveBytes(_PASSPHRASE, saltValueBytes, "MD5", passwordIterations)
-            ElseIf hashAlgorithm = Enumerations.Cryptography.EncyryptionAlgorithms.SHA1 Then
+            ElseIf hashAlgorithm = Enumerations.Cryptography.EncyryptionAlgorithms.SHA1 OrElse hashAlgorithm = Enumerations.Cryptography.EncyryptionAlgorithms.TripleDES Then
                 passwordDerived =
                     New PasswordDeriveBytes(_PASSPHRASE, saltValueBytes, "SHA1", passwordIterations)
             Else

@@ -1,6 +1,6 @@
 Namespace Enumerations
 ''' <summary>
-''' Brackets escape VB keywords, and the members take values 0 to 4 in the order declared.
+''' Brackets escape VB keywords, and the members take values 0 to 5 in the order declared.
 ''' </summary>
 Public Enum AccessModifiers
     [Private]
@@ -8,5 +8,6 @@ Public Enum AccessModifiers
     [Friend]
     [Protected]
     [ProtectedFriend]
+    Read
 End Enum
 End Namespace

@@ -1,6 +1,6 @@
 Namespace Enumerations
 ''' <summary>
-''' None is 0 and the default, and All is the highest value, 4.
+''' None is 0 and the default, and All is 4; ExactQueryDeferred follows it.
 ''' </summary>
 Public Enum CollectionFillModeEnum
     None
@@ -8,5 +8,6 @@ Public Enum CollectionFillModeEnum
     KeysOnly
     OnDemand
     All
+    ExactQueryDeferred
 End Enum
 End Namespace

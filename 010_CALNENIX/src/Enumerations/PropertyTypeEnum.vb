@@ -6,5 +6,6 @@ Public Enum PropertyTypeEnum
     Value
     Lookup
     Relationship = 3
+    DataValue = Value
 End Enum
 End Namespace

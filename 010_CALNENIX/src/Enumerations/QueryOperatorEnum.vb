@@ -17,5 +17,6 @@ Public Enum QueryOperatorEnum
     NotNull
     IsNull
     StartsWith
+    Equal = Equals
 End Enum
 End Namespace

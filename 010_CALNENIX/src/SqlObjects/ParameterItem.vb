@@ -22,8 +22,6 @@ Namespace SqlObjects
         Private _ParentheseOpen As Boolean
         Private _ParentheseClose As Boolean
 
-        Private _val_ParameterDirection As ParameterDirection = ParameterDirection.Input
-
         ''' <summary>
         ''' Creates placeholder Table and Column objects so the public constructors can assign names
         ''' through _Table and _Column without a null check.
@@ -135,10 +133,10 @@ Namespace SqlObjects
         Public Property ParameterDirection As ParameterDirection _
             Implements IParameterItem.ParameterDirection
             Get
-                Return _val_ParameterDirection
+                Return _Direction
             End Get
             Set(value As ParameterDirection)
-                _val_ParameterDirection = value
+                _Direction = value
             End Set
         End Property
 

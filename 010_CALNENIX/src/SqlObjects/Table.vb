@@ -525,8 +525,11 @@ Namespace SqlObjects
                             End If
                         End If
 
-                        ' Now the expression
-                        .Append((paramItem.Table.QualifiedAlias + ".") & paramItem.Column.QualifiedName)
+                        ' Now the expression, qualified like the FROM clause: by the alias of the
+                        ' request's table of that name (or alias) where there is one.
+                        Dim whereTable As IBaseSQLObject = Me.Tables.Item(paramItem.Table.Name)
+                        If whereTable Is Nothing Then whereTable = paramItem.Table
+                        .Append((whereTable.QualifiedAlias + ".") & paramItem.Column.QualifiedName)
                         .Append(" " & MyBase.QueryOperatorStringValue(paramItem.QueryOperator) & " ")
                         ' IsNull and NotNull take no value, so no placeholder follows the
                         ' operator.

@@ -159,8 +159,8 @@ Namespace Versioning
                 If FileVersions.ExcludeOnDemandDirectories(SubFolder) Then
                     ' Turns the full path into a root-relative one, e.g. root "C:\V1" and
                     ' "C:\V1\Bin\X" give "Bin\X". This relies on the root having no trailing
-                    ' backslash.
-                    SubFolder = SubFolder.Replace(VersionRootPath & "\", String.Empty)
+                    ' separator.
+                    SubFolder = SubFolder.Replace(VersionRootPath & Path.DirectorySeparatorChar, String.Empty)
                     Me.AddFiles(VersionRootPath, SubFolder)
                 End If
             Next
@@ -206,7 +206,7 @@ Namespace Versioning
         ''' so "C:\V\Forms\Sub" and "C:\V\FormsOld" both give False.
         ''' </summary>
         Public Shared Function ExcludeOnDemandDirectories(ByVal FullPath As String) As Boolean
-            Return Not (FullPath.ToLower().Contains("\forms") OrElse FullPath.ToLower().Contains("\webforms"))
+            Return Not (FullPath.ToLower().Contains(Path.DirectorySeparatorChar & "forms") OrElse FullPath.ToLower().Contains(Path.DirectorySeparatorChar & "webforms"))
         End Function
 #End Region
     End Class

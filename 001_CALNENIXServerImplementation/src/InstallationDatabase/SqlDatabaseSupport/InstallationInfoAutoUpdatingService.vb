@@ -12,7 +12,15 @@ Namespace InstallationDatabase.SqlDatabaseSupport
 
             '*** Update the installation information
             UpdateInstallationInfoInformation(Nothing)
+
+            '*** Repeat the update at the interval (milliseconds) of the setting, when there is one.
+            Dim interval As String = CALNENIX.ApplicationSettings.GlobalConfigurationSettingsContainer.ConfigurationSettings.GetValue("InstallationDatabase.AutoUpdatingInterval")
+            If Not String.IsNullOrEmpty(interval) Then
+                _ServiceManager = New CALNENIX.ExecutionEnvironment.TimerBasedServicing.TimerBasedServiceManager("InstallationInfoAutoUpdatingService", Nothing, AddressOf UpdateInstallationInfoInformation, CInt(interval))
+            End If
         End Sub
+
+        Private _ServiceManager As CALNENIX.ExecutionEnvironment.TimerBasedServicing.TimerBasedServiceManager
 
         ''' <summary>
         ''' The signature fits a TimerCallback. The whole dataset is replaced, never merged.

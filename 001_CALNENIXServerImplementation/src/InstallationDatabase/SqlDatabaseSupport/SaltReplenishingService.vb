@@ -12,7 +12,14 @@ Namespace InstallationDatabase.SqlDatabaseSupport
             CALNENIX.Server.Implementation.InstallationDatabase.SqlDatabaseSupport.SaltReplenishingStrategy.Instance. _
                 CreateNewAndRemoveExpired(Nothing)
 
+            '*** Repeat at the interval (milliseconds) of the setting, when there is one.
+            Dim interval As String = CALNENIX.ApplicationSettings.GlobalConfigurationSettingsContainer.ConfigurationSettings.GetValue("InstallationDatabase.SaltReplenishingInterval")
+            If Not String.IsNullOrEmpty(interval) Then
+                _ServiceManager = New CALNENIX.ExecutionEnvironment.TimerBasedServicing.TimerBasedServiceManager("SaltReplenishingService", Nothing, AddressOf SaltReplenishingStrategy.Instance.CreateNewAndRemoveExpired, CInt(interval))
+            End If
         End Sub
+
+        Private _ServiceManager As CALNENIX.ExecutionEnvironment.TimerBasedServicing.TimerBasedServiceManager
 
     End Class
 

@@ -55,16 +55,13 @@ Namespace AutoUpdater.OnDemand
                 Throw New ApplicationException(String.Format("The specified resource name {0} is not located within storage {1}", filename, ResourceDiscoveryStrategy.StorageRootFolder))
             End If
 
-            ' The case-insensitive prefix check above guarantees filename is at least as long as
-            ' the root. Example: root C:\Store and file C:\Store\bin\a.dll give \bin\a.dll, which
-            ' becomes bin\a.dll after the loop and bin after GetDirectoryName.
-            Dim relativePath = filename.Substring(ResourceDiscoveryStrategy.StorageRootFolder.Length)
+            ' The server finds the resource by its path relative to the snapshot folder. Example:
+            ' snapshot C:\Store\App and file C:\Store\App\bin\a.dll give bin\a.dll.
+            Dim relativePath = filename.Substring(ResourceDiscoveryStrategy.GetPathToSnapshot(SnapshotDescriptor).Length)
 
-            Do While relativePath.StartsWith("\")
+            Do While relativePath.StartsWith("\") OrElse relativePath.StartsWith("/")
                 relativePath = relativePath.Substring(1)
             Loop
-
-            relativePath = GetDirectoryName(relativePath)
 
             Dim resourceDescriptor As IResourceDescriptor = Nothing
             Dim resultValue As Boolean = True
@@ -74,7 +71,7 @@ Namespace AutoUpdater.OnDemand
             If File.Exists(filename) Then
                 resourceDescriptor = New FileSystemStorage.SingleFileResourceDescriptor(filename, ResourceDiscoveryStrategy.GetPathToSnapshot(SnapshotDescriptor))
             Else
-                resourceDescriptor = New AbsentResourceDescriptor(filename)
+                resourceDescriptor = New AbsentResourceDescriptor(relativePath)
                 resultValue = False
             End If
 

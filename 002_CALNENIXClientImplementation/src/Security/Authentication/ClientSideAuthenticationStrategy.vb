@@ -17,6 +17,12 @@ Namespace Security.Authentication
         ''' Starts authentication process using information from the seat information provider and ping generating token message processor
         ''' </summary>
         Public Function GetAuthenticationToken(seatInformation As SeatInformation, password As String, messageProcessor As IMessageProcessor) As INetworkAccessToken
+            ' The server records the attempt (and refuses locked or inactive accounts); the id of
+            ' its login history row goes with the seat, so that a refused password is counted.
+            Dim userOptionsRequest As New UserOptionsRequest()
+            userOptionsRequest.SeatInformation = seatInformation
+            seatInformation.InstanceId = CType(messageProcessor.ProcessSync(userOptionsRequest), UserOptionsResponse).InstanceId
+
             ' Enable LDAP based integration for the user with username containing domain + "\" + username
             If IsLDAPUser(seatInformation.Login) Then
                 Return GetAuthenticationTokenLDAP(seatInformation, password, messageProcessor)

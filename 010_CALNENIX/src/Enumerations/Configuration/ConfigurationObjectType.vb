@@ -12,5 +12,6 @@ Public Enum ConfigurationObjectType
     ToolsDesignMode
     Tools
     Stylesheet
+    Unspecified
 End Enum
 End Namespace

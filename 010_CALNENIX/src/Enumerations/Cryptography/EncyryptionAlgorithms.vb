@@ -5,5 +5,6 @@ Namespace Enumerations.Cryptography
 Public Enum EncyryptionAlgorithms
     [SHA1]
     [MD5]
+    [TripleDES]
 End Enum
 End Namespace

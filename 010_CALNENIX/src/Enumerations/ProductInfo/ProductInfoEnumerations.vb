@@ -35,6 +35,9 @@ Public Class ProductInfoEnumerations
         DateLessThanPriceBeginDate
         PriceValidThruDateIsNull
         PreOrderDateLessThanProductAvailableDate
+
+        BeginDateMissing
+        EndBeforeBegin = EndDateLessThanBeginDate
     End Enum
 
 #End Region
@@ -50,6 +53,7 @@ Public Class ProductInfoEnumerations
         Digital
         PrintDigital
         None
+        PrintOnly = Print
     End Enum
 
 #End Region

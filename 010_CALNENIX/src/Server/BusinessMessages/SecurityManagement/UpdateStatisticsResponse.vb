@@ -17,10 +17,10 @@ Namespace Server.BusinessMessages.SecurityManagement
         End Sub
 
         ''' <summary>
-        ''' Always returns Nothing and never raises, whatever Success holds.
+        ''' The response is its own provider: returns itself and never raises, whatever Success holds.
         ''' </summary>
         Public Function GetResponseOrRaiseException() As IMessage Implements IMessageProvider.GetResponseOrRaiseException
-            Return Nothing
+            Return Me
         End Function
 
     End Class

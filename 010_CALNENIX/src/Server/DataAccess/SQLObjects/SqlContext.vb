@@ -786,6 +786,7 @@ Namespace Server.DataAccess.SQLObjects
             ' The context is single-use. After Commit, Execute throws, while Rollback and Dispose
             ' return without doing anything.
             _IsDisposed = True
+            ReleaseConnection()
 
         End Sub
 
@@ -802,6 +803,7 @@ Namespace Server.DataAccess.SQLObjects
                 _TransactionContext.SqlTransaction.Rollback()
             End If
             _IsDisposed = True
+            ReleaseConnection()
 
         End Sub
 
@@ -839,8 +841,9 @@ Namespace Server.DataAccess.SQLObjects
 
         Private Sub ReleaseConnection()
             If _Connection IsNot Nothing Then
-                ' The connection is closed after every Execute, and the next Execute opens a new
-                ' one.
+                ' An open transaction keeps its connection until Commit or Rollback; otherwise the
+                ' connection is closed after every Execute, and the next Execute opens a new one.
+                If _TransactionContext.SqlTransaction IsNot Nothing AndAlso Not _IsDisposed Then Exit Sub
                 _Connection.Close()
                 _Connection = Nothing
             End If
@@ -867,6 +870,7 @@ Namespace Server.DataAccess.SQLObjects
                 If setSettingsScript.Length <= 0 Then Exit Sub
                 Dim cmd As New SqlClient.SqlCommand(setSettingsScript)
                 cmd.Connection = _Connection
+                cmd.Transaction = _TransactionContext.SqlTransaction
                 cmd.CommandType = CommandType.Text
                 cmd.ExecuteNonQuery()
                 ' Reset scripts are appended, so they accumulate until ResetEnvironmentSettings
@@ -892,6 +896,7 @@ Namespace Server.DataAccess.SQLObjects
                     ' the next call. Its errors are swallowed.
                     _ResetScript = String.Empty
                     cmd.Connection = _Connection
+                    cmd.Transaction = _TransactionContext.SqlTransaction
                     cmd.CommandType = CommandType.Text
                     cmd.ExecuteNonQuery()
                 End If

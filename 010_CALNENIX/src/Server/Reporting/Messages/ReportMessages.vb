@@ -127,11 +127,10 @@ Namespace Server.Reporting.Messages
     Public Property Status As String
 
     ''' <summary>
-    ''' Always returns Nothing and never throws, so a caller going through IMessageProvider gets no
-    ''' message from this class.
+    ''' The response is its own provider: returns itself and never throws.
     ''' </summary>
     Public Function GetResponseOrRaiseException() As Messaging.IMessage Implements Messaging.Asynchronous.IMessageProvider.GetResponseOrRaiseException
-      Return Nothing
+      Return Me
     End Function
   End Class
   <Serializable>
@@ -142,10 +141,10 @@ Namespace Server.Reporting.Messages
     Public Property Status As String
 
     ''' <summary>
-    ''' Same as SyncGroupUsersResponse: returns Nothing and raises no exception.
+    ''' Same as SyncGroupUsersResponse: returns itself and raises no exception.
     ''' </summary>
     Public Function GetResponseOrRaiseException() As Messaging.IMessage Implements Messaging.Asynchronous.IMessageProvider.GetResponseOrRaiseException
-      Return Nothing
+      Return Me
     End Function
   End Class
 

@@ -99,8 +99,8 @@ Public Class BasicMilerelResourceDiscoveryStrategy
     AddAllResourcesFromFolder("HTMLPages", pathToSnapshot, aDic)
     AddAllResourcesFromFolder("Resources", pathToSnapshot, aDic)
     AddAllResourcesFromFolder("Config", pathToSnapshot, aDic)
-    AddAllResourcesFromFolder("Config\FormTemplates", pathToSnapshot, aDic)
-    AddAllResourcesFromFolder("Config\Themes", pathToSnapshot, aDic)
+    AddAllResourcesFromFolder(Path.Combine("Config", "FormTemplates"), pathToSnapshot, aDic)
+    AddAllResourcesFromFolder(Path.Combine("Config", "Themes"), pathToSnapshot, aDic)
 
     If Not ApplicationSettings.GlobalConfigurationSettingsContainer.ConfigurationSettings.GetValue("OnDemand.Enabled") Is Nothing Then
       If CBool(ApplicationSettings.GlobalConfigurationSettingsContainer.ConfigurationSettings.GetValue("OnDemand.Enabled")) = False Then
@@ -113,13 +113,13 @@ Public Class BasicMilerelResourceDiscoveryStrategy
     End If
 
     If Not bWasOnDemand Then
-      AddAllResourcesFromFolder("Config\Forms", pathToSnapshot, aDic, "*.dll")
-      AddAllResourcesFromFolder("Config\Forms", pathToSnapshot, aDic, "*.ruleapp")
-      AddAllResourcesFromFolder("Config\Forms\Custom", pathToSnapshot, aDic, "*.dll")
-      AddAllResourcesFromFolder("Config\Forms\Custom", pathToSnapshot, aDic, "*.ruleapp")
+      AddAllResourcesFromFolder(Path.Combine("Config", "Forms"), pathToSnapshot, aDic, "*.dll")
+      AddAllResourcesFromFolder(Path.Combine("Config", "Forms"), pathToSnapshot, aDic, "*.ruleapp")
+      AddAllResourcesFromFolder(Path.Combine("Config", "Forms", "Custom"), pathToSnapshot, aDic, "*.dll")
+      AddAllResourcesFromFolder(Path.Combine("Config", "Forms", "Custom"), pathToSnapshot, aDic, "*.ruleapp")
     End If
 
-    AddAllResourcesFromFolder("Config\Templates", pathToSnapshot, aDic)
+    AddAllResourcesFromFolder(Path.Combine("Config", "Templates"), pathToSnapshot, aDic)
     Return aDic
   End Function
 

@@ -86,12 +86,10 @@ Namespace Server.ResourceStorage.InstallationDatabase
     End Sub
 
     ''' <summary>
-    ''' Always returns Nothing, so callers of the provider interface must not expect a follow-up
-    ''' message.
+    ''' The response is its own provider: the handler it is passed to gets it back.
     ''' </summary>
     Public Function GetResponseOrRaiseException() As IMessage Implements Asynchronous.IMessageProvider.GetResponseOrRaiseException
-      'This is only a response message. No message to respond with.
-      Return Nothing
+      Return Me
     End Function
   End Class
 
