@@ -42,7 +42,7 @@ Imports CALNENIX.Server.BusinessMessages.EmailAndFax
     request.From.Address = "office@example.org"
     request.To.Add(New EmailAddress() With {.Address = "alice@example.org", .DisplayName = "Alice"})
     request.Cc.Add(New EmailAddress() With {.Address = "bob@example.org"})
-    request.Attachments.Add(New EmailAttachment() With {.FileName = "invoice.txt", .Content = Text.Encoding.ASCII.GetBytes("amount due: 42")})
+    request.Attachments.Add(New EmailAttachment() With {.FileName = "invoice.txt", .Content = Global.System.Text.Encoding.ASCII.GetBytes("amount due: 42")})
     Return request
   End Function
 
@@ -60,7 +60,7 @@ Imports CALNENIX.Server.BusinessMessages.EmailAndFax
     StringAssert.Contains("alice@example.org", mail)
     StringAssert.Contains("Cc: bob@example.org", mail)
     StringAssert.Contains("invoice.txt", mail)
-    StringAssert.Contains(Convert.ToBase64String(Text.Encoding.ASCII.GetBytes("amount due: 42")), mail)
+    StringAssert.Contains(Convert.ToBase64String(Global.System.Text.Encoding.ASCII.GetBytes("amount due: 42")), mail)
   End Sub
 
   <Test()> Public Sub WithoutSmtpServerTheConfigurationExceptionComesBack()

@@ -8,7 +8,7 @@ Imports CALNENIX.Server.BusinessMessages.FileUploadDownload
 
   Private Shared Sub Upload(ByVal type As UploadResourceType, ByVal name As String, ByVal text As String, Optional ByVal overwrite As Boolean = False)
     TestEnvironment.Send(New UploadResourceRequest() With {.ResourceType = type, .FullRelativeName = name,
-      .Content = Text.Encoding.UTF8.GetBytes(text), .Overwrite = overwrite})
+      .Content = Global.System.Text.Encoding.UTF8.GetBytes(text), .Overwrite = overwrite})
   End Sub
 
   Private Shared Function Exists(ByVal type As UploadResourceType, ByVal folder As String, ByVal name As String) As Boolean

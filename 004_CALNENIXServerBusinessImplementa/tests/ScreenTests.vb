@@ -35,7 +35,7 @@ Imports CALNENIX.Server.BusinessMessages.PublishingServices
   End Sub
 
   <Test()> Public Sub PublishedScreenIsListedAndDownloadedBackFromTheCustomLayer()
-    Dim definition = Text.Encoding.UTF8.GetBytes("<Screen Name='Members'/>")
+    Dim definition = Global.System.Text.Encoding.UTF8.GetBytes("<Screen Name='Members'/>")
     Dim dll = New Byte() {77, 90, 1, 2}
     TestEnvironment.Send(New ScreenUploadRequest() With {.ScreenName = "Members", .FileType = ScreenFileType.xml, .Content = definition, .PublishingSource = PublishingSourceType.WinForms})
     TestEnvironment.Send(New ScreenUploadRequest() With {.ScreenName = "Members", .FileType = ScreenFileType.dll, .Content = dll, .PublishingSource = PublishingSourceType.WinForms})

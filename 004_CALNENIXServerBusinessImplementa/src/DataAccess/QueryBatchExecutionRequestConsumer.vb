@@ -22,9 +22,15 @@ Namespace DataAccess
 
             Dim queryResultCollection As SqlObjects.IQueryResult = Nothing
 
-            Using executionContext As Server.DataAccess.SQLObjects.ISqlContext = Server.DataAccess.SQLObjects.QueryDataAccessServices.ExecutionContextBuilder.BuildExecutionContext(request.NetworkAccessToken, Nothing, IsolationLevel.Unspecified)
+            ' a single-transaction batch (the default) stands or falls as a whole: it is committed only when every request succeeded, disposing the context rolls it back otherwise
+            Dim singleTransaction As Boolean = request.QueryRequestCollection.QueryBatchExecutionTransactionMode = SqlObjects.QueryBatchExecutionTransactionMode.SingleTransaction
+
+            Using executionContext As Server.DataAccess.SQLObjects.ISqlContext = Server.DataAccess.SQLObjects.QueryDataAccessServices.ExecutionContextBuilder.BuildExecutionContext(request.NetworkAccessToken, Nothing, If(singleTransaction, IsolationLevel.ReadCommitted, IsolationLevel.Unspecified))
                 PADSSAuditLogging.PADSSAuditLoggingService.LogSQLEvent(CType(DirectCast(message, Messaging.Authentication.MessageWithAccessToken).NetworkAccessToken, Security.Network.IMilerelUserToken).SeatInformation, request.QueryRequestCollection)
-                response.QueryResultCollection = executionContext.Execute(request.QueryRequestCollection, True)
+                response.QueryResultCollection = executionContext.Execute(request.QueryRequestCollection, Not singleTransaction)
+                If singleTransaction AndAlso response.QueryResultCollection.Cast(Of SqlObjects.IQueryResult).All(Function(result) result.Success) Then
+                    executionContext.Commit()
+                End If
             End Using
 
             Return response

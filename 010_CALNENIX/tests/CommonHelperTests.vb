@@ -1,0 +1,71 @@
+Imports CALNENIX.Common
+
+''' <summary>The helpers of Common/ that SQL building, payments and the auto-updater rest on.</summary>
+<TestFixture()> Public Class CommonHelperTests
+
+    <Test()> Public Sub FunctionsValidateQuoteAndMask()
+        Assert.IsTrue(Functions.IsZipCodeValid("12345-6789"))
+        Assert.IsFalse(Functions.IsZipCodeValid("123456789"))
+        Assert.Throws(Of CALNENIX.Exceptions.CalnenixException)(Function() Functions.IsZipCodeValid(Nothing))
+        Assert.AreEqual("'O''Brien'", Functions.QuoteString("O'Brien"))
+        Assert.AreEqual("2024-02-09T00:00:00", Functions.InvariantDateFormat("2024", "2", "9"))
+        Assert.AreEqual("************1111", Functions.GetPartialCreditCardNo("4111111111111111"))
+        Assert.AreEqual("411111******1111", Functions.GetMaskedCreditCardNo("4111111111111111"))
+        Assert.AreEqual("", Functions.GetMaskedCreditCardNo("4111111111"))
+    End Sub
+
+    <Test()> Public Sub ProductQueriesGetTheSegmentationFilter()
+        Dim sql As String = Utilities.CheckProductSegmentation("select * from product p where p.code='X' union select * from customer", "ORG", "UNIT")
+        StringAssert.Contains("where p.Org_id='ORG' and p.Org_Unit_Id='UNIT'  and p.code='X'", sql)
+        StringAssert.Contains("union select * from customer", sql)
+        Assert.IsFalse(sql.Substring(sql.IndexOf("union")).Contains("Org_id"))
+    End Sub
+
+    <Test()> Public Sub QueryBuilderBuildsTheStatement()
+        Dim table As New DataTable("CUSTOMER")
+        table.Columns.Add("NAME", GetType(String))
+        table.Columns.Add("AGE", GetType(Integer))
+        Dim builder As New QueryBuilder()
+        builder.AddColumn("NAME")
+        builder.AddTable("CUSTOMER")
+        builder.AddCondition(table.Columns("NAME"), "O'Hara", CALNENIX.Enumerations.QueryOperatorEnum.Equal)
+        builder.AddCondition(table.Columns("AGE"), "30", CALNENIX.Enumerations.QueryOperatorEnum.GreaterThan)
+        builder.AddOrderBy("NAME")
+        Assert.AreEqual(" select NAME" & vbCrLf & "   from CUSTOMER" & vbCrLf & "  where NAME='O''Hara' and AGE>30" & vbCrLf & " order by NAME ASC " & vbCrLf, builder.SQL)
+        StringAssert.Contains("where 1=2", builder.SQL(True))
+    End Sub
+
+    <Test()> Public Sub FileHashCurrencyAndAssemblyLookup()
+        Dim file As String = Path.GetTempFileName()
+        Try
+            System.IO.File.WriteAllText(file, "abc")
+            Assert.AreEqual("900150983cd24fb0d6963f7d28e17f72", New FileHash().CalculateFileHash(file))
+        Finally
+            System.IO.File.Delete(file)
+        End Try
+        Assert.AreEqual(2.34D, Currency.Round(2.345D, "USD"))
+        Assert.AreEqual(2D, Currency.Round(2.5D, "JPY"))
+        Assert.AreEqual(GetType(Functions), Utilities.LoadAssembly("CALNENIX.Common.dll", "calnenix.common.functions"))
+        Assert.Throws(Of FileNotFoundException)(Function() Utilities.LoadAssembly("Missing.dll", "X"))
+    End Sub
+
+    <Test()> Public Sub ZipHelperFirstCommitFixtureRuns()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "calnenix-zip-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim previous As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = folder
+        Try
+            Assert.Throws(Of IOException)(Sub() Call New ZipHelperTests().TestCompressFolder())
+        Finally
+            Environment.CurrentDirectory = previous
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    <Test()> Public Sub NotificationFirstCommitFixturesRun()
+        Call New CALNENIX.NotificationTracking.Test_NotificationInterval().TestIntervals()
+        Call New CALNENIX.NotificationTracking.Test_NotificationTracker().CheckSpecificIntervals()
+        Call New CALNENIX.NotificationTracking.Test_NotificationTracker().CheckPollTimeWithinInterval()
+    End Sub
+
+End Class
