@@ -571,12 +571,18 @@ Friend Class TSqlEngine
             End If
             sc.Vars(p.Name) = v
         Next
-        Nested(Sub()
-                   For Each s In body
-                       Run(s, sc)
-                       If sc.Returned Then Exit For
-                   Next
-               End Sub)
+        Dim saved = {If(NoCount, 1, 0), RowCountLimit}
+        Try
+            Nested(Sub()
+                       For Each s In body
+                           Run(s, sc)
+                           If sc.Returned Then Exit For
+                       Next
+                   End Sub)
+        Finally
+            NoCount = saved(0) = 1
+            RowCountLimit = saved(1)
+        End Try
         For i = 0 To params.Count - 1
             If given(i) IsNot Nothing AndAlso given(i).IsOutput Then given(i).OutValue = sc.Vars(params(i).Name).Value
         Next

@@ -272,6 +272,7 @@ Friend Class TSqlParser
                 depth -= 1
             ElseIf depth = 0 Then
                 If t.IsSym(";") OrElse (stopAtComma AndAlso t.IsSym(",")) Then Exit While
+                If allowSelect AndAlso t.IsWord("VALUES", "DEFAULT") Then allowSelect = False
                 If t.IsWord("CASE") Then
                     caseDepth += 1
                 ElseIf caseDepth > 0 AndAlso t.IsWord("END") Then
@@ -284,8 +285,8 @@ Friend Class TSqlParser
                             allowSelect = False
                         ElseIf t.IsWord("SET") AndAlso allowSet Then
                             allowSet = False
-                        ElseIf t.IsWord("DELETE", "UPDATE") AndAlso prev IsNot Nothing AndAlso prev.IsWord("ON") Then
-                            ' ON DELETE / ON UPDATE of a foreign key
+                        ElseIf t.IsWord("DELETE", "UPDATE") AndAlso list.Count > 1 AndAlso prev.IsWord("ON") AndAlso list(list.Count - 2).IsSym(")") Then
+                            ' REFERENCES T (c) ON DELETE / ON UPDATE of a foreign key
                         Else
                             Exit While
                         End If

@@ -188,21 +188,28 @@ Friend Class TdsSession
             If (status And &H10) = 0 Then _engine.Reset()
             resp.EnvChangeBytes(18, New Byte() {}, New Byte() {})
         End If
-        Dim r As New BinaryReader(New MemoryStream(payload), Encoding.Unicode)
-        Dim headers = r.ReadUInt32()
-        r.BaseStream.Position = headers
-        Select Case type
-            Case &H1
-                Dim sql = Encoding.Unicode.GetString(payload, CInt(headers), payload.Length - CInt(headers))
-                Log("batch: " & sql)
-                _engine.RunBatch(sql)
-                resp.FinishBatch()
-            Case &H3
-                Rpc(r, payload.Length, resp)
-            Case &HE
-                TransactionRequest(r, resp)
-                resp.FinishBatch()
-        End Select
+        Try
+            Dim r As New BinaryReader(New MemoryStream(payload), Encoding.Unicode)
+            Dim headers = r.ReadUInt32()
+            r.BaseStream.Position = headers
+            Select Case type
+                Case &H1
+                    Dim sql = Encoding.Unicode.GetString(payload, CInt(headers), payload.Length - CInt(headers))
+                    Log("batch: " & sql)
+                    _engine.RunBatch(sql)
+                    resp.FinishBatch()
+                Case &H3
+                    Rpc(r, payload.Length, resp)
+                Case &HE
+                    TransactionRequest(r, resp)
+                    resp.FinishBatch()
+            End Select
+        Catch ex As Exception When TypeOf ex Is EndOfStreamException OrElse TypeOf ex Is ArgumentException OrElse TypeOf ex Is InvalidOperationException
+            Log("bad request: " & ex.ToString())
+            resp = New TdsResponse
+            resp.Message(True, 4002, 16, 1, "The incoming tabular data stream (TDS) request is incorrect: " & ex.Message, Nothing)
+            resp.FinishBatch()
+        End Try
         Send(resp.ToArray())
     End Sub
 
@@ -231,7 +238,7 @@ Friend Class TdsSession
                     If peek = &H80 OrElse peek = &HFF OrElse peek = &HFE Then Exit While
                     r.BaseStream.Position -= 1
                     Dim p As New RpcParam With {.Name = BVarChar(r)}
-                    Dim flags = r.ReadByte()
+                    Dim flags = If(r.BaseStream.Position < r.BaseStream.Length, r.ReadByte(), CByte(0))
                     p.Type = TdsType.Read(r)
                     p.Arg = New ProcArg With {.Name = If(p.Name = "", Nothing, p.Name), .IsOutput = (flags And 1) <> 0, .IsDefault = (flags And 2) <> 0}
                     p.Arg.Value = p.Type.ReadValue(r)
@@ -275,26 +282,31 @@ Friend Class TdsSession
         Return TdsType.ForColumn(t.ToTsqlType(), {value})
     End Function
 
+    ''' <summary>Transaction names in transaction manager requests: a byte count, then UCS-2.</summary>
+    Private Shared Function TmName(r As BinaryReader) As String
+        Return Encoding.Unicode.GetString(r.ReadBytes(r.ReadByte()))
+    End Function
+
     Private Sub TransactionRequest(r As BinaryReader, resp As TdsResponse)
         Dim kind = r.ReadUInt16()
         Try
             Select Case kind
                 Case 5
                     r.ReadByte()
-                    Dim name = BVarChar(r)
+                    Dim name = TmName(r)
                     Log("tm begin " & name)
                     _engine.BeginTran(name)
                 Case 7, 8
-                    Dim name = BVarChar(r)
-                    Dim flags = r.ReadByte()
+                    Dim name = TmName(r)
+                    Dim flags = If(r.BaseStream.Position < r.BaseStream.Length, r.ReadByte(), CByte(0))
                     Log(If(kind = 7, "tm commit ", "tm rollback ") & name)
                     If kind = 7 Then _engine.Commit() Else _engine.Rollback(name)
                     If (flags And 1) <> 0 Then
                         r.ReadByte()
-                        _engine.BeginTran(BVarChar(r))
+                        _engine.BeginTran(TmName(r))
                     End If
                 Case 9
-                    Dim name = BVarChar(r)
+                    Dim name = TmName(r)
                     Log("tm save " & name)
                     _engine.Save(name)
                 Case Else

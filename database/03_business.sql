@@ -1,0 +1,29 @@
+-- CALNENIX user database, business part: broadcast messages (004), customers (005), application parameters (005).
+
+CREATE TABLE BROADCAST_MESSAGE (
+    BROADCAST_MESSAGE_ID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    MESSAGE_SUBJECT nvarchar(255) NULL,
+    MESSAGE_TEXT nvarchar(max) NULL,
+    IS_PRIVATE char(1) NOT NULL DEFAULT ('N'),
+    SENDER nvarchar(30) NULL,
+    RECEIVER nvarchar(30) NULL,
+    TIME_SENT datetime NULL,
+    ADDOPER nvarchar(30) NULL
+)
+GO
+CREATE TABLE CUSTOMER (
+    MASTER_CUSTOMER_ID nvarchar(24) NOT NULL,
+    SUB_CUSTOMER_ID int NOT NULL DEFAULT (0),
+    LABEL_NAME nvarchar(120) NULL,
+    FIRST_NAME nvarchar(30) NULL,
+    LAST_NAME nvarchar(30) NULL,
+    PRIMARY KEY (MASTER_CUSTOMER_ID, SUB_CUSTOMER_ID)
+)
+GO
+CREATE TABLE APP_PARAMETER (
+    SUBSYSTEM nvarchar(10) NOT NULL,
+    PARAMETER_NAME nvarchar(64) NOT NULL,
+    PARAMETER_VALUE nvarchar(255) NULL,
+    PRIMARY KEY (SUBSYSTEM, PARAMETER_NAME)
+)
+GO
