@@ -3,11 +3,6 @@ using System.Data;
 using CALNENIX.API.Core;
 using CALNENIX.Shared;
 using CALNENIX.Common;
-using CALNENIX.Common.Constants;
-using CALNENIX.API.MelneRix.CommonUtility;
-using CALNENIX.Common.Type;
-using CALNENIX.API.MelneRix.ReportingUtility;
-using CALNENIX.Common.WebService.Json;
 
 namespace CALNENIX.API.MelneRix.OrderInfo
 {

@@ -176,7 +176,37 @@ Public Class JetPay
     End Sub
 
     Public Sub SettleTransaction() Implements IUniversalPaymentHandler.SettleTransaction
+        Dim Connection As JetCom
+        Dim AuthorizationTimeStart As DateTime
+        Dim AuthorizationTimeEnd As DateTime
+        Dim TotalTimeSpan As System.TimeSpan
 
+        Try
+            TransactionType = "CAPTURE"
+            Me.TransactionStatus = "FAILED"
+            Connection = New JetCom()
+            Connection.TransactionType = "CAPT"
+            ' A capture names the authorization by its transaction ID and sends the amount to
+            ' capture, with no card or billing data.
+            Connection.TransactionID = _AuthReference
+
+            Me.AuthorizationLog = FillMerchantAndConnection(Connection)
+            If Not String.IsNullOrEmpty(Me.AuthorizationLog) Then
+                Exit Sub
+            End If
+            Connection.TotalAmount = Me.TransactionAmount
+
+            AuthorizationTimeStart = DateAndTime.Now
+            Connection.ExecuteTransaction()
+            AuthorizationTimeEnd = DateAndTime.Now
+            TotalTimeSpan = AuthorizationTimeEnd.Subtract(AuthorizationTimeStart)
+            Me.AuthorizationTimeTaken = TotalTimeSpan.TotalSeconds.ToString("0.000000") + " sec"
+            Me.AuthorizationTime = AuthorizationTimeEnd
+            Me.ProcessResponse(Connection)
+        Catch ex As System.Exception
+            Me.AuthorizationLog = Me.AuthorizationLog & Environment.NewLine & ex.Message
+        Finally
+        End Try
     End Sub
 
     Public Sub CreditTransaction() Implements IUniversalPaymentHandler.CreditTransaction
@@ -224,7 +254,36 @@ Public Class JetPay
     End Sub
 
     Public Sub VoidAuthorizedTransaction() Implements IUniversalPaymentHandler.VoidAuthorizedTransaction
+        Dim Connection As JetCom
+        Dim AuthorizationTimeStart As DateTime
+        Dim AuthorizationTimeEnd As DateTime
+        Dim TotalTimeSpan As System.TimeSpan
 
+        Try
+            TransactionType = "VOID"
+            Me.TransactionStatus = "FAILED"
+            Connection = New JetCom()
+            Connection.TransactionType = "VOID"
+            ' A void names the authorization by its transaction ID, with no card, amount or
+            ' billing data.
+            Connection.TransactionID = _AuthReference
+
+            Me.AuthorizationLog = FillMerchantAndConnection(Connection)
+            If Not String.IsNullOrEmpty(Me.AuthorizationLog) Then
+                Exit Sub
+            End If
+
+            AuthorizationTimeStart = DateAndTime.Now
+            Connection.ExecuteTransaction()
+            AuthorizationTimeEnd = DateAndTime.Now
+            TotalTimeSpan = AuthorizationTimeEnd.Subtract(AuthorizationTimeStart)
+            Me.AuthorizationTimeTaken = TotalTimeSpan.TotalSeconds.ToString("0.000000") + " sec"
+            Me.AuthorizationTime = AuthorizationTimeEnd
+            Me.ProcessResponse(Connection)
+        Catch ex As System.Exception
+            Me.AuthorizationLog = Me.AuthorizationLog & Environment.NewLine & ex.Message
+        Finally
+        End Try
     End Sub
 
     Public Sub CustomerProfileTransaction() Implements IUniversalPaymentHandler.CustomerProfileTransaction

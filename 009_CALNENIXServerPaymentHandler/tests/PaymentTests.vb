@@ -88,6 +88,27 @@ End Class
     StringAssert.Contains("Invalid card or account number", response.ResponseMessage)
   End Sub
 
+  <Test()> Public Sub PreSaleThenCaptureIsApproved()
+    Dim preSale = Send(Filled(New AuthorizationRequest(), "4111111111111111"))
+    Dim capture = Filled(New SettlementRequest(), String.Empty)
+    capture.AuthReference = preSale.TransactionReference
+    Dim response = Send(capture)
+    Assert.AreEqual("SUCCESS", response.TransactionStatus, response.AuthorizationLog)
+    Assert.AreEqual(preSale.AuthorizationCode, response.AuthorizationCode)
+  End Sub
+
+  <Test()> Public Sub VoidOfAnAuthorisationIsApprovedAndOfAnUnknownReferenceDeclined()
+    Dim preSale = Send(Filled(New AuthorizationRequest(), "4111111111111111"))
+    Dim voiding = Filled(New VoidAuthorizationRequest(), String.Empty)
+    voiding.AuthReference = preSale.TransactionReference
+    Dim response = Send(voiding)
+    Assert.AreEqual("SUCCESS", response.TransactionStatus, response.AuthorizationLog)
+    voiding.AuthReference = "UNKNOWN"
+    response = Send(voiding)
+    Assert.AreEqual("FAILED", response.TransactionStatus)
+    StringAssert.Contains("Unable to locate the original transaction", response.ResponseMessage)
+  End Sub
+
   <Test()> Public Sub CreditToACardIsApproved()
     Dim response = Send(Filled(New CreditRequest(), "5555555555554444"))
     Assert.AreEqual("SUCCESS", response.TransactionStatus, response.AuthorizationLog)

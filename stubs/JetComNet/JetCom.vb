@@ -4,7 +4,9 @@
 ' number length and check digit (or the card read from TRACK1/TRACK2, or a token issued before),
 ' expiry month, amount, routing number checksum and account number for checks, AVS from the
 ' billing address and postal code, CVV2 form, tokens for tokenised sales, and references that a
-' later ENQ must name. Transactions and tokens are kept in memory for the life of the process.
+' later ENQ, CAPT or VOID must name: a capture or void is answered from the approved AUTHONLY it
+' names (capture up to the authorised amount, nothing after a void). Transactions, tokens and
+' captures/voids are kept in memory for the life of the process.
 ' Connection settings (gateway URLs, proxy, timeout, application fields) are kept but not used.
 Imports System.Security.Cryptography
 Imports System.Text
@@ -76,6 +78,8 @@ Public Class JetCom
     Private Shared ReadOnly _transactions As New Dictionary(Of String, JetCom)
     ' Issued tokens: token -> merchant, card number, expiry month, expiry year.
     Private Shared ReadOnly _tokens As New Dictionary(Of String, String())
+    ' Authorizations captured or voided: authorization ID -> "CAPT" or "VOID".
+    Private Shared ReadOnly _settlements As New Dictionary(Of String, String)
 
     Public Function GenerateTransactionIDWithDate() As String
         SyncLock _lock
@@ -104,6 +108,10 @@ Public Class JetCom
                     ResponseAVS = original.ResponseAVS
                     ResponseCVV2 = original.ResponseCVV2
                 End If
+                Return
+            End If
+            If type = "CAPT" OrElse type = "VOID" Then
+                Settle(type)
                 Return
             End If
             If String.IsNullOrEmpty(TransactionID) OrElse _transactions.ContainsKey(TransactionID) Then
@@ -185,6 +193,24 @@ Public Class JetCom
 
         Reply("000", "APPROVED")
         ResponseApproval = Hash(New SHA1Managed(), TransactionID & "|" & TotalAmount.ToString("0.00") & "|" & account).Substring(0, 6)
+    End Sub
+
+    ''' <summary>Captures or voids the approved AUTHONLY whose ID the request names.</summary>
+    Private Sub Settle(type As String)
+        Dim original As JetCom = Nothing
+        Dim done As String = Nothing
+        If String.IsNullOrEmpty(TransactionID) OrElse Not _transactions.TryGetValue(TransactionID, original) OrElse original.MerchantID <> MerchantID _
+            OrElse original.ResponseActionCode <> "000" OrElse original.TransactionType.ToUpperInvariant() <> "AUTHONLY" Then
+            Reply("025", "TRANSACTION NOT FOUND")
+        ElseIf _settlements.TryGetValue(TransactionID, done) AndAlso (done = "VOID" OrElse type = "CAPT") Then
+            Reply("012", If(done = "VOID", "TRANSACTION ALREADY VOIDED", "TRANSACTION ALREADY CAPTURED"))
+        ElseIf type = "CAPT" AndAlso (TotalAmount <= 0 OrElse TotalAmount > original.TotalAmount) Then
+            Reply("013", "INVALID AMOUNT")
+        Else
+            Reply("000", "APPROVED")
+            ResponseApproval = original.ResponseApproval
+            _settlements(TransactionID) = type
+        End If
     End Sub
 
     Private Sub Reply(code As String, text As String)

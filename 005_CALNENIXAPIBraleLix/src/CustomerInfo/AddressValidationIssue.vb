@@ -1,8 +1,8 @@
 Imports CALNENIX.API.Core
 Imports CALNENIX.API.Core.ValidationIssues
 Imports CALNENIX.API.Core.Validation
-Imports CALNENIX.API.CustomerInfo.ICustomerAddressDetail
-Imports CALNENIX.Server.CDQP.Messages
+Imports CALNENIX.API.CustomerInfo
+Imports CALNENIX.RemotingMessages.Components.AddressValidation
 
 Namespace CustomerInfo
     <Serializable()>

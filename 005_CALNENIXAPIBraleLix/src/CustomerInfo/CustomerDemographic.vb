@@ -41,7 +41,7 @@ Namespace CustomerInfo
       'Add your own code here, the code generator will not overwrite your code.
 
       MyBase.New(Container)
-      Me.UserD1 = [Global].App.ServerDateTime.Date
+      Me.UserD1 = Global.App.ServerDateTime.Date
       'End of function New
     End Sub
     'start of function New

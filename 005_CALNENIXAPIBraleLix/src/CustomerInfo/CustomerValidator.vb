@@ -54,8 +54,8 @@ Public Class CustomerValidator
                 Dim Request As New ExistsRequest("CUSTOMER")
                 With Request
                     .Tables.Add("CUSTOMER")
-                    .QueryParameters.Add("CUSTOMER", "MASTER_CUSTOMER_ID", "MASTER_CUSTOMER_ID", BusinessObject.GetPropertyValue(MasterCustomerIDFieldName))
-                    .QueryParameters.Add("CUSTOMER", "SUB_CUSTOMER_ID", "SUB_CUSTOMER_ID", Integer.Parse(CStr(BusinessObject.GetPropertyValue(SubCustomerIDFieldName))))
+                    .Parameters.Add("CUSTOMER", "MASTER_CUSTOMER_ID", "MASTER_CUSTOMER_ID", BusinessObject.GetPropertyValue(MasterCustomerIDFieldName))
+                    .Parameters.Add("CUSTOMER", "SUB_CUSTOMER_ID", "SUB_CUSTOMER_ID", Integer.Parse(CStr(BusinessObject.GetPropertyValue(SubCustomerIDFieldName))))
                 End With
                 Dim Result As IQueryResult = App.Execute(Request)
                 ' A failed query leaves Flag False, so the key is reported invalid.
