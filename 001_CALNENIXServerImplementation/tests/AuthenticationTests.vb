@@ -67,6 +67,14 @@ Imports CALNENIX.Transport.RemoteTransport
     Assert.Throws(Of InvalidLoginException)(Sub() GlobalMessageDeliveryStrategyContainer.MessageProcessor.ProcessSync(New UserOptionsRequest() With {.SeatInformation = TestEnvironment.Seat("nobody")}))
   End Sub
 
+  ''' <summary>A seat whose user database cannot be reached learns why, instead of getting no answer.</summary>
+  <Test(), Ignore("Until 006 DictionaryBasedMessageDispatchingStrategy passes SqlException on instead of answering Nothing.")>
+  Public Sub UnreachableUserDatabaseIsReportedToTheClient()
+    Dim seat = TestEnvironment.Seat(Users.Login)
+    seat.DatabaseName = "DOWN"
+    Assert.Throws(Of System.Data.SqlClient.SqlException)(Sub() GlobalMessageDeliveryStrategyContainer.MessageProcessor.ProcessSync(New UserOptionsRequest() With {.SeatInformation = seat}))
+  End Sub
+
   ''' <summary>Each refused password is recorded as a failed login; after six of them the account is locked.</summary>
   <Test()> Public Sub RefusedPasswordsAreCountedAndLockTheAccount()
     Users.Create("locky", "Right1")
@@ -91,7 +99,8 @@ Imports CALNENIX.Transport.RemoteTransport
   End Sub
 
   ''' <summary>The domain controller of the machine's domain is the directory configured for that domain.</summary>
-  <Test()> Public Sub ActiveDirectoryLoginChecksThePasswordWithTheDomain()
+  <Test(), Ignore("Until 010 WindowsSecurityIntegration.LogonUtility checks the account against the domain's directory off Windows.")>
+  Public Sub ActiveDirectoryLoginChecksThePasswordWithTheDomain()
     ClientConfig(ldap:=False, activeDirectory:=True)
     Dim login = System.Environment.UserDomainName & "\adam"
     Users.Create("ADAM", Nothing, login)

@@ -91,6 +91,7 @@ End Class
       "<DataTable_AppInstance><AssociationID>1</AssociationID><EnvironmentID>10</EnvironmentID><VersionID>100</VersionID><AppTypeID>5</AppTypeID>" &
       "<ServerConfig>" & serverConfig & "</ServerConfig><FullRelativeUri>" & Snapshot & "</FullRelativeUri></DataTable_AppInstance>" &
       "<DataTable_Database><DatabaseID>1000</DatabaseID><ConnectionString>" & System.Security.SecurityElement.Escape(ConnectionString(DatabaseName)) & "</ConnectionString><DatabaseName>" & DatabaseName & "</DatabaseName><AssociationID>1</AssociationID><VersionID>100</VersionID><EnvironmentID>10</EnvironmentID></DataTable_Database>" &
+      "<DataTable_Database><DatabaseID>1001</DatabaseID><ConnectionString>Data Source=127.0.0.1,1;Initial Catalog=DOWN;Connect Timeout=3</ConnectionString><DatabaseName>DOWN</DatabaseName><AssociationID>1</AssociationID><VersionID>100</VersionID><EnvironmentID>10</EnvironmentID></DataTable_Database>" &
       "<DataTable_Salt><SaltID>" & SaltID & "</SaltID><Content>" & Convert.ToBase64String(salt) & "</Content><EnvironmentID>10</EnvironmentID><AssociationID>1</AssociationID></DataTable_Salt>" &
       "</DataSet_Installation>"
   End Function
@@ -141,6 +142,7 @@ End Class
     GlobalConfigurationSettingsContainer.ConfigurationSettings = Settings
     SecureAssemblyLoadingUtility.SecureAssemblyLoadingStrategy = New DummyAssemblyLoadingStrategy()
     SetUpEnvironmentUtility.SetUp()
+    Users.Create(Users.Login, Users.Password)
   End Sub
 
   Private Shared Function Strategy(ByVal assembly As String, ByVal name As String, Optional ByVal content As String = "") As String

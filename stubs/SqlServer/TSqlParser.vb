@@ -328,6 +328,10 @@ Friend Class TSqlParser
         If Peek() IsNot Nothing AndAlso Peek().IsSym("(") Then
             _i += 1
             Dim a = Advance()
+            If a.IsSym("-") Then
+                Advance()
+                a = New Tok(TokKind.Word, "MAX")
+            End If
             ty.Length = If(a.IsWord("MAX"), Integer.MaxValue, CInt(Val(a.Text)))
             If Peek().IsSym(",") Then
                 _i += 1

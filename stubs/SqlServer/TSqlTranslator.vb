@@ -148,8 +148,15 @@ Friend Class TSqlTranslator
                 If depth = 0 AndAlso (t(k).IsWord("UNION", "EXCEPT", "INTERSECT", "FOR") OrElse t(k).IsSym(";")) Then Exit While
                 k += 1
             End While
+            ' in a UNION a member's LIMIT needs its own subquery
+            Dim wrap = (k < t.Count AndAlso t(k).IsWord("UNION", "EXCEPT", "INTERSECT")) OrElse (i > 0 AndAlso t(i - 1).IsWord("UNION", "ALL", "EXCEPT", "INTERSECT"))
+            If wrap Then t.Insert(k, New Tok(TokKind.Sym, ")"))
             t.Insert(k, New Tok(TokKind.Word, "LIMIT"))
             t.InsertRange(k + 1, limit)
+            If wrap Then
+                t.InsertRange(i, {New Tok(TokKind.Word, "SELECT"), New Tok(TokKind.Sym, "*"), New Tok(TokKind.Word, "FROM"), New Tok(TokKind.Sym, "(")})
+                i += 4
+            End If
         End While
     End Sub
 

@@ -48,6 +48,8 @@ Friend Class TdsSession
                 End Select
             Loop
         Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is SocketException OrElse TypeOf ex Is ObjectDisposedException
+        Catch ex As Exception
+            Console.Error.WriteLine("[" & _spid & "] connection dropped: " & ex.ToString())
         Finally
             If _engine IsNot Nothing Then
                 Try
@@ -204,10 +206,10 @@ Friend Class TdsSession
                     TransactionRequest(r, resp)
                     resp.FinishBatch()
             End Select
-        Catch ex As Exception When TypeOf ex Is EndOfStreamException OrElse TypeOf ex Is ArgumentException OrElse TypeOf ex Is InvalidOperationException
-            Log("bad request: " & ex.ToString())
+        Catch ex As Exception When Not TypeOf ex Is SocketException
+            Console.Error.WriteLine("[" & _spid & "] request failed: " & ex.ToString())
             resp = New TdsResponse
-            resp.Message(True, 4002, 16, 1, "The incoming tabular data stream (TDS) request is incorrect: " & ex.Message, Nothing)
+            resp.Message(True, 50000, 16, 1, "The SQL Server stand-in could not run the request: " & ex.Message, Nothing)
             resp.FinishBatch()
         End Try
         Send(resp.ToArray())

@@ -374,7 +374,7 @@ Namespace UserDefinedInfo
 
         If _RegistrationDefinitions Is Nothing Then
 
-          _RegistrationDefinitions = CType(GetCollection(BusinessContext.OrgId, BusinessContext.OrgUnitId, NamespaceEnum.User, "UserDefinedRegCategoryDefinitions"), IUserDefinedRegCategoryDefinitions)
+          _RegistrationDefinitions = CType(GetCollection(BusinessContext.OrgId, BusinessContext.OrgUnitId, NamespaceEnum.UserDefinedInfo, "UserDefinedRegCategoryDefinitions"), IUserDefinedRegCategoryDefinitions)
           _RegistrationDefinitions.Filter.Add("OrganizationId", BusinessContext.OrgId)
           _RegistrationDefinitions.Filter.Add("OrganizationUnitId", BusinessContext.OrgUnitId)
           _RegistrationDefinitions.Fill()
@@ -401,7 +401,7 @@ Namespace UserDefinedInfo
       SyncLock SyncRoot
         If _RegistrationDefinitionCriterias Is Nothing Then
 
-          _RegistrationDefinitionCriterias = CType(GetCollection(BusinessContext.OrgId, BusinessContext.OrgUnitId, NamespaceEnum.User, "UserDefinedRegCategoryDefinitionCriterias"), IUserDefinedRegCategoryDefinitionCriterias)
+          _RegistrationDefinitionCriterias = CType(GetCollection(BusinessContext.OrgId, BusinessContext.OrgUnitId, NamespaceEnum.UserDefinedInfo, "UserDefinedRegCategoryDefinitionCriterias"), IUserDefinedRegCategoryDefinitionCriterias)
           _RegistrationDefinitionCriterias.Filter.Add("OrganizationId", BusinessContext.OrgId)
           _RegistrationDefinitionCriterias.Filter.Add("OrganizationUnitId", BusinessContext.OrgUnitId)
           _RegistrationDefinitionCriterias.Fill()

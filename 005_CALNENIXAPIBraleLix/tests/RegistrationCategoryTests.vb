@@ -1,0 +1,53 @@
+Imports CALNENIX.API.BraleLix.CustomerInfo
+Imports CALNENIX.API.BraleLix.UserDefinedInfo
+
+Namespace Server
+
+''' <summary>User-defined registration categories of the organization unit T5ORG/T5UNIT.</summary>
+<TestFixture()> Public Class RegistrationCategoryTests
+
+  <TestFixtureSetUp()> Public Sub AddCategories()
+    For Each table As String In {"USR_REG_CATEGORY_DEFINITION", "USR_REG_CATEGORY_CRITERIA"}
+      ServerSession.Sql("DELETE FROM " & table & " WHERE ORGANIZATION_ID = 'T5ORG'")
+    Next
+    ServerSession.Sql("INSERT INTO USR_REG_CATEGORY_DEFINITION (ORGANIZATION_ID, ORGANIZATION_UNIT_ID, REGISTRATION_CATEGORY, DESCRIPTION, SORT_ORDER) VALUES ('T5ORG', 'T5UNIT', 'MEMBER', 'Member', 2)")
+    ServerSession.Sql("INSERT INTO USR_REG_CATEGORY_DEFINITION (ORGANIZATION_ID, ORGANIZATION_UNIT_ID, REGISTRATION_CATEGORY, DESCRIPTION, SORT_ORDER) VALUES ('T5ORG', 'T5UNIT', 'SPEAKER', 'Speaker', 1)")
+    ServerSession.Sql("INSERT INTO USR_REG_CATEGORY_CRITERIA (ORGANIZATION_ID, ORGANIZATION_UNIT_ID, REGISTRATION_CATEGORY, BEGIN_DATE, DEMOGRAPHIC_CODE) VALUES ('T5ORG', 'T5UNIT', 'SPEAKER', '2000-01-01', 'SPEAKER_CODE')")
+    ServerSession.Sql("DELETE FROM CUSTOMER WHERE MASTER_CUSTOMER_ID IN ('T5SPK', 'T5ANY')")
+    ServerSession.Sql("INSERT INTO CUSTOMER (MASTER_CUSTOMER_ID, SUB_CUSTOMER_ID, LABEL_NAME, CUSTOMER_STATUS_CODE) VALUES ('T5SPK', 0, 'Sam Speaker', 'ACTIVE')")
+    ServerSession.Sql("INSERT INTO CUSTOMER (MASTER_CUSTOMER_ID, SUB_CUSTOMER_ID, LABEL_NAME, CUSTOMER_STATUS_CODE) VALUES ('T5ANY', 0, 'Ann Anyone', 'ACTIVE')")
+    ServerSession.Sql("DELETE FROM CUSTOMER_DEMOGRAPHIC WHERE MASTER_CUSTOMER_ID = 'T5SPK'")
+    ServerSession.Sql("INSERT INTO CUSTOMER_DEMOGRAPHIC (MASTER_CUSTOMER_ID, SUB_CUSTOMER_ID, DEMOGRAPHIC_CODE) VALUES ('T5SPK', 0, 'SPEAKER_CODE')")
+  End Sub
+
+  <Test()> Public Sub ACustomerQualifiesForTheFirstCategoryWhoseCriteriaHeMeets()
+    Dim customers As New User.CustomerInfo.Customers("T5ORG", "T5UNIT")
+    customers.Fill("T5SPK", 0)
+    Dim helper As New RegistrationCategoryHelper()
+    Assert.AreEqual("SPEAKER,Speaker", helper.CreateOrUpdateCustomerRegistrationCategory(DirectCast(customers(0), Customer)))
+    customers.Fill("T5ANY", 0)
+    Assert.AreEqual("Not qualified for any registration category", helper.CreateOrUpdateCustomerRegistrationCategory(DirectCast(customers(0), Customer)))
+  End Sub
+
+  <Test()> Public Sub ManualCategoriesMayNotOverlapAndMustBeDefined()
+    Dim categories As New User.UserDefinedInfo.UserDefinedRegistrationCategories("T5ORG", "T5UNIT")
+    Dim first = DirectCast(categories.AddNew(), UserDefinedRegistrationCategory)
+    Dim second = DirectCast(categories.AddNew(), UserDefinedRegistrationCategory)
+    Assert.IsTrue(second.ManualFlag)
+    second.Validate()
+    Assert.IsTrue(second.ValidationIssues.Contains(MultipleManualRegistrationCateoryIssue.GetKey(second)))
+    first.BeginDate = second.BeginDate.AddDays(-10)
+    first.EndDate = second.BeginDate.AddDays(-1)
+    second.Validate()
+    Assert.IsFalse(second.ValidationIssues.Contains(MultipleManualRegistrationCateoryIssue.GetKey(second)))
+
+    second.RegistrationCategory = "SPEAKER"
+    Assert.AreEqual("SPEAKER", second.RegistrationCategory)
+    second.RegistrationCategory = "VIP"
+    Assert.IsTrue(second.ValidationIssues.Contains(InvalidRegistrationCategoryIssue.GetKey(second)))
+    Assert.AreEqual("", second.RegistrationCategory)
+  End Sub
+
+End Class
+
+End Namespace

@@ -1,0 +1,22 @@
+Imports CALNENIX.API.BraleLix.WebInfo
+
+Namespace Server
+
+<TestFixture()> Public Class WebMembershipTests
+
+  <Test()> Public Sub TheJoinViewShowsTheProductsCategoryEducationAndLetterColumns()
+    ServerSession.Sql("DELETE FROM SELVIBEX WHERE PRODUCT_ID = 5001")
+    ServerSession.Sql("INSERT INTO SELVIBEX (PRODUCT_ID, SUBSYSTEM, PRODUCT_CODE, PRODUCT_STATUS_CODE, PRODUCT_CATEGORY, USR_IS_EDUCATION_REQUIRED, USR_LETTER_UPLOAD_NUMBER) VALUES (5001, 'MBR', 'STUDENT', 'A', 'Students', 'Y', 2)")
+    Dim view As New WebMembershipJoinProductsViewList()
+    view.Filter.Add("ProductId", 5001)
+    view.Fill()
+    Dim product = DirectCast(view(0), IWebMembershipJoinProductsView)
+    Assert.AreEqual("Students", product.ProductCategory)
+    Assert.IsTrue(product.UserIsEducationRequired)
+    Assert.AreEqual(2, product.UserLetterUploadNumber)
+    Assert.AreEqual("STUDENT", product.ProductCode)
+  End Sub
+
+End Class
+
+End Namespace

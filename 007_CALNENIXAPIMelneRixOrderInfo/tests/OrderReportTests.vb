@@ -1,0 +1,25 @@
+Imports CALNENIX.API.MelneRix.OrderInfo
+
+Namespace Server
+
+''' <summary>The report layouts the C# order customisation picks for donations and IVR invoices.</summary>
+<TestFixture()> Public Class OrderReportTests
+
+  <TestFixtureSetUp()> Public Sub AddLayout()
+    ServerSession.Sql("DELETE FROM APP_PARAMETER WHERE SUBSYSTEM = 'USR' AND PARAMETER_NAME = 'ORD660_DONATION_REPORT'")
+    ServerSession.Sql("DELETE FROM ORD660_FORMAT_MAP WHERE ORGANIZATION_ID = 'T7ORG'")
+    ServerSession.Sql("INSERT INTO ORD660_FORMAT_MAP (ORGANIZATION_ID, ORGANIZATION_UNIT_ID, SUBSYSTEM, OUTPUT_TYPE, REPORT_DEFINITION_FILE) VALUES ('T7ORG', 'T7UNIT', 'ALL', 'INV', 'ORD001.rpt')")
+  End Sub
+
+  <Test()> Public Sub IvrAndDonationInvoicesArePrintedWithTheirOwnLayouts()
+    Dim orders As New OrderMasters("T7ORG", "T7UNIT")
+    Dim ivr As XElement = XElement.Parse(orders.PrintACKorINV("Invoice", "INV", "ORD660_IVC"))
+    Assert.AreEqual("ORD001", ivr.Attribute("CalledFrom").Value)
+    Assert.AreEqual("ORD660_IVC", ivr.Attribute("ReportDefinitionFile").Value)
+    Dim donation As XElement = XElement.Parse(orders.PrintACKorINV("Invoice", "INV", "ORD660_DONATION"))
+    Assert.AreEqual("ORD660_Donation", donation.Attribute("ReportDefinitionFile").Value)
+  End Sub
+
+End Class
+
+End Namespace
