@@ -1,6 +1,8 @@
 Imports System.IO
 Imports System.Xml
 Imports CALNENIX.ApplicationSettings
+Imports CALNENIX.ExecutionEnvironment
+Imports CALNENIX.ExecutionEnvironment.Security
 Imports CALNENIX.Messaging
 Imports CALNENIX.Messaging.Authentication
 Imports CALNENIX.Messaging.Dispatching
@@ -63,8 +65,19 @@ End Class
     Root = Path.Combine(Path.GetTempPath(), "calnenix-004-" & Process.GetCurrentProcess().Id)
     Directory.CreateDirectory(Root)
 
+    ' the business setup strategies as the server's App.config lists them
+    Dim strategies As String = ""
+    For Each name In New String() {"DataManager.QueryExecution.MilerelConnectionBuilderSetupStrategy", "DataAccess.DataAccessServicesSetupStrategy",
+        "BroadcastingServices.BroadcastingServicesSetupStrategy", "EmailAndFax.EmailAndFaxServicesSetupStrategy",
+        "FileUploadDownload.FileUploadDownloadServicesSetupStrategy", "OnDemandDownloadServices.OnDemandScreenDeliverySetupStrategy",
+        "OnDemandDownloadServices.ListOfFormsSetupStrategy", "PublishingServices.PublishingServicesSetupStrategy",
+        "SecurityManagement.PasswordManipulationServicesStartupStrategy"}
+      strategies &= "<SetupStrategy Path='CALNENIX.Server.BusinessImplementation.dll' Name='CALNENIX.Server.BusinessImplementation." & name & "'/>"
+    Next
     Settings = New TestSettings(
-      "<MilerelSettings><LDAPServers><Server Domain='EXAMPLE' ServerName='127.0.0.1' Port='" & LdapPort & "' UseSecureLDAP='false' UseBasicAuth='true' " &
+      "<MilerelSettings><ExecutionEnvironment>" &
+      "<SetupStrategy Path='CALNENIX.Common.dll' Name='CALNENIX.DataAccess.ResultSetFactorySetupStrategy'/>" & strategies &
+      "</ExecutionEnvironment><LDAPServers><Server Domain='EXAMPLE' ServerName='127.0.0.1' Port='" & LdapPort & "' UseSecureLDAP='false' UseBasicAuth='true' " &
       "IsActiveDirectory='false' IDAttribute='uid' SearchFilter='(|(uid={0}*)(cn={0}*))' BaseDN='ou=people,dc=example,dc=org'/></LDAPServers></MilerelSettings>")
     Settings.Values("AutoUpdater.StorageRootFolder") = Path.Combine(Root, "storage")
     Settings.Values("PersistentBroadcasting.Enabled") = "false"
@@ -87,16 +100,8 @@ End Class
     Seat = New SeatInformation() With {.AssociationName = "ASSOC", .EnvironmentName = "TEST", .VersionName = "1",
       .AppTypeName = "SERVER", .DatabaseName = "CALNENIX", .Login = "ALICE", .InstanceId = 1}
 
-    Call New CALNENIX.DataAccess.ResultSetFactorySetupStrategy().SetUp()
-    Call New DataManager.QueryExecution.MilerelConnectionBuilderSetupStrategy().SetUp()
-    Call New DataAccess.DataAccessServicesSetupStrategy().SetUp()
-    Call New BroadcastingServices.BroadcastingServicesSetupStrategy().SetUp()
-    Call New EmailAndFax.EmailAndFaxServicesSetupStrategy().SetUp()
-    Call New FileUploadDownload.FileUploadDownloadServicesSetupStrategy().SetUp()
-    Call New OnDemandDownloadServices.OnDemandScreenDeliverySetupStrategy().SetUp()
-    Call New OnDemandDownloadServices.ListOfFormsSetupStrategy().SetUp()
-    Call New PublishingServices.PublishingServicesSetupStrategy().SetUp()
-    Call New SecurityManagement.PasswordManipulationServicesStartupStrategy().SetUp()
+    SecureAssemblyLoadingUtility.SecureAssemblyLoadingStrategy = New DummyAssemblyLoadingStrategy()
+    SetUpEnvironmentUtility.SetUp()
   End Sub
 
   <TearDown()> Public Sub RemoveFiles()

@@ -131,7 +131,7 @@ Namespace BroadcastingServices
 				.Add(tableName, "MESSAGE_TEXT", "MESSAGE_TEXT", Message.Message)
 				.Add(tableName, "IS_PRIVATE", "IS_PRIVATE", IIf(Message.IsPrivate, "Y", "N"))
 				.Add(tableName, "SENDER", "SENDER", Message.Sender)
-				.Add(tableName, "RECEIVER", "RECEIVER", Message.Receiver)
+				.Add(tableName, "RECEIVER", "RECEIVER", IIf(Message.Receiver Is Nothing, DBNull.Value, Message.Receiver))
 				.Add(tableName, "TIME_SENT", "TIME_SENT", Message.TimeSent)
 				.Add(tableName, "ADDOPER", "pADDOPER", CType(NetworkAccessToken, IMilerelUserToken).SeatInformation.Login)
 			End With
@@ -194,7 +194,7 @@ Namespace BroadcastingServices
 						msg.Message = CStr(row("MESSAGE_TEXT"))
 						msg.IsPrivate = CBool(IIf(row("IS_PRIVATE") = "Y", True, False))
 						msg.Sender = CStr(row("SENDER"))
-						msg.Receiver = CStr(row("RECEIVER"))
+						msg.Receiver = CStr(IIf(row("RECEIVER") Is DBNull.Value, Nothing, row("RECEIVER")))
 						msg.TimeSent = CDate(IIf(row("TIME_SENT") Is DBNull.Value, Date.Now, row("TIME_SENT")))
 
 						Messages.Add(msg)

@@ -55,7 +55,8 @@ Namespace DataAccess
             Case -2
               Throw New SQLConnectionTimeoutException
             Case Else
-              If ex.Message = "Query with no where clause encountered" Then
+              ' the error's own text: Mono's SqlException.Message repeats it
+              If ex.Errors(0).Message = "Query with no where clause encountered" Then
                 Throw New SQLQueryWithoutWhereClauseException
               End If
 

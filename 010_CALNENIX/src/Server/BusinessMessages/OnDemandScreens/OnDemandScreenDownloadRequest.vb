@@ -115,7 +115,7 @@ Namespace Server.BusinessMessages.OnDemandScreens
                 ' This runs after the screen read, so when both files exist ExpectedSize ends up
                 ' holding the rule file's length.
                 _ExpectedSize = fs.Length
-                _WorkflowRules = New Byte(_ExpectedSize) {}
+                _WorkflowRules = New Byte(_ExpectedSize - 1) {}
                 ' load file content
                 fs.Read(_WorkflowRules, 0, _ExpectedSize)
 
@@ -125,7 +125,7 @@ Namespace Server.BusinessMessages.OnDemandScreens
         Protected Sub SerializeScreenToStream(FullyQualifiedFileName As String)
             Using fs As New System.IO.FileStream(FullyQualifiedFileName, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
                 _ExpectedSize = fs.Length
-                _ScreenAssembly = New Byte(_ExpectedSize) {}
+                _ScreenAssembly = New Byte(_ExpectedSize - 1) {}
 
                 ' load file content
                 fs.Read(_ScreenAssembly, 0, _ExpectedSize)

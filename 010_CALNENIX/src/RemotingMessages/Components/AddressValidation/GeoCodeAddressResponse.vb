@@ -1,4 +1,4 @@
-Namespace Global.CALNENIX.RemotingMessages.Components.AddressValidation
+Namespace RemotingMessages.Components.AddressValidation
 
     ''' <summary>
     ''' The answer to geocoding an address; like ValidateAddressResponse it carries the address back.
