@@ -68,7 +68,7 @@ Imports CALNENIX.Transport.RemoteTransport
   End Sub
 
   ''' <summary>A seat whose user database cannot be reached learns why, instead of getting no answer.</summary>
-  <Test(), Ignore("Until 006 DictionaryBasedMessageDispatchingStrategy passes SqlException on instead of answering Nothing.")>
+  <Test()>
   Public Sub UnreachableUserDatabaseIsReportedToTheClient()
     Dim seat = TestEnvironment.Seat(Users.Login)
     seat.DatabaseName = "DOWN"
@@ -99,7 +99,7 @@ Imports CALNENIX.Transport.RemoteTransport
   End Sub
 
   ''' <summary>The domain controller of the machine's domain is the directory configured for that domain.</summary>
-  <Test(), Ignore("Until 010 WindowsSecurityIntegration.LogonUtility checks the account against the domain's directory off Windows.")>
+  <Test()>
   Public Sub ActiveDirectoryLoginChecksThePasswordWithTheDomain()
     ClientConfig(ldap:=False, activeDirectory:=True)
     Dim login = System.Environment.UserDomainName & "\adam"

@@ -15,7 +15,7 @@ Namespace Server
     gold.ProductId = 8001
     Dim groups As DataTable = gold.getGroupProducts
     Assert.AreEqual("----", groups.Rows(0)("Code"))
-    Dim codes As List(Of String) = groups.AsEnumerable().Select(Function(r) CStr(r("Code"))).ToList()
+    Dim codes As List(Of String) = groups.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Code"))).ToList()
     CollectionAssert.Contains(codes, "8002")
     CollectionAssert.DoesNotContain(codes, "8001")
     CollectionAssert.DoesNotContain(codes, "8003")

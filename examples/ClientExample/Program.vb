@@ -1,5 +1,7 @@
 ''' <summary>
-''' The short client example. Flags open the library dialogs (run under xvfb-run where no display is):
+''' The short client example. Without flags it sets the client up from its App.config (remoting channel, remote
+''' delivery, seat, authentication proxy), logs in as the configured user and pings the server.
+''' Flags open the library dialogs instead (run under xvfb-run where no display is):
 '''   --ping-dialog [host]   CALNENIX.Network.Diagnostics.PingServerDialog (default host 127.0.0.1)
 '''   --encryption-dialog    CALNENIX.Encryption.SimpleEncryptionSetupDialog (reads/saves Encryption.dat beside the exe)
 ''' </summary>
@@ -19,8 +21,18 @@ Module Program
             End Using
             Return 0
         End If
-        Console.WriteLine("usage: ClientExample.exe --ping-dialog [host] | --encryption-dialog")
-        Return 1
+        If args.Length > 0 Then
+            Console.WriteLine("usage: ClientExample.exe [--ping-dialog [host] | --encryption-dialog]")
+            Return 1
+        End If
+
+        CALNENIX.ExecutionEnvironment.Security.SecureAssemblyLoadingUtility.SecureAssemblyLoadingStrategy = New CALNENIX.ExecutionEnvironment.Security.DummyAssemblyLoadingStrategy()
+        CALNENIX.ExecutionEnvironment.SetUpEnvironmentUtility.SetUp()
+        ' The first message through the authentication proxy logs the seat in.
+        Dim reply = CType(CALNENIX.Messaging.Delivery.GlobalMessageDeliveryStrategyContainer.MessageProcessor.ProcessSync(New CALNENIX.Server.ResourceStorage.Ping.PingRequestResponse()), CALNENIX.Server.ResourceStorage.Ping.PingRequestResponse)
+        Dim token = CType(reply.NetworkAccessToken, CALNENIX.Security.Network.NetworkAccessToken)
+        Console.WriteLine("Ping answered for {0}, signed by the server: {1}", token.SeatInformation.Login, token.ServerSideSign IsNot Nothing)
+        Return 0
     End Function
 
 End Module

@@ -62,7 +62,7 @@ Friend NotInheritable Class Catalogs
     End Function
 
     Private Shared Function Connect(file As String) As SqliteConnection
-        Dim conn As New SqliteConnection("Data Source=" & file & ";Version=3")
+        Dim conn As New SqliteConnection("Data Source=" & file & ";Version=3;Journal Mode=WAL")
         conn.Open()
         Using cmd = conn.CreateCommand()
             cmd.CommandText = "PRAGMA busy_timeout=25000; PRAGMA foreign_keys=ON"

@@ -4,8 +4,8 @@ Imports System.Security.Principal
 Namespace WindowsSecurityIntegration
 
   ''' <summary>
-  ''' Logs a Windows account on with its password and impersonates it. Where the Windows logon
-  ''' API is missing (Mono on Linux) the call throws, so no account is ever accepted there.
+  ''' Logs a Windows account on with its password and impersonates it. Off Windows, where the
+  ''' Windows logon API is missing, the password is checked against the domain's directory.
   ''' </summary>
   Public NotInheritable Class LogonUtility
 
@@ -30,6 +30,20 @@ Namespace WindowsSecurityIntegration
       If userName.Contains("\") Then
         domain = userName.Substring(0, userName.IndexOf("\"c))
         account = userName.Substring(userName.IndexOf("\"c) + 1)
+      End If
+
+      ' Off Windows the domain controller is the directory configured for the domain in
+      ' LDAPServers: a bind with the account's password checks it.
+      If System.Environment.OSVersion.Platform <> PlatformID.Win32NT Then
+        Dim server = CALNENIX.Security.LDAPIntegration.LDAPHelper.GetLDAPServer(domain)
+        If server Is Nothing Then Throw New CALNENIX.Security.InvalidLoginException(String.Format("No domain controller is configured for domain {0}.", domain))
+        Dim connection As New System.DirectoryServices.Protocols.LdapConnection(New System.DirectoryServices.Protocols.LdapDirectoryIdentifier(server.ServerName, server.Port))
+        connection.SessionOptions.SecureSocketLayer = server.UseSecureLDAP
+        connection.AuthType = System.DirectoryServices.Protocols.AuthType.Basic
+        connection.Credential = New System.Net.NetworkCredential(account, password, domain)
+        connection.Bind()
+        connection.Dispose()
+        Return WindowsIdentity.GetCurrent().Impersonate()
       End If
 
       Dim token As IntPtr = IntPtr.Zero

@@ -67,13 +67,8 @@ Namespace Security.Authentication
                 cmd.CommandText = strSQL
                 Dim pUserId As IDbDataParameter = ServerUtilityFunctions.CreateCommandParameter(cmd, DbType.String, ParameterDirection.Input, "@USER_ID", 256, seatInformation.Login)
                 reader = cmd.ExecuteReader()
-                ' A user with no history rows gets InvalidLoginException here, not an empty list.
-                If (Not reader.Read()) Then
-                    Throw New CALNENIX.Security.InvalidLoginException("The specified user id was not found in the database.")
-                End If
+                ' A user with no history rows gets an empty list.
                 Dim residList As System.Collections.ArrayList = New Collections.ArrayList()
-                residList.Add(reader("Password"))
-
                 While (reader.Read())
                     residList.Add(reader("Password"))
                 End While

@@ -113,13 +113,14 @@ Namespace Messaging.Dispatching
                 Return consumer.ProcessSync(message)
             Catch ex As SqlException
                 DiagnosticsServices.DiagnosticsLogging.Error(DiagnosticsEventCategory.Application, ex, "A network connectivity issue has been detected. Please retry your operation. If this problem continues then please contact your network administrator.", message.GetType().FullName)
+                Throw
             Catch ex As SocketException
                 DiagnosticsServices.DiagnosticsLogging.Error(DiagnosticsEventCategory.Application, ex, "A network connectivity issue has been detected. Please retry your operation. If this problem continues then please contact your network administrator.", message.GetType().FullName)
+                Throw
             Catch ex As Exception
                 DiagnosticsServices.DiagnosticsLogging.Error(DiagnosticsEventCategory.Application, ex, "An exception occurred while processing {0} message.", message.GetType().FullName)
                 Throw
             End Try
-            Return Nothing
         End Function
     End Class
 

@@ -1,3 +1,4 @@
+-- Run data of the README example, not part of the schema: the stand-in loads it with a second --schema.
 -- The README example's user: login jsmith, password Secret1, in organisation ORG1 / UNIT1.
 -- PASSWORD is HMAC-SHA1 keyed by the UTF-32 password over the UTF-32 login (PasswordHashsumCalculationHelper).
 INSERT INTO PSM_USER (USER_ID, NETWORK_ID, LANGUAGE_CODE, ACTIVE_FLAG) VALUES ('jsmith', NULL, 'EN', 'Y')

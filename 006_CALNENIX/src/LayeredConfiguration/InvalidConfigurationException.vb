@@ -1,8 +1,6 @@
 Imports System.Runtime.Serialization
 
-' TEMPORARY HOME: this missing core type belongs in 006 (006_CALNENIX/src/LayeredConfiguration/); it is
-' here only until 006 has it. Move the file there and delete this copy.
-Namespace Global.CALNENIX.LayeredConfiguration
+Namespace LayeredConfiguration
     ''' <summary>
     ''' A configuration setting is missing or cannot be used.
     ''' </summary>
