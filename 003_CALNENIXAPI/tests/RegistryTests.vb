@@ -1,20 +1,10 @@
 Imports CALNENIX.API.Core
 Imports CALNENIX.Enumerations
 
-Namespace CustomerInfo
-  Public Class Customers
-    Inherits BusinessObjectCollection
-
-    Protected Overrides Function CreateItem(ByVal Row As DataRow) As BusinessObject
-      Return Nothing
-    End Function
-  End Class
-End Namespace
-
 Namespace Customisation.CustomerInfo
   ''' <summary>A customisation of the Customers collection.</summary>
   Public Class Customers
-    Inherits Tests.CustomerInfo.Customers
+    Inherits Global.CALNENIX.API.User.CustomerInfo.Customers
   End Class
 End Namespace
 

@@ -26,6 +26,8 @@ Namespace Server
     Assert.IsTrue(product.UpdateProductSortOrder("<Members><PRODUCT_ID>8003</PRODUCT_ID><PRODUCT_ID>8001</PRODUCT_ID></Members>", "ALICE"))
     Assert.AreEqual(1, CInt(ServerSession.Sql("SELECT SORT_ORDER FROM SELVIBEX WHERE PRODUCT_ID = 8003")))
     Assert.AreEqual(2, CInt(ServerSession.Sql("SELECT SORT_ORDER FROM SELVIBEX WHERE PRODUCT_ID = 8001")))
+    ' saved as by the signed-in user, whoever the argument names
+    Assert.AreEqual(ServerSession.UserId, ServerSession.Sql("SELECT MODOPER FROM SELVIBEX WHERE PRODUCT_ID = 8001"))
   End Sub
 
 End Class

@@ -74,16 +74,30 @@ End Class
   End Function
 
   <TestFixtureSetUp()> Public Sub LogInAndMakeTable()
+    ' The user the tests log in as, made by them in the seat's database: one per test process.
+    Dim login As String = "API" & Process.GetCurrentProcess().Id, password As String = "Secret1"
+    For Each table As String In {"PSM_USER", "PSM_ORGUNIT_MEMBER", "PSM_USER_PASSWORD", "PSM_USER_LOGIN_HISTORY"}
+      Sql("DELETE FROM " & table & " WHERE USER_ID = @u", "@u", login)
+    Next
+    Sql("INSERT INTO PSM_USER (USER_ID, NETWORK_ID, LANGUAGE_CODE, ACTIVE_FLAG) VALUES (@u, NULL, 'EN', 'Y')", "@u", login)
+    Sql("INSERT INTO PSM_ORGUNIT_MEMBER (USER_ID, ORG_ID, ORG_UNIT_ID, DEFAULT_FLAG) VALUES (@u, 'ORG1', 'UNIT1', 'Y')", "@u", login)
+    Sql("INSERT INTO PSM_USER_PASSWORD (USER_ID, PASSWORD) VALUES (@u, @p)", "@u", login,
+        "@p", CALNENIX.Security.PasswordHashsumCalculationHelper.CalculatePasswordDatabaseHashsum(Nothing, login, password))
+
     Dim settings As New ClientSettings
     settings.Values("Remoting.ApplicationServer.URI") = Setting("CALNENIX_SERVER_URI", "tcp://127.0.0.1:8090/MessagingService.rem")
-    settings.Values("SeatInformation.AssociationName") = Setting("CALNENIX_ASSOCIATION", "ASSOC")
-    settings.Values("SeatInformation.EnvironmentName") = Setting("CALNENIX_ENVIRONMENT", "TEST")
-    settings.Values("SeatInformation.VersionName") = Setting("CALNENIX_VERSION", "1")
-    settings.Values("SeatInformation.DatabaseName") = Setting("CALNENIX_DATABASE", "CALNENIX")
-    settings.Values("SeatInformation.AppTypeName") = Setting("CALNENIX_APPTYPE", "CLIENT")
-    settings.Values("SeatInformation.Login") = Setting("CALNENIX_LOGIN", "ALICE")
-    settings.Values("SeatInformation.Password") = Setting("CALNENIX_PASSWORD", "alice-password")
+    settings.Values("SeatInformation.AssociationName") = Setting("CALNENIX_ASSOCIATION", "Demo")
+    settings.Values("SeatInformation.EnvironmentName") = Setting("CALNENIX_ENVIRONMENT", "Dev")
+    settings.Values("SeatInformation.VersionName") = Setting("CALNENIX_VERSION", "1.0")
+    settings.Values("SeatInformation.DatabaseName") = Setting("CALNENIX_DATABASE", "DEMO")
+    settings.Values("SeatInformation.AppTypeName") = Setting("CALNENIX_APPTYPE", "Client")
+    settings.Values("SeatInformation.Login") = login
+    settings.Values("SeatInformation.Password") = password
     GlobalConfigurationSettingsContainer.ConfigurationSettings = settings
+    ' The client's own remoting channel first (any port), as a client's configuration registers it.
+    Dim channel As New XmlDocument()
+    channel.LoadXml("<SetupStrategy><Port>0</Port></SetupStrategy>")
+    Call New CALNENIX.Transport.Tcp.MilerelRemotingChannelSetupStrategy().SetUp(channel.DocumentElement)
     Call New RemoteClientDeliveryStrategySetupStrategy().SetUp()
     Call New ImmediateSeatInformationProviderSetupStrategy().SetUp()
     Call New ClientSideAuthenticationProxySetupStrategy().SetUp()
@@ -96,7 +110,7 @@ End Class
   End Sub
 
   Private Shared Sub Sql(ByVal text As String, ByVal ParamArray namesAndValues() As Object)
-    Using conn As New SqlClient.SqlConnection("Data Source=127.0.0.1," & Setting("CALNENIX_SQL_PORT", "14330") & ";Initial Catalog=CALNENIX;User ID=sa;Password=sa;Encrypt=false")
+    Using conn As New SqlClient.SqlConnection("Data Source=127.0.0.1," & Setting("CALNENIX_SQL_PORT", "14330") & ";Initial Catalog=" & Setting("CALNENIX_DATABASE", "DEMO") & ";User ID=sa;Password=sa;Encrypt=false")
       conn.Open()
       Using cmd As New SqlClient.SqlCommand(text, conn)
         For i = 0 To namesAndValues.Length - 1 Step 2
