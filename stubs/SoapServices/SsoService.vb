@@ -95,6 +95,28 @@ Public Class SsoService
                 If c Is Nothing Then Return {New XElement(Ns + "UserExists", False), SoapServer.Errors(Ns, errs)}
                 Return {New XElement(Ns + "UserExists", True), New XElement(Ns + "UserName", c.UserName), New XElement(Ns + "Email", c.Email), New XElement(Ns + "DisableAccountFlag", c.Disabled)}
 
+            Case "SSOCustomerAuthenticate"
+                If vendorOk Then
+                    c = ByUserName(a("userName"))
+                    If c Is Nothing OrElse c.Password <> a("password") Then
+                        errs.Add("User name " & a("userName") & " or its password is not correct.")
+                    ElseIf c.Disabled Then
+                        errs.Add("The account of user " & a("userName") & " is disabled.")
+                    End If
+                End If
+                Return {SoapServer.Errors(Ns, errs), New XElement(Ns + "Result", errs.Count = 0)}
+
+            Case "SSOCustomerTokenIsValid"
+                If vendorOk Then c = ByToken(a("customerToken"))
+                Return {SoapServer.Errors(Ns, errs), New XElement(Ns + "Valid", c IsNot Nothing)}
+
+            Case "SSOCustomerLogout"
+                If vendorOk Then
+                    c = ByToken(a("customerToken"))
+                    If c Is Nothing Then errs.Add("The customer token is not valid.") Else c.Token = Nothing
+                End If
+                Return SoapServer.Errors(Ns, errs)
+
             Case "SSOCustomerDoesVendorCustomerExist"
                 If vendorOk Then c = ByUserName(a("username"))
                 If c Is Nothing OrElse c.CustomerIdentifier Is Nothing Then Return {New XElement(Ns + "VendorCustomerAlreadyExist", False), SoapServer.Errors(Ns, errs)}

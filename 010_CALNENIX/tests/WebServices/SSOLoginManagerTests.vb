@@ -28,6 +28,28 @@ Public Class SSOLoginManagerTests
     End Sub
 
     <Test()>
+    Public Sub AuthenticateReadByTokenAndLogOut()
+        Dim sso As SSOLoginManager = Manager()
+        Dim ws As New SSOWebService.service With {.Url = SoapStandIn.Url("milerelsso/webservice/service.asmx")}
+        Dim token As String = ws.SSOCustomerRegisterLogin(SoapStandIn.VendorUser, SoapStandIn.VendorPassword, "dgreen", "first-pw", "dgreen@example.org", "", "", True).NewCustomerToken
+        Assert.IsNotNull(token)
+
+        Assert.IsTrue(ws.SSOCustomerAuthenticate(SoapStandIn.VendorUser, SoapStandIn.VendorPassword, "dgreen", "first-pw").Result)
+        Assert.IsTrue(sso.UpdateSSOUserPassword("dgreen@example.org", "second-pw"))
+        Dim wrong As SSOWebService.SSOCustomerAuthenticateResult = ws.SSOCustomerAuthenticate(SoapStandIn.VendorUser, SoapStandIn.VendorPassword, "dgreen", "first-pw")
+        Assert.IsFalse(wrong.Result)
+        StringAssert.Contains("dgreen", wrong.Errors(0))
+
+        Assert.AreEqual("dgreen", sso.SSOCustomerGetByCustomerToken(token).UserName)
+        Assert.IsTrue(sso.VendorSSOCustomerIdentifierSet(token, "000500|0"))
+        Assert.AreEqual("dgreen@example.org", sso.GetSSOLoginInformation("000500|0")(0))
+
+        Assert.IsTrue(ws.SSOCustomerTokenIsValid(SoapStandIn.VendorUser, SoapStandIn.VendorPassword, token).Valid)
+        Assert.IsNull(ws.SSOCustomerLogout(SoapStandIn.VendorUser, SoapStandIn.VendorPassword, token).Errors)
+        Assert.IsFalse(ws.SSOCustomerTokenIsValid(SoapStandIn.VendorUser, SoapStandIn.VendorPassword, token).Valid)
+    End Sub
+
+    <Test()>
     Public Sub CreateWithTakenUserNameReportsTheServiceError()
         Dim sso As SSOLoginManager = Manager()
         Dim message As String = Nothing
