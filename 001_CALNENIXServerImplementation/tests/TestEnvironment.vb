@@ -79,10 +79,10 @@ End Class
                                        .VersionName = Version, .DatabaseName = DatabaseName, .AppTypeName = AppType, .Login = login}
   End Function
 
-  ''' <summary>The installation as the server's installation file holds it, with one salt.</summary>
-  Public Shared Function InstallationXml(ByVal salt As Byte()) As String
+  ''' <summary>The installation as the server's installation file holds it, with one salt (and more server config).</summary>
+  Public Shared Function InstallationXml(ByVal salt As Byte(), Optional ByVal moreServerConfig As String = "") As String
     Dim serverConfig = System.Security.SecurityElement.Escape("<ServerConfig><AutoUpdater ResourceDiscoveryStrategyAssembly=""CALNENIX.Common.dll"" " &
-                                                "ResourceDiscoveryStrategyClassName=""CALNENIX.Server.ResourceStorage.FileSystemStorage.BasicMilerelResourceDiscoveryStrategy""/></ServerConfig>")
+                                                "ResourceDiscoveryStrategyClassName=""CALNENIX.Server.ResourceStorage.FileSystemStorage.BasicMilerelResourceDiscoveryStrategy""/>" & moreServerConfig & "</ServerConfig>")
     Return "<DataSet_Installation xmlns=""http://tempuri.org/DataSet_Installation.xsd"">" &
       "<DataTable_Association><AssociationID>1</AssociationID><AssociationName>" & Association & "</AssociationName><DefaultEnvironmentID>10</DefaultEnvironmentID></DataTable_Association>" &
       "<DataTable_Environment><AssociationID>1</AssociationID><EnvironmentName>" & Environment & "</EnvironmentName><EnvironmentID>10</EnvironmentID></DataTable_Environment>" &
@@ -103,7 +103,9 @@ End Class
     ClientRoot = Path.Combine(WorkFolder, "client")
     Directory.CreateDirectory(Path.Combine(StorageRoot, Snapshot))
     Directory.CreateDirectory(Path.Combine(ClientRoot, Snapshot))
-    File.WriteAllText(Path.Combine(WorkFolder, "installation.xml"), InstallationXml(CALNENIX.Shared.Algorithms.GeneralUtilityFunctions.GenerateSalt()))
+    Dim services = "", serverConfig = ""
+    AddServices(services, serverConfig)
+    File.WriteAllText(Path.Combine(WorkFolder, "installation.xml"), InstallationXml(CALNENIX.Shared.Algorithms.GeneralUtilityFunctions.GenerateSalt(), serverConfig))
     ServerUri = "tcp://127.0.0.1:" & port & "/MessagingService.rem"
 
     Settings.Document.LoadXml("<MilerelSettings><ExecutionEnvironment>" &
@@ -113,7 +115,7 @@ End Class
       Strategy("CALNENIX.Server.Implementation.dll", "CALNENIX.Server.Implementation.Ping.PingServicesSetupStrategy") &
       Strategy("CALNENIX.Server.Implementation.dll", "CALNENIX.Server.Implementation.InstallationDatabase.ClientInstallationInfoRequestConsumerSetupStrategy") &
       Strategy("CALNENIX.Server.Implementation.dll", "CALNENIX.Server.Implementation.AutoUpdater.AutoUpdaterServicesSetupStrategy") &
-      Strategy("CALNENIX.Server.Implementation.dll", "CALNENIX.Server.Implementation.Security.Authentication.AuthenticationServicesSetupStrategy") &
+      Strategy("CALNENIX.Server.Implementation.dll", "CALNENIX.Server.Implementation.Security.Authentication.AuthenticationServicesSetupStrategy") & services &
       Strategy("CALNENIX.Server.Implementation.dll", "CALNENIX.Server.Implementation.Security.Authentication.ServerSideAuthenticationProxySetupStrategy") &
       Strategy("CALNENIX.dll", "CALNENIX.Transport.Tcp.MilerelRemotingChannelSetupStrategy", "<Port>" & port & "</Port><bindTo>127.0.0.1</bindTo>") &
       Strategy("CALNENIX.dll", "CALNENIX.Messaging.ServerSideImplementation.SimpleMessagingServerSetupStrategy") &
@@ -123,7 +125,7 @@ End Class
       Strategy("CALNENIX.Client.Implementation.dll", "CALNENIX.Client.Implementation.AutoUpdater.OnDemand.MilerelOnDemandFileProviderSetupStrategy",
                "<StorageRootFolder>" & ClientRoot & "</StorageRootFolder><SnapshotRelativeUri>" & Snapshot & "</SnapshotRelativeUri>") &
       "</ExecutionEnvironment>" &
-      "<LDAPServers><Server Domain=""" & LdapDomain & """ ServerName=""127.0.0.1"" Port=""" & LdapPort & """ UseSecureLDAP=""false"" LDAPVersion=""3"" UseBasicAuth=""true"" IsActiveDirectory=""false"" SearchFilter=""(uid={0})"" IDAttribute=""uid""/>" &
+      "<LDAPServers><Server Domain=""" & LdapDomain & """ ServerName=""127.0.0.1"" Port=""" & LdapPort & """ UseSecureLDAP=""false"" LDAPVersion=""3"" UseBasicAuth=""true"" IsActiveDirectory=""false"" SearchFilter=""(uid={0})"" IDAttribute=""uid"" BaseDN=""ou=people,dc=example,dc=org""/>" &
       "<Server Domain=""" & System.Environment.UserDomainName & """ ServerName=""127.0.0.1"" Port=""" & LdapPort & """ UseSecureLDAP=""false"" UseBasicAuth=""true"" SearchFilter=""(uid={0})"" IDAttribute=""uid""/></LDAPServers>" &
       "</MilerelSettings>")
     With Settings.Values
@@ -143,6 +145,10 @@ End Class
     SecureAssemblyLoadingUtility.SecureAssemblyLoadingStrategy = New DummyAssemblyLoadingStrategy()
     SetUpEnvironmentUtility.SetUp()
     Users.Create(Users.Login, Users.Password)
+  End Sub
+
+  ''' <summary>A test project that links this file adds the setup strategies of its consumers and its server config here.</summary>
+  Partial Private Shared Sub AddServices(ByRef strategies As String, ByRef serverConfig As String)
   End Sub
 
   Private Shared Function Strategy(ByVal assembly As String, ByVal name As String, Optional ByVal content As String = "") As String

@@ -32,13 +32,13 @@ Imports CALNENIX.Server.BusinessMessages.BroadcastingServices
   End Sub
 
   <Test()> Public Sub Broadcast2_InTheDatabaseMessagesAreStoredAndReadBack()
-    TestEnvironment.Sql("DELETE FROM BROADCAST_MESSAGE WHERE SENDER = @s", "@s", "ALICE")
+    TestEnvironment.Sql(TestEnvironment.DatabaseName, "DELETE FROM BROADCAST_MESSAGE WHERE SENDER = @p0", "ALICE")
     TestEnvironment.Settings.Values("PersistentBroadcasting.Enabled") = "true"
     TestEnvironment.Settings.Values("PersistentBroadcasting.SyncFrequencyMinutes") = "1"
 
     Assert.IsTrue(Broadcast("Stored meeting"))
     Assert.IsTrue(Broadcast("Stored salary", "bob"))
-    Assert.AreEqual(2, CInt(TestEnvironment.Sql("SELECT COUNT(*) FROM BROADCAST_MESSAGE WHERE SENDER = @s", "@s", "ALICE")))
+    Assert.AreEqual(2, CInt(TestEnvironment.Sql(TestEnvironment.DatabaseName, "SELECT COUNT(*) FROM BROADCAST_MESSAGE WHERE SENDER = @p0", "ALICE")))
 
     ' the first receive starts the periodic reload from the table
     Dim bobs As String = Nothing

@@ -52,17 +52,17 @@ End Class
 <TestFixture()> Public Class DataAccessTests
 
   <SetUp()> Public Sub RemoveTestUsers()
-    TestEnvironment.Sql("DELETE FROM PSM_USER WHERE USER_ID LIKE @p", "@p", "DA%")
-    TestEnvironment.Sql("DELETE FROM PSM_USER_PASSWORD WHERE USER_ID LIKE @p", "@p", "DA%")
+    TestEnvironment.Sql(TestEnvironment.DatabaseName, "DELETE FROM PSM_USER WHERE USER_ID LIKE @p0", "DA%")
+    TestEnvironment.Sql(TestEnvironment.DatabaseName, "DELETE FROM PSM_USER_PASSWORD WHERE USER_ID LIKE @p0", "DA%")
     TestEnvironment.Settings.Values.Remove("Diagnostics.TrapMissingWhereClause")
   End Sub
 
   Private Shared Sub AddUser(ByVal id As String)
-    TestEnvironment.Sql("INSERT INTO PSM_USER (USER_ID, ACTIVE_FLAG) VALUES (@id, 'Y')", "@id", id)
+    TestEnvironment.Sql(TestEnvironment.DatabaseName, "INSERT INTO PSM_USER (USER_ID, ACTIVE_FLAG) VALUES (@p0, 'Y')", id)
   End Sub
 
   Private Shared Function CountUsers(ByVal id As String) As Integer
-    Return CInt(TestEnvironment.Sql("SELECT COUNT(*) FROM PSM_USER WHERE USER_ID = @id", "@id", id))
+    Return CInt(TestEnvironment.Sql(TestEnvironment.DatabaseName, "SELECT COUNT(*) FROM PSM_USER WHERE USER_ID = @p0", id))
   End Function
 
   Private Shared Function Insert(ByVal id As String) As IQueryRequest
@@ -128,19 +128,19 @@ End Class
 
   <Test()> Public Sub OldSaveDataRollsBackAllStatementsWhenTheConcurrencyCheckFails()
     AddUser("DA7")
-    TestEnvironment.Sql("INSERT INTO PSM_USER_PASSWORD (USER_ID, CONCURRENCY_ID) VALUES (@id, 1)", "@id", "DA7")
+    TestEnvironment.Sql(TestEnvironment.DatabaseName, "INSERT INTO PSM_USER_PASSWORD (USER_ID, CONCURRENCY_ID) VALUES (@p0, 1)", "DA7")
     Dim deactivate As New RawRequest("U1", "UPDATE PSM_USER SET ACTIVE_FLAG = 'N' WHERE USER_ID = 'DA7'")
 
     Dim stale As New OldSaveDataRequest() With {.Request = New RawRequestSet(deactivate,
       New RawRequest("U2", "UPDATE PSM_USER_PASSWORD SET MODOPER = 'DA' WHERE USER_ID = 'DA7' AND CONCURRENCY_ID = 0"))}
     Assert.Throws(Of CALNENIX.DataAccess.ConcurrencyException)(Sub() TestEnvironment.Send(stale))
-    Assert.AreEqual("Y", TestEnvironment.Sql("SELECT ACTIVE_FLAG FROM PSM_USER WHERE USER_ID = 'DA7'"))
+    Assert.AreEqual("Y", TestEnvironment.Sql(TestEnvironment.DatabaseName, "SELECT ACTIVE_FLAG FROM PSM_USER WHERE USER_ID = 'DA7'"))
 
     Dim current As New OldSaveDataRequest() With {.Request = New RawRequestSet(deactivate,
       New RawRequest("U2", "UPDATE PSM_USER_PASSWORD SET MODOPER = 'DA' WHERE USER_ID = 'DA7' AND CONCURRENCY_ID = 1"))}
     Dim results = CType(TestEnvironment.Send(current), OldSaveDataResponse).Result.Unpack().Tables("Results")
     Assert.AreEqual(New Object() {True, True}, results.Rows.Cast(Of DataRow).Select(Function(r) r("Success")).ToArray())
-    Assert.AreEqual("N", TestEnvironment.Sql("SELECT ACTIVE_FLAG FROM PSM_USER WHERE USER_ID = 'DA7'"))
+    Assert.AreEqual("N", TestEnvironment.Sql(TestEnvironment.DatabaseName, "SELECT ACTIVE_FLAG FROM PSM_USER WHERE USER_ID = 'DA7'"))
   End Sub
 
   <Test()> Public Sub GetNextNumberReturnsIncreasingNumbersPerKey()
@@ -148,7 +148,7 @@ End Class
     Dim second = CType(TestEnvironment.Send(New GetNextNumberRequest() With {.TableName = "DA_ORDERS", .ColumnName = "ORDER_NO"}), GetNextNumberResponse).NextNumber
     Dim other = CType(TestEnvironment.Send(New GetNextNumberRequest() With {.TableName = "DA_ORDERS", .ColumnName = "LINE_NO"}), GetNextNumberResponse).NextNumber
     Assert.AreEqual(first + 1, second)
-    Assert.AreEqual(second, CLng(TestEnvironment.Sql("SELECT LAST_ID FROM NEXT_ID WHERE TABLE_NAME = 'DA_ORDERS' AND COLUMN_NAME = 'ORDER_NO'")))
-    Assert.AreEqual(other, CLng(TestEnvironment.Sql("SELECT LAST_ID FROM NEXT_ID WHERE TABLE_NAME = 'DA_ORDERS' AND COLUMN_NAME = 'LINE_NO'")))
+    Assert.AreEqual(second, CLng(TestEnvironment.Sql(TestEnvironment.DatabaseName, "SELECT LAST_ID FROM NEXT_ID WHERE TABLE_NAME = 'DA_ORDERS' AND COLUMN_NAME = 'ORDER_NO'")))
+    Assert.AreEqual(other, CLng(TestEnvironment.Sql(TestEnvironment.DatabaseName, "SELECT LAST_ID FROM NEXT_ID WHERE TABLE_NAME = 'DA_ORDERS' AND COLUMN_NAME = 'LINE_NO'")))
   End Sub
 End Class

@@ -18,7 +18,7 @@ Imports CALNENIX.Server.BusinessMessages.EmailAndFax
     listener.Start()
     _port = CType(listener.LocalEndpoint, IPEndPoint).Port
     listener.Stop()
-    _mailbox = Path.Combine(TestEnvironment.Root, "mailbox")
+    _mailbox = Path.Combine(TestEnvironment.WorkFolder, "mailbox")
     _sink = Process.Start(New ProcessStartInfo("/usr/bin/python3",
       "-m aiosmtpd -n -l 127.0.0.1:" & _port & " -c aiosmtpd.handlers.Mailbox " & _mailbox) With {.UseShellExecute = False})
     For i = 1 To 100

@@ -17,12 +17,12 @@ Imports CALNENIX.Server.BusinessMessages.FileUploadDownload
   End Function
 
   Private Shared Function DocumentsRoot() As String
-    Return Path.Combine(TestEnvironment.Root, "uploads", "CALNENIX", "doc")
+    Return Path.Combine(TestEnvironment.WorkFolder, "uploads", TestEnvironment.DatabaseName, "doc")
   End Function
 
   <Test()> Public Sub UploadedFileExistsAndMergeMovesItToTheRetainedFolder()
     Upload(UploadResourceType.Images, Path.Combine("C100", "photo.jpg"), "jpeg bytes")
-    Assert.AreEqual("jpeg bytes", File.ReadAllText(Path.Combine(TestEnvironment.Root, "uploads", "CALNENIX", "img", "C100", "photo.jpg")))
+    Assert.AreEqual("jpeg bytes", File.ReadAllText(Path.Combine(TestEnvironment.WorkFolder, "uploads", TestEnvironment.DatabaseName, "img", "C100", "photo.jpg")))
     Assert.IsTrue(Exists(UploadResourceType.Images, "C100", "photo.jpg"))
     Assert.IsFalse(Exists(UploadResourceType.Documents, "C100", "photo.jpg"))
 
@@ -45,7 +45,7 @@ Imports CALNENIX.Server.BusinessMessages.FileUploadDownload
     Upload(UploadResourceType.Images, "logo.png", "first")
     Assert.Throws(Of IOOperationException)(Sub() Upload(UploadResourceType.Images, "logo.png", "second"))
     Upload(UploadResourceType.Images, "logo.png", "third", True)
-    Assert.AreEqual("third", File.ReadAllText(Path.Combine(TestEnvironment.Root, "uploads", "CALNENIX", "img", "logo.png")))
+    Assert.AreEqual("third", File.ReadAllText(Path.Combine(TestEnvironment.WorkFolder, "uploads", TestEnvironment.DatabaseName, "img", "logo.png")))
   End Sub
 
   <Test()> Public Sub PathsLeavingTheUploadRootAreRefused()

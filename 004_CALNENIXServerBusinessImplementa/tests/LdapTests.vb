@@ -23,7 +23,7 @@ Imports CALNENIX.Server.BusinessMessages.DataAccess
   Private Shared Function Lookup(ByVal password As String) As GetLDAPDataResponse
     Return CType(TestEnvironment.Send(New GetLDAPDataRequest() With {.GetTargetOUs = True, .Domain = "example",
       .UserName = "cn=admin,dc=example,dc=org", .Password = CALNENIX.Common.Encryption.Encrypt(password, EncyryptionAlgorithms.TripleDES),
-      .Keyword = "ali", .TargetOU = "ou=people,dc=example,dc=org"}), GetLDAPDataResponse)
+      .Keyword = "alice", .TargetOU = "ou=people,dc=example,dc=org"}), GetLDAPDataResponse)
   End Function
 
   <Test()> Public Sub LookupReturnsTheMatchingUsersAttributes()

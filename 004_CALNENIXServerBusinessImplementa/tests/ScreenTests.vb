@@ -9,7 +9,7 @@ Imports CALNENIX.Server.BusinessMessages.PublishingServices
 <TestFixture()> Public Class ScreenTests
 
   Private Shared Function FormsFolder(ByVal ParamArray parts() As String) As String
-    Return Path.Combine({TestEnvironment.Settings.Values("AutoUpdater.StorageRootFolder"), "ASSOC", "TEST", "Config"}.Concat(parts).ToArray())
+    Return Path.Combine({TestEnvironment.StorageRoot, TestEnvironment.Snapshot, "Config"}.Concat(parts).ToArray())
   End Function
 
   <Test()> Public Sub OnDemandScreenDownloadsOnceAndTheCachedCopyMatchesAfterwards()
@@ -19,18 +19,18 @@ Imports CALNENIX.Server.BusinessMessages.PublishingServices
     File.WriteAllBytes(Path.Combine(folder, "Orders.dll"), assembly)
     File.WriteAllBytes(Path.Combine(folder, "Orders.ruleapp"), New Byte() {1, 2, 3})
 
-    Dim first = CType(TestEnvironment.Send(New OnDemandScreenDownloadRequest("Orders", "Config\Forms\Custom", TestEnvironment.Seat)), OnDemandScreenDownloadResponse)
+    Dim first = CType(TestEnvironment.Send(New OnDemandScreenDownloadRequest("Orders", "Config\Forms\Custom", TestEnvironment.Seat(Users.Login))), OnDemandScreenDownloadResponse)
     CollectionAssert.AreEqual(assembly, first.ScreenAssembly)
     CollectionAssert.AreEqual(New Byte() {1, 2, 3}, first.WorkflowRules)
 
     ' the client keeps the bytes as its local copy and sends that file's hash next time
-    Dim localCopy = Path.Combine(TestEnvironment.Root, "client-Orders.dll")
+    Dim localCopy = Path.Combine(TestEnvironment.WorkFolder, "client-Orders.dll")
     File.WriteAllBytes(localCopy, first.ScreenAssembly)
     Dim hash = New CALNENIX.Common.FileHash().CalculateFileHash(localCopy)
-    Dim second = CType(TestEnvironment.Send(New OnDemandScreenDownloadRequest("Orders", "Config\Forms\Custom", TestEnvironment.Seat, hash)), OnDemandScreenDownloadResponse)
+    Dim second = CType(TestEnvironment.Send(New OnDemandScreenDownloadRequest("Orders", "Config\Forms\Custom", TestEnvironment.Seat(Users.Login), hash)), OnDemandScreenDownloadResponse)
     Assert.IsNull(second.ScreenAssembly)
 
-    Dim list = CType(TestEnvironment.Send(New FormFileListDownloadRequest(ConfigurationLayerType.Custom, TestEnvironment.Seat)), FormFileListDownloadResponse)
+    Dim list = CType(TestEnvironment.Send(New FormFileListDownloadRequest(ConfigurationLayerType.Custom, TestEnvironment.Seat(Users.Login))), FormFileListDownloadResponse)
     CollectionAssert.AreEqual(New String() {"Orders"}, list.ListOfForms)
   End Sub
 

@@ -1,57 +1,23 @@
-Imports System.Xml
-Imports CALNENIX.ApplicationSettings
 Imports CALNENIX.Enumerations.Cryptography
-Imports CALNENIX.ExecutionEnvironment
-Imports CALNENIX.ExecutionEnvironment.Security
 Imports CALNENIX.Messaging.Delivery
 Imports CALNENIX.Server.UniversalPaymentHandler.Messages
 
-''' <summary>Configuration held in memory, naming the setup strategies of the test's server.</summary>
-Public Class TestSettings
-  Implements IConfigurationSettings
-
-  Public ReadOnly Values As New Dictionary(Of String, String)
-  Private ReadOnly _document As New XmlDocument()
-
-  Public Sub New(ByVal milerelSettingsXml As String)
-    _document.LoadXml(milerelSettingsXml)
+''' <summary>
+''' 001's test server (linked TestEnvironment.vb, TestUsers.vb) with the payment services, JetPay as the handler and the
+''' JetComNet stand-in as its gateway.
+''' </summary>
+Partial Public Class TestEnvironment
+  Private Shared Sub AddServices(ByRef strategies As String, ByRef serverConfig As String)
+    strategies &= Strategy("CALNENIX.Server.PaymentHandler.dll", "CALNENIX.Server.PaymentHandler.PaymentServicesSetupStrategy",
+      "<PaymentHandler Name='JETPAY' Path='CALNENIX.Server.PaymentHandler.dll' Class='CALNENIX.Server.PaymentHandler.JetPay'/>")
   End Sub
-
-  Public Function GetValue(ByVal valueName As String) As String Implements IConfigurationSettings.GetValue
-    Dim value As String = Nothing
-    Values.TryGetValue(valueName, value)
-    Return value
-  End Function
-
-  Public Function GetSection(ByVal sectionName As String) As XmlElement Implements IConfigurationSettings.GetSection
-    Return CType(_document.DocumentElement.SelectSingleNode("./" & sectionName), XmlElement)
-  End Function
 End Class
 
 ''' <summary>
-''' Starts the server's dispatcher, the payment services and a TCP channel in this process, and sends the payment requests
-''' through the client's remote delivery strategy, with JetPay as the handler and the JetComNet stand-in as its gateway.
+''' The payment requests go from the client side as the logged-in seat, over TCP, through the server's authentication
+''' proxy to the payment consumer.
 ''' </summary>
 <TestFixture()> Public Class PaymentTests
-
-  <TestFixtureSetUp()> Public Sub StartServer()
-    Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-    listener.Start()
-    Dim port = CType(listener.LocalEndpoint, Net.IPEndPoint).Port
-    listener.Stop()
-    Dim settings As New TestSettings("<MilerelSettings><ExecutionEnvironment>" &
-      "<SetupStrategy Path='CALNENIX.dll' Name='CALNENIX.Messaging.Dispatching.DictionaryBasedMessageDispatchingStrategySetupStrategy'/>" &
-      "<SetupStrategy Path='CALNENIX.Server.PaymentHandler.dll' Name='CALNENIX.Server.PaymentHandler.PaymentServicesSetupStrategy'>" &
-      "<PaymentHandler Name='JETPAY' Path='CALNENIX.Server.PaymentHandler.dll' Class='CALNENIX.Server.PaymentHandler.JetPay'/></SetupStrategy>" &
-      "<SetupStrategy Path='CALNENIX.dll' Name='CALNENIX.Transport.Tcp.MilerelRemotingChannelSetupStrategy'><Port>" & port & "</Port><bindTo>127.0.0.1</bindTo></SetupStrategy>" &
-      "<SetupStrategy Path='CALNENIX.dll' Name='CALNENIX.Messaging.ServerSideImplementation.SimpleMessagingServerSetupStrategy'/>" &
-      "<SetupStrategy Path='CALNENIX.dll' Name='CALNENIX.Transport.RemoteTransport.RemoteClientDeliveryStrategySetupStrategy'/>" &
-      "</ExecutionEnvironment></MilerelSettings>")
-    settings.Values("Remoting.ApplicationServer.URI") = "tcp://127.0.0.1:" & port & "/MessagingService.rem"
-    GlobalConfigurationSettingsContainer.ConfigurationSettings = settings
-    SecureAssemblyLoadingUtility.SecureAssemblyLoadingStrategy = New DummyAssemblyLoadingStrategy()
-    SetUpEnvironmentUtility.SetUp()
-  End Sub
 
   ''' <summary>A request as a client fills it: card number and CVV encrypted, no transaction timeout configured.</summary>
   Private Shared Function Filled(Of T As Request)(ByVal request As T, ByVal cardNumber As String) As T
