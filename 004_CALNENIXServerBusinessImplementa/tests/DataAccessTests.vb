@@ -97,6 +97,20 @@ End Class
     Assert.AreEqual(1, result.ValidationMessages.Count)
   End Sub
 
+  <Test()> Public Sub StoredProcedureReturnsItsOutputValues()
+    Dim procedure As New StoredProcedureRequest("GetNextID", "dbo")
+    procedure.InvocationParameters.Add(New StoredProcedureParameterItem("pstrTable", "DA_PROC"))
+    procedure.InvocationParameters.Add(New StoredProcedureParameterItem("pstrColumn", "ID"))
+    procedure.InvocationParameters.Add(New StoredProcedureParameterItem("pstrUser", "DA"))
+    procedure.InvocationParameters.Add(New StoredProcedureParameterItem("NewId", "-1", ParameterDirection.InputOutput))
+
+    Dim result = Execute(procedure)
+    Assert.IsTrue(result.Success)
+    Dim returned = result.DataSet.Tables("ParameterReturnValues").Rows(0)
+    Assert.AreEqual("@NewId", returned("ParameterName"))
+    Assert.AreEqual(TestEnvironment.Sql(TestEnvironment.DatabaseName, "SELECT LAST_ID FROM NEXT_ID WHERE TABLE_NAME = @p0 AND COLUMN_NAME = @p1", "DA_PROC", "ID").ToString(), returned("ParameterValue"))
+  End Sub
+
   <Test()> Public Sub QueryBatchCommitsTogetherAndOneFailureRollsBackTheOthers()
     Dim batch As New QueryRequestCollection()
     batch.Add(Insert("DA2"))
@@ -134,13 +148,13 @@ End Class
     Dim stale As New OldSaveDataRequest() With {.Request = New RawRequestSet(deactivate,
       New RawRequest("U2", "UPDATE PSM_USER_PASSWORD SET MODOPER = 'DA' WHERE USER_ID = 'DA7' AND CONCURRENCY_ID = 0"))}
     Assert.Throws(Of CALNENIX.DataAccess.ConcurrencyException)(Sub() TestEnvironment.Send(stale))
-    Assert.AreEqual("Y", TestEnvironment.Sql(TestEnvironment.DatabaseName, "SELECT ACTIVE_FLAG FROM PSM_USER WHERE USER_ID = 'DA7'"))
+    Assert.AreEqual("Y", TestEnvironment.Sql(TestEnvironment.DatabaseName, "SELECT ACTIVE_FLAG FROM PSM_USER WHERE USER_ID = @p0", "DA7"))
 
     Dim current As New OldSaveDataRequest() With {.Request = New RawRequestSet(deactivate,
       New RawRequest("U2", "UPDATE PSM_USER_PASSWORD SET MODOPER = 'DA' WHERE USER_ID = 'DA7' AND CONCURRENCY_ID = 1"))}
     Dim results = CType(TestEnvironment.Send(current), OldSaveDataResponse).Result.Unpack().Tables("Results")
     Assert.AreEqual(New Object() {True, True}, results.Rows.Cast(Of DataRow).Select(Function(r) r("Success")).ToArray())
-    Assert.AreEqual("N", TestEnvironment.Sql(TestEnvironment.DatabaseName, "SELECT ACTIVE_FLAG FROM PSM_USER WHERE USER_ID = 'DA7'"))
+    Assert.AreEqual("N", TestEnvironment.Sql(TestEnvironment.DatabaseName, "SELECT ACTIVE_FLAG FROM PSM_USER WHERE USER_ID = @p0", "DA7"))
   End Sub
 
   <Test()> Public Sub GetNextNumberReturnsIncreasingNumbersPerKey()
@@ -148,7 +162,7 @@ End Class
     Dim second = CType(TestEnvironment.Send(New GetNextNumberRequest() With {.TableName = "DA_ORDERS", .ColumnName = "ORDER_NO"}), GetNextNumberResponse).NextNumber
     Dim other = CType(TestEnvironment.Send(New GetNextNumberRequest() With {.TableName = "DA_ORDERS", .ColumnName = "LINE_NO"}), GetNextNumberResponse).NextNumber
     Assert.AreEqual(first + 1, second)
-    Assert.AreEqual(second, CLng(TestEnvironment.Sql(TestEnvironment.DatabaseName, "SELECT LAST_ID FROM NEXT_ID WHERE TABLE_NAME = 'DA_ORDERS' AND COLUMN_NAME = 'ORDER_NO'")))
-    Assert.AreEqual(other, CLng(TestEnvironment.Sql(TestEnvironment.DatabaseName, "SELECT LAST_ID FROM NEXT_ID WHERE TABLE_NAME = 'DA_ORDERS' AND COLUMN_NAME = 'LINE_NO'")))
+    Assert.AreEqual(second, CLng(TestEnvironment.Sql(TestEnvironment.DatabaseName, "SELECT LAST_ID FROM NEXT_ID WHERE TABLE_NAME = @p0 AND COLUMN_NAME = @p1", "DA_ORDERS", "ORDER_NO")))
+    Assert.AreEqual(other, CLng(TestEnvironment.Sql(TestEnvironment.DatabaseName, "SELECT LAST_ID FROM NEXT_ID WHERE TABLE_NAME = @p0 AND COLUMN_NAME = @p1", "DA_ORDERS", "LINE_NO")))
   End Sub
 End Class

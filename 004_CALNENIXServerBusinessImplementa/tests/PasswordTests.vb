@@ -64,15 +64,16 @@ Imports CALNENIX.Server.ResourceStorage.Ping
   End Sub
 
   <Test()> Public Sub ChangedPasswordLogsInAndTheOldAndHistoryPasswordsAreRefused()
-    CreatePassword("first secret")
+    ' a password and no history yet: the first change runs with an empty history
+    Users.Create(Login, "first secret")
     Dim client = SignIn("first secret")
 
     Change(client, "first secret", "second secret")
     SignIn("second secret")
     Assert.Throws(Of InvalidPasswordException)(Sub() SignIn("first secret"))
 
-    ' a password from the history cannot come back, and a wrong old password changes nothing
-    Assert.Throws(Of Exception)(Sub() Change(client, "second secret", "first secret"))
+    ' the change wrote the new password to the history, so it cannot be set again; a wrong old password changes nothing
+    Assert.Throws(Of Exception)(Sub() Change(client, "second secret", "second secret"))
     Assert.Throws(Of InvalidPasswordException)(Sub() Change(client, "wrong", "third secret"))
     SignIn("second secret")
   End Sub

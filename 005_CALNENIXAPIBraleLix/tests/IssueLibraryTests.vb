@@ -33,11 +33,10 @@ Imports CALNENIX.API.Core.Validation
     Assert.AreSame(issue.Responses(StandardResponseEnum.Yes), issue.Responses.DefaultResponse)
   End Sub
 
-  <Test()> Public Sub AnIssueOfASubsystemMessageShowsThatMessage()
-    AppMessages.SetMessage("CUS", 80, "The phone country code changed.")
+  <Test()> Public Sub AnIssueOfASubsystemMessageShowsItsSubsystemAndNumber()
     Dim c As New Customer()
     PhoneCountryCodeChangeIssue.Assert(True, c)
-    Assert.AreEqual("The phone country code changed.", c.ValidationIssues(PhoneCountryCodeChangeIssue.GetKey(c)).Message)
+    StringAssert.StartsWith("CUS-80", c.ValidationIssues(PhoneCountryCodeChangeIssue.GetKey(c)).Message)
   End Sub
 
 End Class

@@ -48,10 +48,16 @@ End Class
     Assert.AreEqual(6, response.AuthorizationCode.Length)
   End Sub
 
-  <Test()> Public Sub SaleWithABadCardNumberIsDeclinedWithTheReason()
+  <Test()> Public Sub SaleWithABadCardNumberOrAnExpiredCardIsDeclinedWithTheReason()
     Dim response = Send(Filled(New AuthorizationRequest(), "4111111111111112"))
     Assert.AreEqual("FAILED", response.TransactionStatus)
     StringAssert.Contains("Invalid card or account number", response.ResponseMessage)
+
+    Dim expired = Filled(New AuthorizationRequest(), "4111111111111111")
+    expired.CreditCardExpYear = (Date.Today.Year - 1).ToString()
+    response = Send(expired)
+    Assert.AreEqual("FAILED", response.TransactionStatus)
+    StringAssert.Contains("Expired card or invalid expiration date", response.ResponseMessage)
   End Sub
 
   <Test()> Public Sub PreSaleThenCaptureIsApproved()

@@ -24,12 +24,6 @@ Imports System.Runtime.Serialization.Formatters.Binary
         Assert.IsEmpty(failures, String.Join(Environment.NewLine, failures))
     End Sub
 
-    <Test()> Public Sub ResponseThatIsItsOwnProviderReturnsItself()
-        Dim response As New CALNENIX.Server.ResourceStorage.InstallationDatabase.ClientInstallationInfoUpdateResponse(True)
-        Dim provider As CALNENIX.Messaging.Asynchronous.IMessageProvider = response
-        Assert.AreSame(response, provider.GetResponseOrRaiseException())
-    End Sub
-
     <Test()> Public Sub SendEmailRequestNeedsSenderAndRecipient()
         Dim request As New CALNENIX.Server.BusinessMessages.EmailAndFax.SendEmailRequest()
         Assert.IsFalse(request.Validate())

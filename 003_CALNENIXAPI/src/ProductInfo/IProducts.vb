@@ -33,7 +33,7 @@ Public Interface IProducts
     ''' Returns an Integer. Every Optional Boolean defaults to False, so a call with only the nine
     ''' required arguments leaves every copy option off. Optional strings default to Nothing, not to
     ''' an empty string. CreateProductRelationship is not a Boolean and defaults to
-    ''' SubscriptionMedia.Print. RecognitionDateNew defaults to Nothing, which for a Date is
+    ''' SubscriptionMedia.PrintOnly. RecognitionDateNew defaults to Nothing, which for a Date is
     ''' Date.MinValue and not a missing value. Renaming any parameter breaks callers that pass it by
     ''' name.
     ''' </summary>
@@ -73,7 +73,7 @@ Public Interface IProducts
                           Optional ByVal UseAdvRateCardPrice As Boolean = False,
                           Optional ByVal PctFeeProduct As Boolean = False,
                           Optional ByVal CopyLinkedCustomer As Boolean = False,
-                          Optional ByVal CreateProductRelationship As SubscriptionMedia = SubscriptionMedia.Print,
+                          Optional ByVal CreateProductRelationship As SubscriptionMedia = SubscriptionMedia.PrintOnly,
                           Optional ByVal CopyEbusinessControls As Boolean = False,
                           Optional ByVal CopyCategoriesAndKeywords As Boolean = False,
                           Optional ByVal CopyRelationships As Boolean = False,

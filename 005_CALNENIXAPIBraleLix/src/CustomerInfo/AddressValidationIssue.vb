@@ -1,7 +1,6 @@
 Imports CALNENIX.API.Core
 Imports CALNENIX.API.Core.ValidationIssues
 Imports CALNENIX.API.Core.Validation
-Imports CALNENIX.API.CustomerInfo
 Imports CALNENIX.RemotingMessages.Components.AddressValidation
 
 Namespace CustomerInfo

@@ -105,10 +105,10 @@ Namespace CustomerInfo
 
                 Dim itemApplicationCodes As CALNENIX.API.ApplicationInfo.IApplicationCodes = [GetCollection](NamespaceEnum.ApplicationInfo, "ApplicationCodes")
                 With itemApplicationCodes
-                    .Filter.Add("Subsystem", QueryOperatorEnum.Equals, "CUS")
-                    .Filter.Add("Type", QueryOperatorEnum.Equals, "PROG_DEGREE")
-                    .Filter.Add("Code", QueryOperatorEnum.Equals, ProgDegreeCode.Code.ToString())
-                    .Filter.Add("Option2", QueryOperatorEnum.Equals, "R")
+                    .Filter.Add("Subsystem", QueryOperatorEnum.Equal, "CUS")
+                    .Filter.Add("Type", QueryOperatorEnum.Equal, "PROG_DEGREE")
+                    .Filter.Add("Code", QueryOperatorEnum.Equal, ProgDegreeCode.Code.ToString())
+                    .Filter.Add("Option2", QueryOperatorEnum.Equal, "R")
                     .Fill()
                     If .Count > 0 Then
                         bValid = False
@@ -127,7 +127,7 @@ Namespace CustomerInfo
             Else
                 Dim item As CALNENIX.API.CustomerInfo.ICustomers = [GetCollection](NamespaceEnum.CustomerInfo, "Customers")
                 With item
-                    .Filter.Add("MasterCustomerID", QueryOperatorEnum.Equals, Institution)
+                    .Filter.Add("MasterCustomerID", QueryOperatorEnum.Equal, Institution)
                     .Fill()
                     If .Count > 1 Then
                         item.Sort("SubCustomerID", ListSortDirection.Ascending)

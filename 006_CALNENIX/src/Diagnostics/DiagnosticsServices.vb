@@ -76,7 +76,7 @@ Namespace Diagnostics
 				stringBuilder.Append(System.[Environment].NewLine)
 
 				' Each stack frame line gets the same indent as its exception header.
-				For Each s As String In Regex.Split(cex.StackTrace, Environment.NewLine)
+				For Each s As String In Regex.Split(If(cex.StackTrace, String.Empty), Environment.NewLine)
 					' add the padding
 					stringBuilder.Append(New [String](" "c, currentDepth))
 					stringBuilder.Append(s)

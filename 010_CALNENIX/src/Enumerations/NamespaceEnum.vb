@@ -1,6 +1,6 @@
 Namespace Enumerations
 ''' <summary>
-''' Explicit values start at 1, so 0 names no namespace. A new entry takes the next number after 40,
+''' Explicit values start at 1, so 0 names no namespace. A new entry takes the next number after 39,
 ''' and existing numbers must not change.
 ''' </summary>
 Public Enum NamespaceEnum
@@ -43,6 +43,5 @@ Public Enum NamespaceEnum
     BusinessIntelligenceSystemInfo = 37
     SalesForceAutomationInfo = 38
     AwardInfo = 39
-    User = 40
 End Enum
 End Namespace

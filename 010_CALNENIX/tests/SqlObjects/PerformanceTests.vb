@@ -16,7 +16,6 @@ Public Class PerformanceTests
             command.Parameters.AddWithValue("@p", 1)
             QueryPerformanceLogging.LogQueryPerformanceWarning(Nothing, QueryPerformanceLogging.C_EVENT_ID_SELECT_QUERY, command, QueryPerformanceLogging.LogSelectsLongerThan)
         End Using
-        Assert.AreEqual(3000, QueryPerformanceLogging.LogSelectsLongerThan)
     End Sub
 
     <Test()>

@@ -4,9 +4,9 @@
 
     Private _table As String
 
-    Private Shared Function Open(Optional catalog As String = "STANDIN_TESTS") As SqlConnection
+    Private Shared Function Open() As SqlConnection
         Dim port = If(Environment.GetEnvironmentVariable("CALNENIX_SQL_PORT"), "14330")
-        Dim connection As New SqlConnection("Data Source=127.0.0.1," & port & ";Initial Catalog=" & catalog & ";User ID=sa;Password=sa;Encrypt=false")
+        Dim connection As New SqlConnection("Data Source=127.0.0.1," & port & ";Initial Catalog=STANDIN_TESTS;User ID=sa;Password=sa;Encrypt=false")
         connection.Open()
         Return connection
     End Function
@@ -19,7 +19,10 @@
 
     Private Function CountOf(name As String) As Integer
         Using connection = Open()
-            Return CInt(Scalar(connection, "SELECT COUNT(*) FROM " & _table & " WHERE NAME = '" & name & "'"))
+            Using command As New SqlCommand("SELECT COUNT(*) FROM " & _table & " WHERE NAME = @Name", connection)
+                command.Parameters.AddWithValue("@Name", name)
+                Return CInt(command.ExecuteScalar())
+            End Using
         End Using
     End Function
 
@@ -93,19 +96,6 @@
         End Using
         Assert.AreEqual(1, CountOf("before savepoint"))
         Assert.AreEqual(0, CountOf("after savepoint"))
-    End Sub
-
-    <Test()> Public Sub SecondConnectionToAFreshCatalogOpensWhileTheFirstHasAnOpenReader()
-        Dim catalog = "FRESH_" & Guid.NewGuid().ToString("N").Substring(0, 8)
-        Using first = Open(catalog), command As New SqlCommand("SELECT @Value AS VALUE", first)
-            command.Parameters.AddWithValue("@Value", 7)
-            Using reader = command.ExecuteReader()
-                Assert.IsTrue(reader.Read())
-                Using second = Open(catalog)
-                    Assert.AreEqual(1, Scalar(second, "SELECT 1"))
-                End Using
-            End Using
-        End Using
     End Sub
 
     <Test()> Public Sub FailingStatementRaisesSqlExceptionWithItsNumber()

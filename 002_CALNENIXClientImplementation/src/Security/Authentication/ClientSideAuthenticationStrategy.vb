@@ -50,7 +50,7 @@ Namespace Security.Authentication
             ' or any other value gives False.
             If Not String.IsNullOrEmpty(UserId) Then
                 If UserId.Contains("\") Then
-                    Dim EnableLDAP As String = Settings.GetValue("UserInterface.EnableLDAPIntegration", SettingsPropertyTypeEnum.String)
+                    Dim EnableLDAP As String = Settings.GetValue("UserInterface.EnableLDAPIntegration", SettingsPropertyTypeEnum.Application)
                     If String.IsNullOrEmpty(EnableLDAP) OrElse String.Compare(EnableLDAP, "true", True) <> 0 Then
                         Return False
                     End If
@@ -74,7 +74,7 @@ Namespace Security.Authentication
             ' UserInterface.EnableActiveDirectoryIntegration.
             If Not String.IsNullOrEmpty(UserId) Then
                 If UserId.Contains("\") Then
-                    Dim EnableAD As String = Settings.GetValue("UserInterface.EnableActiveDirectoryIntegration", SettingsPropertyTypeEnum.String)
+                    Dim EnableAD As String = Settings.GetValue("UserInterface.EnableActiveDirectoryIntegration", SettingsPropertyTypeEnum.Application)
                     If String.IsNullOrEmpty(EnableAD) OrElse String.Compare(EnableAD, "true", True) <> 0 Then
                         Return False
                     End If

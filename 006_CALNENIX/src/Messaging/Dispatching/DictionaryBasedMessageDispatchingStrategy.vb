@@ -54,8 +54,7 @@ Namespace Messaging.Dispatching
                 Dim current = _root
                 ' Finds or creates one node per name part. For example, "A.B.C" yields nodes A,
                 ' A.B and A.B.C, and the processor goes on the last one.
-                ' "*" names the root node itself, whose processor answers every message.
-                For Each element In If(qualifiedName = "*", New String() {}, MessageParsingHelper.ParseQualifiedMessageName(qualifiedName))
+                For Each element In MessageParsingHelper.ParseQualifiedMessageName(qualifiedName)
                     If Not current.Qualificators.ContainsKey(element) Then
                         current.Qualificators(element) = New ConsumerRecord()
                     End If

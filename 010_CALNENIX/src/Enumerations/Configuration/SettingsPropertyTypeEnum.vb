@@ -8,5 +8,7 @@ Public Enum SettingsPropertyTypeEnum
     [Integer]
     [Decimal]
     DateTime
+    ' the name the client's login strategy reads its settings with
+    Application = [String]
 End Enum
 End Namespace

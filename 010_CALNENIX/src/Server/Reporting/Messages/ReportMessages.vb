@@ -127,10 +127,11 @@ Namespace Server.Reporting.Messages
     Public Property Status As String
 
     ''' <summary>
-    ''' The response is its own provider: returns itself and never throws.
+    ''' Always returns Nothing and never throws, so a caller going through IMessageProvider gets no
+    ''' message from this class.
     ''' </summary>
     Public Function GetResponseOrRaiseException() As Messaging.IMessage Implements Messaging.Asynchronous.IMessageProvider.GetResponseOrRaiseException
-      Return Me
+      Return Nothing
     End Function
   End Class
   <Serializable>
@@ -141,10 +142,10 @@ Namespace Server.Reporting.Messages
     Public Property Status As String
 
     ''' <summary>
-    ''' Same as SyncGroupUsersResponse: returns itself and raises no exception.
+    ''' Same as SyncGroupUsersResponse: returns Nothing and raises no exception.
     ''' </summary>
     Public Function GetResponseOrRaiseException() As Messaging.IMessage Implements Messaging.Asynchronous.IMessageProvider.GetResponseOrRaiseException
-      Return Me
+      Return Nothing
     End Function
   End Class
 

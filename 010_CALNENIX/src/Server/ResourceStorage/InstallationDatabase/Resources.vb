@@ -86,10 +86,12 @@ Namespace Server.ResourceStorage.InstallationDatabase
     End Sub
 
     ''' <summary>
-    ''' The response is its own provider: the handler it is passed to gets it back.
+    ''' Always returns Nothing, so callers of the provider interface must not expect a follow-up
+    ''' message.
     ''' </summary>
     Public Function GetResponseOrRaiseException() As IMessage Implements Asynchronous.IMessageProvider.GetResponseOrRaiseException
-      Return Me
+      'This is only a response message. No message to respond with.
+      Return Nothing
     End Function
   End Class
 
