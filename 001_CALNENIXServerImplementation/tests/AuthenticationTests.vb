@@ -81,11 +81,11 @@ Imports CALNENIX.Transport.RemoteTransport
     For attempt = 1 To 6
       Assert.Throws(Of InvalidPasswordException)(Sub() Ping(Users.Client("locky", "Wrong1")))
     Next
-    Assert.AreEqual(6, TestEnvironment.Sql(TestEnvironment.DatabaseName, "SELECT COUNT(*) FROM PSM_USER_LOGIN_HISTORY WHERE USER_ID = 'locky' AND SUCCESSFUL_FLAG = 'N'"))
+    Assert.AreEqual(6, TestEnvironment.Sql(TestEnvironment.DatabaseName, "SELECT COUNT(*) FROM PSM_USER_LOGIN_HISTORY WHERE USER_ID = @p0 AND SUCCESSFUL_FLAG = @p1", "locky", "N"))
 
     Dim ex = Assert.Throws(Of Exception)(Sub() Ping(Users.Client("locky", "Right1")))
     StringAssert.Contains("locked", ex.Message)
-    Assert.AreEqual("Y", TestEnvironment.Sql(TestEnvironment.DatabaseName, "SELECT LOCKED_FLAG FROM PSM_USER WHERE USER_ID = 'locky'"))
+    Assert.AreEqual("Y", TestEnvironment.Sql(TestEnvironment.DatabaseName, "SELECT LOCKED_FLAG FROM PSM_USER WHERE USER_ID = @p0", "locky"))
   End Sub
 
   <Test()> Public Sub LdapLoginChecksThePasswordInTheDirectory()

@@ -45,12 +45,12 @@ Imports CALNENIX.Server.ResourceStorage.InstallationDatabase
     For Each table In New String() {"INST_USERDATABASE", "INST_SALT", "INST_DATABASE", "INST_APPINSTANCE", "INST_APPTYPE", "INST_VERSION", "INST_ENVIRONMENT", "INST_ASSOCIATION"}
       TestEnvironment.Sql(db, "DELETE FROM " & table)
     Next
-    TestEnvironment.Sql(db, "INSERT INTO INST_ASSOCIATION (AssociationID, AssociationName, DefaultEnvironmentID) VALUES (2, 'Sqlassoc', 20)")
-    TestEnvironment.Sql(db, "INSERT INTO INST_ENVIRONMENT (EnvironmentID, AssociationID, EnvironmentName) VALUES (20, 2, @p0)", TestEnvironment.Environment)
-    TestEnvironment.Sql(db, "INSERT INTO INST_VERSION (VersionID, EnvironmentID, AssociationID, VersionName) VALUES (200, 20, 2, @p0)", TestEnvironment.Version)
-    TestEnvironment.Sql(db, "INSERT INTO INST_APPTYPE (AppTypeID, EnvironmentID, AssociationID, AppTypeName) VALUES (6, 20, 2, @p0)", TestEnvironment.AppType)
-    TestEnvironment.Sql(db, "INSERT INTO INST_APPINSTANCE (AssociationID, EnvironmentID, VersionID, AppTypeID, FullRelativeUri) VALUES (2, 20, 200, 6, 'Sqlassoc/Dev')")
-    TestEnvironment.Sql(db, "INSERT INTO INST_DATABASE (DatabaseID, EnvironmentID, AssociationID, VersionID, DatabaseName, ConnectionString) VALUES (2000, 20, 2, 200, 'SQLDB', 'Data Source=127.0.0.1')")
+    TestEnvironment.Sql(db, "INSERT INTO INST_ASSOCIATION (AssociationID, AssociationName, DefaultEnvironmentID) VALUES (@p0, @p1, @p2)", 2, "Sqlassoc", 20)
+    TestEnvironment.Sql(db, "INSERT INTO INST_ENVIRONMENT (EnvironmentID, AssociationID, EnvironmentName) VALUES (@p0, @p1, @p2)", 20, 2, TestEnvironment.Environment)
+    TestEnvironment.Sql(db, "INSERT INTO INST_VERSION (VersionID, EnvironmentID, AssociationID, VersionName) VALUES (@p0, @p1, @p2, @p3)", 200, 20, 2, TestEnvironment.Version)
+    TestEnvironment.Sql(db, "INSERT INTO INST_APPTYPE (AppTypeID, EnvironmentID, AssociationID, AppTypeName) VALUES (@p0, @p1, @p2, @p3)", 6, 20, 2, TestEnvironment.AppType)
+    TestEnvironment.Sql(db, "INSERT INTO INST_APPINSTANCE (AssociationID, EnvironmentID, VersionID, AppTypeID, FullRelativeUri) VALUES (@p0, @p1, @p2, @p3, @p4)", 2, 20, 200, 6, "Sqlassoc/Dev")
+    TestEnvironment.Sql(db, "INSERT INTO INST_DATABASE (DatabaseID, EnvironmentID, AssociationID, VersionID, DatabaseName, ConnectionString) VALUES (@p0, @p1, @p2, @p3, @p4, @p5)", 2000, 20, 2, 200, "SQLDB", "Data Source=127.0.0.1")
 
     Dim fileInfo = GlobalInstallationInfoContainer.Instance.DataSet_Installation
     Dim fileLoader = GlobalInstallationInfoLoadingStrategyContainer.InstallationInfoLoader
@@ -88,7 +88,7 @@ Imports CALNENIX.Server.ResourceStorage.InstallationDatabase
     Dim reply = GlobalMessageDeliveryStrategyContainer.MessageProcessor.ProcessSync(New ClientInstallationInfoUpdateRequest() With {.UserId = "NEWUSER", .Operation = "ADD", .AccountExpirationDate = New Date(2030, 1, 31)})
     Assert.IsTrue(CType(reply, ClientInstallationInfoUpdateResponse).Success)
     Assert.AreEqual(1, GlobalInstallationInfoContainer.Instance.DataSet_Installation.DataTable_UserDatabase.Select("User_ID = 'NEWUSER'").Length)
-    Assert.AreEqual(1000, TestEnvironment.Sql("CALNENIX_INSTALLATION", "SELECT DatabaseID FROM INST_USERDATABASE WHERE User_ID = 'NEWUSER'"))
+    Assert.AreEqual(1000, TestEnvironment.Sql("CALNENIX_INSTALLATION", "SELECT DatabaseID FROM INST_USERDATABASE WHERE User_ID = @p0", "NEWUSER"))
 
     ' The consumer's asynchronous form answers through the handler with a provider of the response.
     Dim request As New ClientInstallationInfoUpdateRequest() With {.UserId = "NEWUSER", .Operation = "DELETE",
@@ -96,6 +96,6 @@ Imports CALNENIX.Server.ResourceStorage.InstallationDatabase
     Dim handler As New WaitingHandler()
     Call New ClientInstallationInfoUpdateRequestConsumer().ProcessAsync(request, handler)
     Assert.IsTrue(CType(handler.Provider.GetResponseOrRaiseException(), ClientInstallationInfoUpdateResponse).Success)
-    Assert.IsNull(TestEnvironment.Sql("CALNENIX_INSTALLATION", "SELECT DatabaseID FROM INST_USERDATABASE WHERE User_ID = 'NEWUSER'"))
+    Assert.IsNull(TestEnvironment.Sql("CALNENIX_INSTALLATION", "SELECT DatabaseID FROM INST_USERDATABASE WHERE User_ID = @p0", "NEWUSER"))
   End Sub
 End Class

@@ -37,8 +37,8 @@ Public Class Users
     For Each table In New String() {"PSM_USER", "PSM_ORGUNIT_MEMBER", "PSM_USER_PASSWORD", "PSM_USER_LOGIN_HISTORY"}
       TestEnvironment.Sql(db, "DELETE FROM " & table & " WHERE USER_ID = @p0", userId)
     Next
-    TestEnvironment.Sql(db, "INSERT INTO PSM_USER (USER_ID, NETWORK_ID, LANGUAGE_CODE, ACTIVE_FLAG) VALUES (@p0, @p1, 'EN', 'Y')", userId, networkId)
-    TestEnvironment.Sql(db, "INSERT INTO PSM_ORGUNIT_MEMBER (USER_ID, ORG_ID, ORG_UNIT_ID, DEFAULT_FLAG) VALUES (@p0, 'ORG1', 'UNIT1', 'Y')", userId)
+    TestEnvironment.Sql(db, "INSERT INTO PSM_USER (USER_ID, NETWORK_ID, LANGUAGE_CODE, ACTIVE_FLAG) VALUES (@p0, @p1, @p2, @p3)", userId, networkId, "EN", "Y")
+    TestEnvironment.Sql(db, "INSERT INTO PSM_ORGUNIT_MEMBER (USER_ID, ORG_ID, ORG_UNIT_ID, DEFAULT_FLAG) VALUES (@p0, @p1, @p2, @p3)", userId, "ORG1", "UNIT1", "Y")
     If password IsNot Nothing Then
       TestEnvironment.Sql(db, "INSERT INTO PSM_USER_PASSWORD (USER_ID, PASSWORD) VALUES (@p0, @p1)", userId,
                           PasswordHashsumCalculationHelper.CalculatePasswordDatabaseHashsum(Nothing, userId, password))

@@ -58,7 +58,7 @@ End Class
   End Sub
 
   Private Shared Sub AddUser(ByVal id As String)
-    TestEnvironment.Sql(TestEnvironment.DatabaseName, "INSERT INTO PSM_USER (USER_ID, ACTIVE_FLAG) VALUES (@p0, 'Y')", id)
+    TestEnvironment.Sql(TestEnvironment.DatabaseName, "INSERT INTO PSM_USER (USER_ID, ACTIVE_FLAG) VALUES (@p0, @p1)", id, "Y")
   End Sub
 
   Private Shared Function CountUsers(ByVal id As String) As Integer
@@ -142,7 +142,7 @@ End Class
 
   <Test()> Public Sub OldSaveDataRollsBackAllStatementsWhenTheConcurrencyCheckFails()
     AddUser("DA7")
-    TestEnvironment.Sql(TestEnvironment.DatabaseName, "INSERT INTO PSM_USER_PASSWORD (USER_ID, CONCURRENCY_ID) VALUES (@p0, 1)", "DA7")
+    TestEnvironment.Sql(TestEnvironment.DatabaseName, "INSERT INTO PSM_USER_PASSWORD (USER_ID, CONCURRENCY_ID) VALUES (@p0, @p1)", "DA7", 1)
     Dim deactivate As New RawRequest("U1", "UPDATE PSM_USER SET ACTIVE_FLAG = 'N' WHERE USER_ID = 'DA7'")
 
     Dim stale As New OldSaveDataRequest() With {.Request = New RawRequestSet(deactivate,

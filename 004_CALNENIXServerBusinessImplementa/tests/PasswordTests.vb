@@ -97,7 +97,7 @@ Imports CALNENIX.Server.ResourceStorage.Ping
     CreatePassword("first secret")
     Dim client = SignIn("first secret")
     Dim loginId = CType(client.CurrentNetworkAccessToken, NetworkAccessToken).SeatInformation.InstanceId
-    TestEnvironment.Sql(TestEnvironment.DatabaseName, "INSERT INTO PSM_USER_LOGIN_HISTORY (PSM_USER_LOGIN_HISTORY_ID, USER_ID, LOGIN_TIMESTAMP, CONCURRENCY_ID) VALUES (@p0, @p1, DATEADD(DAY, -30, GETDATE()), 0)", loginId + 1000, Login)
+    TestEnvironment.Sql(TestEnvironment.DatabaseName, "INSERT INTO PSM_USER_LOGIN_HISTORY (PSM_USER_LOGIN_HISTORY_ID, USER_ID, LOGIN_TIMESTAMP, CONCURRENCY_ID) VALUES (@p0, @p1, DATEADD(DAY, -30, GETDATE()), @p2)", loginId + 1000, Login, 0)
     Dim logout = New Date(2026, 3, 4, 17, 30, 0)
 
     Dim response = CType(TestEnvironment.Send(New UpdateStatisticsRequest() With {.Login = Login, .LogoutTime = logout, .UpdateLogoutTimeFlag = True}, client), UpdateStatisticsResponse)

@@ -10,13 +10,13 @@ Namespace Server
 <TestFixture()> Public Class CustomerTests
 
   <TestFixtureSetUp()> Public Sub AddCustomersAndCodes()
-    ServerSession.Sql("DELETE FROM CUSTOMER WHERE MASTER_CUSTOMER_ID LIKE 'T5%'")
-    ServerSession.Sql("INSERT INTO CUSTOMER (MASTER_CUSTOMER_ID, SUB_CUSTOMER_ID, LABEL_NAME, CUSTOMER_STATUS_CODE) VALUES ('T5DOC', 0, 'Dr Ada Doe', 'ACTIVE')")
-    ServerSession.Sql("INSERT INTO CUSTOMER (MASTER_CUSTOMER_ID, SUB_CUSTOMER_ID, LABEL_NAME, CUSTOMER_STATUS_CODE) VALUES ('T5UNI', 0, 'Oslo University', 'ACTIVE')")
-    ServerSession.Sql("INSERT INTO CUSTOMER (MASTER_CUSTOMER_ID, SUB_CUSTOMER_ID, LABEL_NAME, CUSTOMER_STATUS_CODE) VALUES ('T5OLD', 0, 'Old Member', 'INACTIVE')")
-    ServerSession.Sql("DELETE FROM APP_CODE WHERE SUBSYSTEM = 'CUS' AND TYPE = 'PROG_DEGREE'")
-    ServerSession.Sql("INSERT INTO APP_CODE (SUBSYSTEM, TYPE, CODE, DESCRIPTION, OPTION_2) VALUES ('CUS', 'PROG_DEGREE', 'PHD', 'Doctorate', 'R')")
-    ServerSession.Sql("INSERT INTO APP_CODE (SUBSYSTEM, TYPE, CODE, DESCRIPTION, OPTION_2) VALUES ('CUS', 'PROG_DEGREE', 'BSC', 'Bachelor', NULL)")
+    ServerSession.Sql("DELETE FROM CUSTOMER WHERE MASTER_CUSTOMER_ID LIKE @id", "@id", "T5%")
+    ServerSession.Sql("INSERT INTO CUSTOMER (MASTER_CUSTOMER_ID, SUB_CUSTOMER_ID, LABEL_NAME, CUSTOMER_STATUS_CODE) VALUES (@id, @sub, @name, @status)", "@id", "T5DOC", "@sub", 0, "@name", "Dr Ada Doe", "@status", "ACTIVE")
+    ServerSession.Sql("INSERT INTO CUSTOMER (MASTER_CUSTOMER_ID, SUB_CUSTOMER_ID, LABEL_NAME, CUSTOMER_STATUS_CODE) VALUES (@id, @sub, @name, @status)", "@id", "T5UNI", "@sub", 0, "@name", "Oslo University", "@status", "ACTIVE")
+    ServerSession.Sql("INSERT INTO CUSTOMER (MASTER_CUSTOMER_ID, SUB_CUSTOMER_ID, LABEL_NAME, CUSTOMER_STATUS_CODE) VALUES (@id, @sub, @name, @status)", "@id", "T5OLD", "@sub", 0, "@name", "Old Member", "@status", "INACTIVE")
+    ServerSession.Sql("DELETE FROM APP_CODE WHERE SUBSYSTEM = @sub AND TYPE = @type", "@sub", "CUS", "@type", "PROG_DEGREE")
+    ServerSession.Sql("INSERT INTO APP_CODE (SUBSYSTEM, TYPE, CODE, DESCRIPTION, OPTION_2) VALUES (@sub, @type, @code, @desc, @opt)", "@sub", "CUS", "@type", "PROG_DEGREE", "@code", "PHD", "@desc", "Doctorate", "@opt", "R")
+    ServerSession.Sql("INSERT INTO APP_CODE (SUBSYSTEM, TYPE, CODE, DESCRIPTION, OPTION_2) VALUES (@sub, @type, @code, @desc, NULL)", "@sub", "CUS", "@type", "PROG_DEGREE", "@code", "BSC", "@desc", "Bachelor")
   End Sub
 
   Private Shared Function LoadCustomer(ByVal masterCustomerId As String) As Customer

@@ -6,11 +6,11 @@ Namespace Server
 <TestFixture()> Public Class OrderAndParameterTests
 
   <TestFixtureSetUp()> Public Sub AddParametersAndLayouts()
-    ServerSession.Sql("DELETE FROM APP_PARAMETER WHERE SUBSYSTEM = 'USR' AND PARAMETER_NAME IN ('ORD660_DONATION_REPORT', 'T5_PARAMETER')")
-    ServerSession.Sql("INSERT INTO APP_PARAMETER (SUBSYSTEM, PARAMETER_NAME, PARAMETER_VALUE) VALUES ('USR', 'ORD660_DONATION_REPORT', 'ORD660_Gift.RPT')")
-    ServerSession.Sql("INSERT INTO APP_PARAMETER (SUBSYSTEM, PARAMETER_NAME, PARAMETER_VALUE) VALUES ('USR', 'T5_PARAMETER', '42')")
-    ServerSession.Sql("DELETE FROM ORD660_FORMAT_MAP WHERE ORGANIZATION_ID = 'T5ORG'")
-    ServerSession.Sql("INSERT INTO ORD660_FORMAT_MAP (ORGANIZATION_ID, ORGANIZATION_UNIT_ID, SUBSYSTEM, OUTPUT_TYPE, REPORT_DEFINITION_FILE) VALUES ('T5ORG', 'T5UNIT', 'ALL', 'INV', 'ORD001.RPT')")
+    ServerSession.Sql("DELETE FROM APP_PARAMETER WHERE SUBSYSTEM = @sub AND PARAMETER_NAME IN (@report, @other)", "@sub", "USR", "@report", "ORD660_DONATION_REPORT", "@other", "T5_PARAMETER")
+    ServerSession.Sql("INSERT INTO APP_PARAMETER (SUBSYSTEM, PARAMETER_NAME, PARAMETER_VALUE) VALUES (@sub, @name, @value)", "@sub", "USR", "@name", "ORD660_DONATION_REPORT", "@value", "ORD660_Gift.RPT")
+    ServerSession.Sql("INSERT INTO APP_PARAMETER (SUBSYSTEM, PARAMETER_NAME, PARAMETER_VALUE) VALUES (@sub, @name, @value)", "@sub", "USR", "@name", "T5_PARAMETER", "@value", "42")
+    ServerSession.Sql("DELETE FROM ORD660_FORMAT_MAP WHERE ORGANIZATION_ID = @org", "@org", "T5ORG")
+    ServerSession.Sql("INSERT INTO ORD660_FORMAT_MAP (ORGANIZATION_ID, ORGANIZATION_UNIT_ID, SUBSYSTEM, OUTPUT_TYPE, REPORT_DEFINITION_FILE) VALUES (@org, @unit, @sub, @type, @file)", "@org", "T5ORG", "@unit", "T5UNIT", "@sub", "ALL", "@type", "INV", "@file", "ORD001.RPT")
   End Sub
 
   Private Shared Function Layout(ByVal printRequest As String) As String

@@ -6,9 +6,9 @@ Namespace Server
 <TestFixture()> Public Class OrderReportTests
 
   <TestFixtureSetUp()> Public Sub AddLayout()
-    ServerSession.Sql("DELETE FROM APP_PARAMETER WHERE SUBSYSTEM = 'USR' AND PARAMETER_NAME = 'ORD660_DONATION_REPORT'")
-    ServerSession.Sql("DELETE FROM ORD660_FORMAT_MAP WHERE ORGANIZATION_ID = 'T7ORG'")
-    ServerSession.Sql("INSERT INTO ORD660_FORMAT_MAP (ORGANIZATION_ID, ORGANIZATION_UNIT_ID, SUBSYSTEM, OUTPUT_TYPE, REPORT_DEFINITION_FILE) VALUES ('T7ORG', 'T7UNIT', 'ALL', 'INV', 'ORD001.rpt')")
+    ServerSession.Sql("DELETE FROM APP_PARAMETER WHERE SUBSYSTEM = @sub AND PARAMETER_NAME = @name", "@sub", "USR", "@name", "ORD660_DONATION_REPORT")
+    ServerSession.Sql("DELETE FROM ORD660_FORMAT_MAP WHERE ORGANIZATION_ID = @org", "@org", "T7ORG")
+    ServerSession.Sql("INSERT INTO ORD660_FORMAT_MAP (ORGANIZATION_ID, ORGANIZATION_UNIT_ID, SUBSYSTEM, OUTPUT_TYPE, REPORT_DEFINITION_FILE) VALUES (@org, @unit, @sub, @type, @file)", "@org", "T7ORG", "@unit", "T7UNIT", "@sub", "ALL", "@type", "INV", "@file", "ORD001.rpt")
   End Sub
 
   <Test()> Public Sub IvrAndDonationInvoicesArePrintedWithTheirOwnLayouts()

@@ -4,10 +4,10 @@ Namespace Server
 <TestFixture()> Public Class ProductTests
 
   <TestFixtureSetUp()> Public Sub AddProducts()
-    ServerSession.Sql("DELETE FROM SELVIBEX WHERE PRODUCT_ID BETWEEN 8001 AND 8003")
-    ServerSession.Sql("INSERT INTO SELVIBEX (PRODUCT_ID, SHORT_NAME, USR_ISGROUP_FLAG) VALUES (8001, 'Gold Group', 'Y')")
-    ServerSession.Sql("INSERT INTO SELVIBEX (PRODUCT_ID, SHORT_NAME, USR_ISGROUP_FLAG) VALUES (8002, 'Silver Group', 'Y')")
-    ServerSession.Sql("INSERT INTO SELVIBEX (PRODUCT_ID, SHORT_NAME, USR_ISGROUP_FLAG) VALUES (8003, 'Journal', 'N')")
+    ServerSession.Sql("DELETE FROM SELVIBEX WHERE PRODUCT_ID BETWEEN @first AND @last", "@first", 8001, "@last", 8003)
+    ServerSession.Sql("INSERT INTO SELVIBEX (PRODUCT_ID, SHORT_NAME, USR_ISGROUP_FLAG) VALUES (@id, @name, @group)", "@id", 8001, "@name", "Gold Group", "@group", "Y")
+    ServerSession.Sql("INSERT INTO SELVIBEX (PRODUCT_ID, SHORT_NAME, USR_ISGROUP_FLAG) VALUES (@id, @name, @group)", "@id", 8002, "@name", "Silver Group", "@group", "Y")
+    ServerSession.Sql("INSERT INTO SELVIBEX (PRODUCT_ID, SHORT_NAME, USR_ISGROUP_FLAG) VALUES (@id, @name, @group)", "@id", 8003, "@name", "Journal", "@group", "N")
   End Sub
 
   <Test()> Public Sub AProductListsTheOtherGroupsAfterASelectRow()
@@ -24,10 +24,10 @@ Namespace Server
   <Test()> Public Sub TheSortOrderOfTheProductsGivenIsSaved()
     Dim product As New CALNENIX.API.CynoNia.ProductInfo.Product()
     Assert.IsTrue(product.UpdateProductSortOrder("<Members><PRODUCT_ID>8003</PRODUCT_ID><PRODUCT_ID>8001</PRODUCT_ID></Members>", "ALICE"))
-    Assert.AreEqual(1, CInt(ServerSession.Sql("SELECT SORT_ORDER FROM SELVIBEX WHERE PRODUCT_ID = 8003")))
-    Assert.AreEqual(2, CInt(ServerSession.Sql("SELECT SORT_ORDER FROM SELVIBEX WHERE PRODUCT_ID = 8001")))
+    Assert.AreEqual(1, CInt(ServerSession.Sql("SELECT SORT_ORDER FROM SELVIBEX WHERE PRODUCT_ID = @id", "@id", 8003)))
+    Assert.AreEqual(2, CInt(ServerSession.Sql("SELECT SORT_ORDER FROM SELVIBEX WHERE PRODUCT_ID = @id", "@id", 8001)))
     ' saved as by the signed-in user, whoever the argument names
-    Assert.AreEqual(ServerSession.UserId, ServerSession.Sql("SELECT MODOPER FROM SELVIBEX WHERE PRODUCT_ID = 8001"))
+    Assert.AreEqual(ServerSession.UserId, ServerSession.Sql("SELECT MODOPER FROM SELVIBEX WHERE PRODUCT_ID = @id", "@id", 8001))
   End Sub
 
 End Class

@@ -40,8 +40,8 @@ Namespace Server
     For Each table As String In {"PSM_USER", "PSM_ORGUNIT_MEMBER", "PSM_USER_PASSWORD", "PSM_USER_LOGIN_HISTORY"}
       Sql("DELETE FROM " & table & " WHERE USER_ID = @u", "@u", UserId)
     Next
-    Sql("INSERT INTO PSM_USER (USER_ID, NETWORK_ID, LANGUAGE_CODE, ACTIVE_FLAG) VALUES (@u, NULL, 'EN', 'Y')", "@u", UserId)
-    Sql("INSERT INTO PSM_ORGUNIT_MEMBER (USER_ID, ORG_ID, ORG_UNIT_ID, DEFAULT_FLAG) VALUES (@u, 'ORG1', 'UNIT1', 'Y')", "@u", UserId)
+    Sql("INSERT INTO PSM_USER (USER_ID, NETWORK_ID, LANGUAGE_CODE, ACTIVE_FLAG) VALUES (@u, NULL, @lang, @active)", "@u", UserId, "@lang", "EN", "@active", "Y")
+    Sql("INSERT INTO PSM_ORGUNIT_MEMBER (USER_ID, ORG_ID, ORG_UNIT_ID, DEFAULT_FLAG) VALUES (@u, @org, @unit, @default)", "@u", UserId, "@org", "ORG1", "@unit", "UNIT1", "@default", "Y")
     Sql("INSERT INTO PSM_USER_PASSWORD (USER_ID, PASSWORD) VALUES (@u, @p)", "@u", UserId,
         "@p", CALNENIX.Security.PasswordHashsumCalculationHelper.CalculatePasswordDatabaseHashsum(Nothing, UserId, password))
 
