@@ -13,7 +13,8 @@ Namespace Core
     Public NotInheritable Class CollectionRegistry
 
         Private Shared ReadOnly _Lock As New Object
-        Private Shared _CollectionTypes As List(Of Type)
+        Private Shared _ApiClasses As List(Of Type)
+        Private Shared ReadOnly _MostDerivedClasses As New Dictionary(Of Type, Type)
         Private Shared _BaseDirectoryLoaded As Boolean
 
         Private Sub New()
@@ -25,7 +26,8 @@ Namespace Core
 
         Private Shared Sub Reset()
             SyncLock _Lock
-                _CollectionTypes = Nothing
+                _ApiClasses = Nothing
+                _MostDerivedClasses.Clear()
             End SyncLock
         End Sub
 
@@ -53,6 +55,20 @@ Namespace Core
             Return Collection
         End Function
 
+        ''' <summary>
+        ''' The class that takes the place of BaseType: the most derived of BaseType and the classes inheriting it.
+        ''' </summary>
+        Friend Shared Function MostDerived(ByVal BaseType As Type) As Type
+            SyncLock _Lock
+                Dim Found As Type = Nothing
+                If Not _MostDerivedClasses.TryGetValue(BaseType, Found) Then
+                    Found = MostDerived(ApiClasses().FindAll(Function(t) t.IsSubclassOf(BaseType)).Concat({BaseType}).ToList(), BaseType.FullName)
+                    _MostDerivedClasses(BaseType) = Found
+                End If
+                Return Found
+            End SyncLock
+        End Function
+
         Private Shared Function MostDerived(ByVal Candidates As List(Of Type), ByVal Wanted As String) As Type
             Dim Leaves As List(Of Type) = Candidates.FindAll(Function(t) Not Candidates.Any(Function(o) o IsNot t AndAlso o.IsSubclassOf(t)))
             If Leaves.Count = 0 Then Throw New ArgumentException(String.Format("No collection class is found for {0}.", Wanted))
@@ -63,22 +79,27 @@ Namespace Core
         End Function
 
         Private Shared Function CollectionTypes() As List(Of Type)
+            Return ApiClasses().FindAll(Function(t) GetType(BusinessObjectCollection).IsAssignableFrom(t))
+        End Function
+
+        ''' <summary>
+        ''' The classes of the CALNENIX.API assemblies loaded or lying beside the application.
+        ''' </summary>
+        Private Shared Function ApiClasses() As List(Of Type)
             SyncLock _Lock
                 If Not _BaseDirectoryLoaded Then
                     _BaseDirectoryLoaded = True
                     LoadBaseDirectoryAssemblies()
                 End If
-                If _CollectionTypes Is Nothing Then
+                If _ApiClasses Is Nothing Then
                     Dim Found As New List(Of Type)
                     For Each Loaded As Assembly In AppDomain.CurrentDomain.GetAssemblies()
                         If Not Loaded.GetName().Name.StartsWith("CALNENIX.API", StringComparison.OrdinalIgnoreCase) Then Continue For
-                        For Each Candidate As Type In LoadableTypes(Loaded)
-                            If Candidate.IsClass AndAlso Not Candidate.IsAbstract AndAlso GetType(BusinessObjectCollection).IsAssignableFrom(Candidate) Then Found.Add(Candidate)
-                        Next
+                        Found.AddRange(LoadableTypes(Loaded).Where(Function(t) t.IsClass AndAlso Not t.IsAbstract))
                     Next
-                    _CollectionTypes = Found
+                    _ApiClasses = Found
                 End If
-                Return _CollectionTypes
+                Return _ApiClasses
             End SyncLock
         End Function
 

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports CALNENIX.API.Core
 
 Namespace Generated
@@ -10,42 +9,8 @@ Namespace Generated
     ''' </summary>
     Friend NotInheritable Class CustomisedTypes
 
-        Private Shared ReadOnly _Found As New Dictionary(Of Type, Type)
-
         Private Sub New()
         End Sub
-
-        Shared Sub New()
-            AddHandler AppDomain.CurrentDomain.AssemblyLoad, Sub(sender, e)
-                                                                  SyncLock _Found
-                                                                      _Found.Clear()
-                                                                  End SyncLock
-                                                              End Sub
-        End Sub
-
-        Public Shared Function MostDerived(ByVal BaseType As Type) As Type
-            SyncLock _Found
-                Dim Found As Type = Nothing
-                If _Found.TryGetValue(BaseType, Found) Then Return Found
-                Dim Candidates As New List(Of Type) From {BaseType}
-                For Each Loaded As [Assembly] In AppDomain.CurrentDomain.GetAssemblies()
-                    If Not Loaded.GetName().Name.StartsWith("CALNENIX.API", StringComparison.OrdinalIgnoreCase) Then Continue For
-                    Dim Types As Type()
-                    Try
-                        Types = Loaded.GetTypes()
-                    Catch ex As ReflectionTypeLoadException
-                        Types = ex.Types.Where(Function(t) t IsNot Nothing).ToArray()
-                    End Try
-                    Candidates.AddRange(Types.Where(Function(t) t.IsClass AndAlso Not t.IsAbstract AndAlso t.IsSubclassOf(BaseType)))
-                Next
-                Dim Leaves As List(Of Type) = Candidates.FindAll(Function(t) Not Candidates.Any(Function(o) o.IsSubclassOf(t)))
-                If Leaves.Count > 1 Then
-                    Throw New ArgumentException(String.Format("{0} is customised more than once: {1}.", BaseType.FullName, String.Join(", ", Leaves.Select(Function(t) t.FullName).ToArray())))
-                End If
-                _Found(BaseType) = Leaves(0)
-                Return Leaves(0)
-            End SyncLock
-        End Function
 
         ''' <summary>
         ''' An object of the class in the place of BaseType: a new one of Container when Row is Nothing, else the
@@ -53,7 +18,7 @@ Namespace Generated
         ''' </summary>
         Public Shared Function CreateItem(ByVal BaseType As Type, ByVal Container As IBusinessObjectCollection, ByVal Row As DataRow) As BusinessObject
             Dim Arguments As Object() = If(Row Is Nothing, New Object() {Container}, New Object() {Container, Row})
-            Return DirectCast(Activator.CreateInstance(MostDerived(BaseType), Arguments), BusinessObject)
+            Return DirectCast(Activator.CreateInstance(CollectionRegistry.MostDerived(BaseType), Arguments), BusinessObject)
         End Function
 
     End Class
