@@ -1,32 +1,10 @@
 Imports System.Data.SqlClient
-Imports System.Net
-Imports System.Net.Sockets
 Imports System.Xml
 Imports CALNENIX.ApplicationSettings
 Imports CALNENIX.ExecutionEnvironment
 Imports CALNENIX.ExecutionEnvironment.Security
 Imports CALNENIX.Messaging
 Imports CALNENIX.Security.Network
-
-''' <summary>
-''' Configuration settings held in memory, so that the test names its own ports, folders and databases.
-''' </summary>
-Public Class TestSettings
-  Implements IConfigurationSettings
-
-  Public ReadOnly Values As New Dictionary(Of String, String)
-  Public ReadOnly Document As New XmlDocument()
-
-  Public Function GetValue(ByVal valueName As String) As String Implements IConfigurationSettings.GetValue
-    Dim value As String = Nothing
-    Values.TryGetValue(valueName, value)
-    Return value
-  End Function
-
-  Public Function GetSection(ByVal sectionName As String) As XmlElement Implements IConfigurationSettings.GetSection
-    Return CType(Document.DocumentElement.SelectSingleNode("./" & sectionName), XmlElement)
-  End Function
-End Class
 
 ''' <summary>
 ''' One application server for all tests, set up in this process from its setup strategies (installation info from a
@@ -65,14 +43,6 @@ End Class
     End Using
   End Function
 
-  Public Shared Function FreePort() As Integer
-    Dim listener As New TcpListener(IPAddress.Loopback, 0)
-    listener.Start()
-    Dim port = CType(listener.LocalEndpoint, IPEndPoint).Port
-    listener.Stop()
-    Return port
-  End Function
-
   ''' <summary>The seat a client of this installation sends, as the seat provider builds it.</summary>
   Public Shared Function Seat(ByVal login As String) As SeatInformation
     Return New SeatInformation() With {.ClientGuid = Guid.NewGuid().ToString("N"), .AssociationName = Association, .EnvironmentName = Environment,
@@ -97,7 +67,7 @@ End Class
   End Function
 
   <SetUp()> Public Sub StartServerAndClient()
-    Dim port = FreePort()
+    Dim port = TestSettings.FreePort()
     WorkFolder = Path.Combine(Path.GetTempPath(), "calnenix-001-tests-" & port)
     StorageRoot = Path.Combine(WorkFolder, "storage")
     ClientRoot = Path.Combine(WorkFolder, "client")

@@ -10,10 +10,13 @@ Public Class TestSettings
   Implements IConfigurationSettings
 
   Public ReadOnly Values As New Dictionary(Of String, String)
-  Private ReadOnly _document As New XmlDocument()
+  Public ReadOnly Document As New XmlDocument()
+
+  Public Sub New()
+  End Sub
 
   Public Sub New(ByVal milerelSettingsXml As String)
-    _document.LoadXml(milerelSettingsXml)
+    Document.LoadXml(milerelSettingsXml)
   End Sub
 
   Public Function GetValue(ByVal valueName As String) As String Implements IConfigurationSettings.GetValue
@@ -23,7 +26,7 @@ Public Class TestSettings
   End Function
 
   Public Function GetSection(ByVal sectionName As String) As XmlElement Implements IConfigurationSettings.GetSection
-    Return CType(_document.DocumentElement.SelectSingleNode("./" & sectionName), XmlElement)
+    Return CType(Document.DocumentElement.SelectSingleNode("./" & sectionName), XmlElement)
   End Function
 
   Public Shared Function FreePort() As Integer
