@@ -159,6 +159,15 @@ Public Class SsoService
                 End If
                 Return {SoapServer.Errors(Ns, errs), New XElement(Ns + "Result", errs.Count = 0)}
 
+            Case "SSODeleteDuplicateCustomer"
+                ' The XML names each duplicate account by its customer identifier ("MasterId|SubId") as
+                ' the text of an element, e.g. <DuplicateCustomers><CustomerIdentifier>000123|0</CustomerIdentifier></DuplicateCustomers>.
+                If vendorOk Then
+                    Dim named As List(Of String) = XDocument.Parse(a("DuplicateCustomerXML")).Descendants().Select(Function(e) e.Value).ToList()
+                    If Customers.RemoveAll(Function(x) x.CustomerIdentifier IsNot Nothing AndAlso named.Contains(x.CustomerIdentifier)) = 0 Then errs.Add("No SSO customer found.")
+                End If
+                Return {SoapServer.Errors(Ns, errs), New XElement(Ns + "Result", errs.Count = 0)}
+
             Case "SSOSendPasswordReset", "SSOSendPasswordResetByUserName"
                 ' A reset can only be sent to an enabled account whose address is on record; with
                 ' no mail server, the stand-in answers whether it would have sent one.

@@ -50,6 +50,20 @@ Public Class SSOLoginManagerTests
     End Sub
 
     <Test()>
+    Public Sub DeleteDuplicateCustomerRemovesTheNamedAccount()
+        Dim sso As SSOLoginManager = Manager()
+        Dim message As String = Nothing
+        Assert.IsTrue(sso.CreateSSOLoginInfo("000600|0", "edup", "pw", "edup@example.org", message), message)
+        Assert.IsTrue(sso.CreateSSOLoginInfo("000601|0", "ekeep", "pw", "ekeep@example.org", message), message)
+        Dim xml As String = "<DuplicateCustomers><CustomerIdentifier>000600|0</CustomerIdentifier></DuplicateCustomers>"
+
+        Assert.IsFalse(New SSOLoginManager(SoapStandIn.VendorUser, "wrong", SoapStandIn.Url("milerelsso/webservice/service.asmx"), True).DeleteDuplicateCustomerFromSSO(xml).Result)
+        Assert.IsTrue(sso.DeleteDuplicateCustomerFromSSO(xml).Result)
+        Assert.IsNull(sso.GetSSOLoginInformation("000600|0"))
+        Assert.AreEqual("ekeep", sso.GetSSOLoginInformation("000601|0")(1))
+    End Sub
+
+    <Test()>
     Public Sub CreateWithTakenUserNameReportsTheServiceError()
         Dim sso As SSOLoginManager = Manager()
         Dim message As String = Nothing
