@@ -246,11 +246,77 @@ Public Class JetPay
     End Sub
 
     Public Sub ManualAuthorizeTransaction() Implements IUniversalPaymentHandler.ManualAuthorizeTransaction
+        Dim Connection As JetCom
+        Dim AuthorizationTimeStart As DateTime
+        Dim AuthorizationTimeEnd As DateTime
+        Dim TotalTimeSpan As System.TimeSpan
 
+        Try
+            TransactionType = "MANUAL-AUTH"
+            Me.TransactionStatus = "FAILED"
+            Connection = New JetCom()
+            Connection.TransactionType = "FORCE"
+            Connection.TransactionID = Connection.GenerateTransactionIDWithDate()
+            ' A forced authorization sends the card and amount with the approval code given by
+            ' voice, and names the authorization it stands for.
+            Connection.OrigTransactionID = _AuthReference
+            Connection.Approval = _VerbalAuthorizationCode
+
+            Me.AuthorizationLog = FillValues(Connection)
+            If Not String.IsNullOrEmpty(Me.AuthorizationLog) Then
+                Exit Sub
+            End If
+
+            AuthorizationTimeStart = DateAndTime.Now
+            Connection.ExecuteTransaction()
+            AuthorizationTimeEnd = DateAndTime.Now
+            TotalTimeSpan = AuthorizationTimeEnd.Subtract(AuthorizationTimeStart)
+            Me.AuthorizationTimeTaken = TotalTimeSpan.TotalSeconds.ToString("0.000000") + " sec"
+            Me.AuthorizationTime = AuthorizationTimeEnd
+            Me.ProcessResponse(Connection)
+        Catch ex As System.Exception
+            Me.AuthorizationLog = Me.AuthorizationLog & Environment.NewLine & ex.Message
+        Finally
+        End Try
     End Sub
 
     Public Sub RecurringBillingTransaction() Implements IUniversalPaymentHandler.RecurringBillingTransaction
+        Dim Connection As JetCom
+        Dim AuthorizationTimeStart As DateTime
+        Dim AuthorizationTimeEnd As DateTime
+        Dim TotalTimeSpan As System.TimeSpan
 
+        Try
+            TransactionType = "RECURRING-BILLING"
+            Me.TransactionStatus = "FAILED"
+            Connection = New JetCom()
+            Connection.TransactionType = "RECURRING"
+            Connection.TransactionID = Connection.GenerateTransactionIDWithDate()
+            ' The schedule goes with the card: the action, the profile name, the first billing
+            ' date, the period between billings and their number. The amount is one billing's.
+            Connection.OrigTransactionID = Me.OriginalTransactionReference
+            Connection.RecurringAction = Me.Action
+            Connection.ProfileName = Me.ProfileName
+            Connection.BeginDate = Me.InstallmentBeginDate
+            Connection.PayPeriod = Me.PayPeriod
+            Connection.Term = Me.Term
+
+            Me.AuthorizationLog = FillValues(Connection)
+            If Not String.IsNullOrEmpty(Me.AuthorizationLog) Then
+                Exit Sub
+            End If
+
+            AuthorizationTimeStart = DateAndTime.Now
+            Connection.ExecuteTransaction()
+            AuthorizationTimeEnd = DateAndTime.Now
+            TotalTimeSpan = AuthorizationTimeEnd.Subtract(AuthorizationTimeStart)
+            Me.AuthorizationTimeTaken = TotalTimeSpan.TotalSeconds.ToString("0.000000") + " sec"
+            Me.AuthorizationTime = AuthorizationTimeEnd
+            Me.ProcessResponse(Connection)
+        Catch ex As System.Exception
+            Me.AuthorizationLog = Me.AuthorizationLog & Environment.NewLine & ex.Message
+        Finally
+        End Try
     End Sub
 
     Public Sub VoidAuthorizedTransaction() Implements IUniversalPaymentHandler.VoidAuthorizedTransaction
@@ -432,7 +498,37 @@ Public Class JetPay
     End Sub
 
     Public Sub AccountVerificationTransaction() Implements IUniversalPaymentHandler.AccountVerificationTransaction
+        Dim Connection As JetCom
+        Dim AuthorizationTimeStart As DateTime
+        Dim AuthorizationTimeEnd As DateTime
+        Dim TotalTimeSpan As System.TimeSpan
 
+        Try
+            TransactionType = "ACCOUNT-VERIFICATION"
+            Me.TransactionStatus = "FAILED"
+            Connection = New JetCom()
+            ' A verification checks the card, its address and CVV, and names the original
+            ' transaction.
+            Connection.TransactionType = "VERIFY"
+            Connection.TransactionID = Connection.GenerateTransactionIDWithDate()
+            Connection.OrigTransactionID = Me.OriginalTransactionReference
+
+            Me.AuthorizationLog = FillValues(Connection)
+            If Not String.IsNullOrEmpty(Me.AuthorizationLog) Then
+                Exit Sub
+            End If
+
+            AuthorizationTimeStart = DateAndTime.Now
+            Connection.ExecuteTransaction()
+            AuthorizationTimeEnd = DateAndTime.Now
+            TotalTimeSpan = AuthorizationTimeEnd.Subtract(AuthorizationTimeStart)
+            Me.AuthorizationTimeTaken = TotalTimeSpan.TotalSeconds.ToString("0.000000") + " sec"
+            Me.AuthorizationTime = AuthorizationTimeEnd
+            Me.ProcessResponse(Connection)
+        Catch ex As System.Exception
+            Me.AuthorizationLog = Me.AuthorizationLog & Environment.NewLine & ex.Message
+        Finally
+        End Try
     End Sub
 
     ''' <summary>

@@ -81,6 +81,42 @@ End Class
     StringAssert.Contains("Unable to locate the original transaction", response.ResponseMessage)
   End Sub
 
+  <Test()> Public Sub ManualAuthorisationOfAnAuthorisationIsApprovedWithTheVerbalCode()
+    Dim preSale = Send(Filled(New AuthorizationRequest(), "4111111111111111"))
+    Dim manual = Filled(New ManualAuthorizationRequest(), "4111111111111111")
+    manual.AuthReference = preSale.TransactionReference
+    manual.VerbalAuthorizationCode = "VA2468"
+    Dim response = Send(manual)
+    Assert.AreEqual("SUCCESS", response.TransactionStatus, response.AuthorizationLog)
+    Assert.AreEqual("VA2468", response.AuthorizationCode)
+    Assert.IsNotEmpty(response.TransactionReference)
+  End Sub
+
+  <Test()> Public Sub RecurringBillingOnACardIsApproved()
+    Dim billing = Filled(New RecurringBillingRequest(), "5555555555554444")
+    billing.Action = "A"
+    billing.ProfileName = "Annual dues"
+    billing.InstallmentBeginDate = Date.Today.AddDays(1)
+    billing.PayPeriod = "MONT"
+    billing.Term = 12
+    Dim response = Send(billing)
+    Assert.AreEqual("SUCCESS", response.TransactionStatus, response.AuthorizationLog)
+    Assert.IsNotEmpty(response.TransactionReference)
+  End Sub
+
+  <Test()> Public Sub AccountVerificationOfAGoodCardIsApprovedAndOfABadCardDeclined()
+    Dim sale = Send(Filled(New AuthorizationRequest(), "4111111111111111"))
+    Dim verification = Filled(New AccountVerificationRequest(), "4111111111111111")
+    verification.OriginalTransactionReference = sale.TransactionReference
+    Dim response = Send(verification)
+    Assert.AreEqual("SUCCESS", response.TransactionStatus, response.AuthorizationLog)
+    Assert.IsNotEmpty(response.TransactionReference)
+    verification.CreditCardNumber = CALNENIX.Common.Encryption.Encrypt("4111111111111112", EncyryptionAlgorithms.TripleDES)
+    response = Send(verification)
+    Assert.AreEqual("FAILED", response.TransactionStatus)
+    StringAssert.Contains("Invalid card or account number", response.ResponseMessage)
+  End Sub
+
   <Test()> Public Sub CreditToACardIsApproved()
     Dim response = Send(Filled(New CreditRequest(), "5555555555554444"))
     Assert.AreEqual("SUCCESS", response.TransactionStatus, response.AuthorizationLog)

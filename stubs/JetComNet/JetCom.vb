@@ -5,8 +5,11 @@
 ' expiry month, amount, routing number checksum and account number for checks, AVS from the
 ' billing address and postal code, CVV2 form, tokens for tokenised sales, and references that a
 ' later ENQ, CAPT or VOID must name: a capture or void is answered from the approved AUTHONLY it
-' names (capture up to the authorised amount, nothing after a void). Transactions, tokens and
-' captures/voids are kept in memory for the life of the process.
+' names (capture up to the authorised amount, nothing after a void). A FORCE (authorization given
+' by voice, approved with its verbal code), a VERIFY (account verification) and a RECURRING
+' (billing schedule: action, profile name, begin date from today, pay period, term) are checked as
+' an AUTHONLY is, and the original transaction they name must be one of this merchant's.
+' Transactions, tokens and captures/voids are kept in memory for the life of the process.
 ' Connection settings (gateway URLs, proxy, timeout, application fields) are kept but not used.
 Imports System.Security.Cryptography
 Imports System.Text
@@ -62,6 +65,14 @@ Public Class JetCom
     Public Property DeviceValue As String
     Public Property TRACK1 As String
     Public Property TRACK2 As String
+
+    Public Property OrigTransactionID As String
+    Public Property Approval As String
+    Public Property RecurringAction As String
+    Public Property ProfileName As String
+    Public Property BeginDate As Date
+    Public Property PayPeriod As String
+    Public Property Term As Integer
 
     Public Property ResponseActionCode As String
     Public Property ResponseText As String
@@ -124,12 +135,23 @@ Public Class JetCom
     End Sub
 
     Private Sub Process(type As String)
-        If type <> "AUTHONLY" AndAlso type <> "CREDIT" AndAlso type <> "TOKENIZE" AndAlso type <> "CHECK" Then
+        If Array.IndexOf({"AUTHONLY", "CREDIT", "TOKENIZE", "CHECK", "FORCE", "VERIFY", "RECURRING"}, type) < 0 Then
             Reply("012", "INVALID TRANSACTION TYPE")
             Return
         End If
-        If TotalAmount < 0 OrElse (TotalAmount = 0 AndAlso (type = "CREDIT" OrElse type = "CHECK")) Then
+        ' A FORCE carries its verbal approval code, a RECURRING its schedule.
+        If (type = "FORCE" AndAlso String.IsNullOrEmpty(Approval)) OrElse (type = "RECURRING" AndAlso (String.IsNullOrEmpty(RecurringAction) _
+            OrElse String.IsNullOrEmpty(ProfileName) OrElse String.IsNullOrEmpty(PayPeriod) OrElse BeginDate < DateTime.Today OrElse Term < 0)) Then
+            Reply("012", "INVALID TRANSACTION")
+            Return
+        End If
+        If TotalAmount < 0 OrElse (TotalAmount = 0 AndAlso (type = "CREDIT" OrElse type = "CHECK" OrElse type = "FORCE" OrElse type = "RECURRING")) Then
             Reply("013", "INVALID AMOUNT")
+            Return
+        End If
+        Dim original As JetCom = Nothing
+        If Not String.IsNullOrEmpty(OrigTransactionID) AndAlso (Not _transactions.TryGetValue(OrigTransactionID, original) OrElse original.MerchantID <> MerchantID) Then
+            Reply("025", "TRANSACTION NOT FOUND")
             Return
         End If
 
@@ -192,7 +214,7 @@ Public Class JetCom
         End If
 
         Reply("000", "APPROVED")
-        ResponseApproval = Hash(New SHA1Managed(), TransactionID & "|" & TotalAmount.ToString("0.00") & "|" & account).Substring(0, 6)
+        ResponseApproval = If(type = "FORCE", Approval, Hash(New SHA1Managed(), TransactionID & "|" & TotalAmount.ToString("0.00") & "|" & account).Substring(0, 6))
     End Sub
 
     ''' <summary>Captures or voids the approved AUTHONLY whose ID the request names.</summary>
