@@ -50,4 +50,15 @@ Imports CALNENIX.Server.BusinessMessages.PublishingServices
     CollectionAssert.AreEqual(definition, download.ScreenDefinition)
     Assert.AreEqual(ConfigurationLayerType.Custom, download.ConfigurationLayerType)
   End Sub
+
+  <Test()> Public Sub ScreenInformationOfOneLayerListsThatLayersScreensOnly()
+    Directory.CreateDirectory(FormsFolder("Forms", "Custom"))
+    File.WriteAllText(FormsFolder("Forms", "Roster.xml"), "<Screen/>")
+    File.WriteAllText(FormsFolder("Forms", "Custom", "Ledger.xml"), "<Screen/>")
+    Dim listed = Function(layer As ConfigurationLayerType) CType(TestEnvironment.Send(New ScreenInformationRequest() With {.ScreenType = layer, .PublishingSource = PublishingSourceType.WinForms}), ScreenInformationResponse).ScreenInfo.Tables("SCREENINFO").Select().Select(Function(r) r("LAYER") & ":" & r("SCREENNAME")).ToArray()
+    CollectionAssert.Contains(listed(ConfigurationLayerType.Base), "B:Roster")
+    Assert.That(listed(ConfigurationLayerType.Base), Has.None.StartsWith("C:"))
+    CollectionAssert.Contains(listed(ConfigurationLayerType.Custom), "C:Ledger")
+    Assert.That(listed(ConfigurationLayerType.Custom), Has.None.StartsWith("B:"))
+  End Sub
 End Class

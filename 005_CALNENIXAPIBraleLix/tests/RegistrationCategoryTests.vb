@@ -48,6 +48,28 @@ Namespace Server
     Assert.AreEqual("", second.RegistrationCategory)
   End Sub
 
+  <Test()> Public Sub ANewCategoryDefinitionIsSortedAfterTheOthers()
+    Dim definitions As New User.UserDefinedInfo.UserDefinedRegCategoryDefinitions("T5ORG", "T5UNIT")
+    definitions.Filter.Add("OrganizationId", "T5ORG")
+    definitions.Filter.Add("OrganizationUnitId", "T5UNIT")
+    definitions.Fill()
+    Assert.AreEqual(3, DirectCast(definitions.AddNew(), UserDefinedRegCategoryDefinition).SortOrder)
+  End Sub
+
+  <Test()> Public Sub ACorrectedEndDateClearsItsIssueAndOtherIssuesStay()
+    Dim criteria = DirectCast(New User.UserDefinedInfo.UserDefinedRegCategoryDefinitionCriterias("T5ORG", "T5UNIT").AddNew(), UserDefinedRegCategoryDefinitionCriteria)
+    Dim dateKey = Base.ProductInfo.InvalidDateIssue.GetKey(criteria, CALNENIX.Enumerations.ProductInfo.ProductInfoEnumerations.InvalidDateissueType.EndBeforeBegin)
+    criteria.BeginDate = New Date(2020, 1, 1)
+    criteria.EndDate = New Date(2019, 12, 31)
+    criteria.Validate()
+    Assert.AreEqual("The end date must not be before the begin date.", criteria.ValidationIssues(dateKey).Message)
+    criteria.MemberGroup = "T5NOGROUP"
+    criteria.EndDate = New Date(2020, 12, 31)
+    criteria.Validate()
+    Assert.IsFalse(criteria.ValidationIssues.Contains(dateKey))
+    Assert.IsTrue(criteria.ValidationIssues.Contains(Base.ProductInfo.InvalidProductIssue.GetKey(criteria)))
+  End Sub
+
 End Class
 
 End Namespace

@@ -47,11 +47,12 @@ Namespace Core
         End Sub
 
         ''' <summary>
-        ''' A new object of Container, in a new row of the container's table.
+        ''' A new object of Container, in a new row of the container's table; it is one of the container's
+        ''' items before its row is built.
         ''' </summary>
         Protected Sub New(ByVal Container As IBusinessObjectCollection)
             _Container = DirectCast(Container, BusinessObjectCollection)
-            _Row = _Container.NewRow()
+            _Row = _Container.NewRow(Me)
             _State = BusinessObjectState.Added
             BuildRow()
         End Sub
@@ -263,9 +264,11 @@ Namespace Core
 #Region " Rules "
 
         ''' <summary>
-        ''' Checks the object's rules and files what breaks them in ValidationIssues.
+        ''' Checks the object's rules and files what breaks them in ValidationIssues. The Validate of a class
+        ''' calls this one first: the issues the last Validate filed go, and those its rules raise again come back.
         ''' </summary>
         Public Overridable Sub Validate()
+            _ValidationIssues.BeginValidate()
         End Sub
 
         ''' <summary>

@@ -78,10 +78,14 @@ Namespace Core
         ''' </summary>
         Protected MustOverride Function CreateItem(ByVal Row As DataRow) As BusinessObject
 
-        Friend Function NewRow() As DataRow
+        ''' <summary>
+        ''' A new row of the collection's table for the new object Item, which joins the items at the end.
+        ''' </summary>
+        Friend Function NewRow(ByVal Item As BusinessObject) As DataRow
             BusinessObject.AddSchemaColumns(_Table, Schema)
             Dim Row As DataRow = _Table.NewRow()
             _Table.Rows.Add(Row)
+            _Items.Add(Item)
             Return Row
         End Function
 
@@ -136,9 +140,7 @@ Namespace Core
         ''' A new object added at the end of the collection.
         ''' </summary>
         Public Function AddNew() As BusinessObject
-            Dim NewItem As BusinessObject = CreateItem(Nothing)
-            _Items.Add(NewItem)
-            Return NewItem
+            Return CreateItem(Nothing)
         End Function
 
         Public Sub Remove(ByVal Item As IBusinessObject)

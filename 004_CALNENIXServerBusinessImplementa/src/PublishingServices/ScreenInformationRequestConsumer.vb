@@ -50,10 +50,10 @@ Namespace PublishingServices
                     UpdateWebData(CustomSourceFolder, screenInfoRequest.IncludeHashsum, ScreenInfo, "C")
                     UpdateWebData(SystemSourceFolder, screenInfoRequest.IncludeHashsum, ScreenInfo, "B")
                 Else
-                    If screenInfoRequest.ScreenType = Enumerations.Configuration.ConfigurationLayerType.Base OrElse screenInfoRequest.ScreenType = Enumerations.Configuration.ConfigurationLayerType.All Then
+                    If screenInfoRequest.ScreenType = Enumerations.Configuration.ConfigurationLayerType.Custom OrElse screenInfoRequest.ScreenType = Enumerations.Configuration.ConfigurationLayerType.All Then
                         UpdateData(CustomSourceFolder, screenInfoRequest.IncludeHashsum, ScreenInfo, "C")
                     End If
-                    If screenInfoRequest.ScreenType = Enumerations.Configuration.ConfigurationLayerType.Custom OrElse screenInfoRequest.ScreenType = Enumerations.Configuration.ConfigurationLayerType.All Then
+                    If screenInfoRequest.ScreenType = Enumerations.Configuration.ConfigurationLayerType.Base OrElse screenInfoRequest.ScreenType = Enumerations.Configuration.ConfigurationLayerType.All Then
                         UpdateData(SystemSourceFolder, screenInfoRequest.IncludeHashsum, ScreenInfo, "B")
                     End If
                 End If

@@ -30,6 +30,7 @@ Namespace Core.Validation
         Implements IIssuesCollection
 
         Private ReadOnly _Items As New List(Of IssueBase)
+        Private ReadOnly _Validated As New List(Of IssueBase)
 
         Public ReadOnly Property Count As Integer Implements IIssuesCollection.Count
             Get
@@ -58,6 +59,7 @@ Namespace Core.Validation
             Else
                 _Items(Index) = Issue
             End If
+            If RaisedByValidate(Issue) Then _Validated.Add(Issue)
         End Sub
 
         Public Sub Remove(ByVal Key As String) Implements IIssuesCollection.Remove
@@ -83,6 +85,31 @@ Namespace Core.Validation
 
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return _Items.ToArray().GetEnumerator()
+        End Function
+
+        ''' <summary>
+        ''' As a Validate of the object begins: takes out the issues its last Validate filed that nothing has
+        ''' filed again since, so that only those its rules raise again come back. Issues filed elsewhere stay.
+        ''' </summary>
+        Friend Sub BeginValidate()
+            For Each Issue As IssueBase In _Validated
+                _Items.Remove(Issue)
+            Next
+            _Validated.Clear()
+        End Sub
+
+        ''' <summary>
+        ''' True when Issue is filed on its own object while a Validate of that object (its class's or one it
+        ''' inherits) runs.
+        ''' </summary>
+        Private Function RaisedByValidate(ByVal Issue As IssueBase) As Boolean
+            If Issue.BusinessObject Is Nothing OrElse Issue.BusinessObject.ValidationIssues IsNot Me Then Return False
+            For Each Frame As Global.System.Diagnostics.StackFrame In New Global.System.Diagnostics.StackTrace().GetFrames()
+                Dim Method As Global.System.Reflection.MethodInfo = TryCast(Frame.GetMethod(), Global.System.Reflection.MethodInfo)
+                If Method IsNot Nothing AndAlso Method.Name = "Validate" AndAlso Method.GetBaseDefinition().DeclaringType Is GetType(BusinessObject) AndAlso
+                    Method.DeclaringType.IsInstanceOfType(Issue.BusinessObject) Then Return True
+            Next
+            Return False
         End Function
 
         Private Function IndexOf(ByVal Key As String) As Integer
