@@ -61,6 +61,20 @@ Imports CALNENIX.Enumerations.Cryptography
         Assert.AreEqual("member secret", enc.Decrypt(cipher))
     End Sub
 
+    <Test()> Public Sub ComplexEncryptionRoundTripsInEachEncoding()
+        Dim enc As New ComplexEncryption()
+        enc.KeySize = CALNENIX.Enumerations.Encryption.EncryptionKeySizes.KEY_SIZE_192
+        enc.InitialVector = "fedcba9876543210"
+        enc.SaltValue = "salt of the earth"
+        enc.PasswordPhrase = "complex pass phrase"
+        enc.PasswordIterations = 2
+        For Each encoding As CALNENIX.Enumerations.Encryption.EncryptionEncoding In [Enum].GetValues(GetType(CALNENIX.Enumerations.Encryption.EncryptionEncoding))
+            enc.Encoding = encoding
+            Assert.IsTrue(enc.Validate())
+            Assert.AreEqual("4111111111111111+1", enc.Decrypt(enc.Encrypt("4111111111111111+1")), encoding.ToString())
+        Next
+    End Sub
+
     <Test()> Public Sub EncryptionReflectionUsesTheConfiguredMethod()
         TestConfig.AddConfigFolder("<Section Name='Settings'><Item Name='EncryptionLibrary' EncryptionMethod='Complex'/></Section>")
         Using reflected As New EncryptionReflection()
@@ -73,6 +87,22 @@ Imports CALNENIX.Enumerations.Cryptography
         End Using
         TestConfig.AddConfigFolder("<Section Name='Settings'><Item Name='EncryptionLibrary' EncryptionMethod='Vendor'/></Section>")
         Assert.Throws(Of ArgumentException)(Function() New EncryptionReflection())
+    End Sub
+
+    <Test()> Public Sub SimpleEncryptionSetupDialogSavesWhatIsTyped()
+        Dim file As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Encryption.dat")
+        Try
+            Using dialog As New SimpleEncryptionSetupDialog()
+                dialog.Controls.Find("txtEncryptionKey", True)(0).Text = "typed key"
+                dialog.Controls.Find("txtSaltValue", True)(0).Text = "typed salt"
+                GetType(SimpleEncryptionSetupDialog).GetMethod("SaveButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dialog, New Object() {dialog, EventArgs.Empty})
+            End Using
+            Dim saved As New SimpleEncryptionSetup()
+            Assert.AreEqual("typed key", saved.EncryptionKey)
+            Assert.AreEqual("typed salt", saved.Salt)
+        Finally
+            System.IO.File.Delete(file)
+        End Try
     End Sub
 
     <Test()> Public Sub SimpleEncryptionSetupSavesAndLoads()

@@ -441,9 +441,9 @@ Namespace Encryption
                 Case Enumerations.Encryption.EncryptionEncoding.ENCODING_UNICODE
                     tmpRijndael.BlockSize = 256
                 Case Enumerations.Encryption.EncryptionEncoding.ENCODING_UTF7
-                    tmpRijndael.BlockSize = 256
+                    tmpRijndael.BlockSize = 128
                 Case Enumerations.Encryption.EncryptionEncoding.ENCODING_UTF8
-                    tmpRijndael.BlockSize = 256
+                    tmpRijndael.BlockSize = 128
             End Select
             tmpRijndael.Mode = CipherMode.CBC
             tmpEncryptor = tmpRijndael.CreateEncryptor(TmpCipherText, TmpInitialVector)
@@ -545,6 +545,7 @@ Namespace Encryption
         Dim tmpMarshalStringLength As Integer
         Dim tmpRijndael As RijndaelManaged
         Dim plainTextBuffer As Byte()
+        Dim tmpTextEncoding As System.Text.Encoding = System.Text.Encoding.UTF8
 
         Try
             ' Convert Initial Vector and Salt to The Appropriate Encoding.
@@ -555,9 +556,11 @@ Namespace Encryption
                 Case Enumerations.Encryption.EncryptionEncoding.ENCODING_UNICODE
                     TmpInitialVector = System.Text.Encoding.Unicode.GetBytes(Me.InitialVector)
                     TmpSaltValue = System.Text.Encoding.Unicode.GetBytes(Me.SaltValue)
+                    tmpTextEncoding = System.Text.Encoding.Unicode
                 Case Enumerations.Encryption.EncryptionEncoding.ENCODING_UTF7
                     TmpInitialVector = System.Text.Encoding.UTF7.GetBytes(Me.InitialVector)
                     TmpSaltValue = System.Text.Encoding.UTF7.GetBytes(Me.SaltValue)
+                    tmpTextEncoding = System.Text.Encoding.UTF7
                 Case Enumerations.Encryption.EncryptionEncoding.ENCODING_UTF8
                     TmpInitialVector = System.Text.Encoding.UTF8.GetBytes(Me.InitialVector)
                     TmpSaltValue = System.Text.Encoding.UTF8.GetBytes(Me.SaltValue)
@@ -583,9 +586,9 @@ Namespace Encryption
                 Case Enumerations.Encryption.EncryptionEncoding.ENCODING_UNICODE
                     tmpRijndael.BlockSize = 256
                 Case Enumerations.Encryption.EncryptionEncoding.ENCODING_UTF7
-                    tmpRijndael.BlockSize = 256
+                    tmpRijndael.BlockSize = 128
                 Case Enumerations.Encryption.EncryptionEncoding.ENCODING_UTF8
-                    tmpRijndael.BlockSize = 256
+                    tmpRijndael.BlockSize = 128
             End Select
 
             tmpDecoder = tmpRijndael.CreateDecryptor(TmpPlainText, TmpInitialVector)
@@ -602,7 +605,7 @@ Namespace Encryption
             tmpMemoryStream.Close()
             tmpCryptoStream.Close()
 
-            tmpDecryptedString = System.Text.Encoding.UTF8.GetString(plainTextBuffer, 0, tmpMarshalStringLength)
+            tmpDecryptedString = tmpTextEncoding.GetString(plainTextBuffer, 0, tmpMarshalStringLength)
 
             Return tmpDecryptedString
         Catch ex As Exception

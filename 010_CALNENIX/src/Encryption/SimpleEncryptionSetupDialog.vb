@@ -26,6 +26,12 @@ Public Class SimpleEncryptionSetupDialog
     End Sub
 
     Private Sub SaveButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        With _EncryptionSetup
+            .EncryptionKey = Me.txtEncryptionKey.Text
+            .InitialVector = Me.txtInitialVector.Text
+            .PassPhrase = Me.txtPassPhrase.Text
+            .Salt = Me.txtSaltValue.Text
+        End With
         _EncryptionSetup.Save()
         _DirtyFlag = False
     End Sub

@@ -100,6 +100,27 @@ Public Class SqlContextTests
     End Sub
 
     <Test()>
+    Public Sub BatchRunsPastAFailedRequestUnlessToldToStop()
+        For Each reaction As QueryBatchExecutionFailureReaction In New QueryBatchExecutionFailureReaction() {QueryBatchExecutionFailureReaction.IgnoreFailures, QueryBatchExecutionFailureReaction.StopAfterFirstFailure}
+            Dim withoutId As New InsertRequest(_Table)
+            withoutId.Parameters.Add(_Table, "NOTE_TEXT", "NOTE_TEXT", "no id")
+            Dim batch As New QueryRequestCollection()
+            batch.QueryBatchExecutionFailureReaction = reaction
+            batch.Add(New QueryRequest(withoutId, Nothing))
+            batch.Add(New QueryRequest(SelectText(3), Nothing))
+            Using context As ISqlContext = QueryDataAccessServices.ExecutionContextBuilder.BuildExecutionContext(_Token, Nothing, IsolationLevel.Unspecified)
+                Dim results As QueryResultCollection = context.Execute(batch, True)
+                Assert.IsFalse(results(0).Success)
+                If reaction = QueryBatchExecutionFailureReaction.IgnoreFailures Then
+                    Assert.AreEqual("other", results(1).ResultSet.Unpack().Tables("NOTES").Rows(0)(0))
+                Else
+                    Assert.AreEqual(1, results.Count)
+                End If
+            End Using
+        Next
+    End Sub
+
+    <Test()>
     Public Sub UpdateInsideTransactionIsRolledBackOrCommitted()
         For Each commit As Boolean In New Boolean() {False, True}
             Dim update As New UpdateRequest(_Table)

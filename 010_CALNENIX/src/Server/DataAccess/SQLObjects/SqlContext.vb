@@ -165,16 +165,16 @@ Namespace Server.DataAccess.SQLObjects
                         'Perform the actual data execution.
                         resultItem = ExecuteWithErrorProcessing(queryRequest)
                         result.Add(resultItem)
-                        ' Processing stops at the first failed result. Later requests are not run
-                        ' and get no entry in the result collection.
-                        If resultItem.Success = False Then Exit For
+                        ' Under StopAfterFirstFailure processing stops at the first failed result: later requests
+                        ' are not run and get no entry in the result collection. IgnoreFailures runs every request.
+                        If resultItem.Success = False AndAlso queryRequests.QueryBatchExecutionFailureReaction = QueryBatchExecutionFailureReaction.StopAfterFirstFailure Then Exit For
                     Next
                     commit = True
                 Finally
                     'Reset the environment settings
                     ResetEnvironmentSettings()
                     ' commit is True whenever the loop finished without an exception. A request
-                    ' that returned Success = False stops the loop but still leads to Commit; only
+                    ' that returned Success = False still leads to Commit; only
                     ' an exception leads to Rollback.
                     If autocommit And TransactionContext.TransactionIsolationLevel <> IsolationLevel.Unspecified Then
                         If commit Then
