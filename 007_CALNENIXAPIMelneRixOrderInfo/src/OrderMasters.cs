@@ -70,8 +70,10 @@ namespace CALNENIX.API.MelneRix.OrderInfo
       public override string PrintACKorINV(string ReportTitle, string Format, string CalledFrom, string OrderNumber = "", string WhereClause = "", DataSet poDSCollOrderLineNo = null, long TRSJobID = 0, DateTime ConfirmationDate = default(DateTime), string LineStatus = "", string InvoiceNo = "", string GroupBy = "")
       {
          string vstrResult = string.Empty;
-         // The flags are set only for the two recognised codes and are never reset on other calls,
-         // so a later call from another screen keeps the last report choice on this instance.
+         // The flags are cleared on every call and set only for the two recognised codes,
+         // so a call from another screen uses the default report choice.
+         _boolCalledForDonationReport = false;
+         _boolCalledForIVRReport = false;
          if (Utilities.StringsEqual(CalledFrom, "ORD660_DONATION", true))
          {
             _boolCalledForDonationReport = true;
