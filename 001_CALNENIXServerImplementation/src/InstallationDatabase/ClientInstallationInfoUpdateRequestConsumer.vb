@@ -58,17 +58,16 @@ Namespace InstallationDatabase
                 End If
 
                 If rows.Length > 0 AndAlso ClientInstallationInfoUpdateRequest.Operation = "DELETE" Then
-                    Installation.DataTable_UserDatabase.RemoveDataTable_UserDatabaseRow(CType(rows(0), DataSet_Installation.DataTable_UserDatabaseRow))
+                    rows(0).Delete()
                     Update = True
 
                 End If
 
                 If Update = True Then
-                    Installation.AcceptChanges()
                     installationDatabaseConnectionString = GlobalConfigurationSettingsContainer.ConfigurationSettings.GetValue("InstallationDatabase.DatabaseConnectionString")
                     sqlCon = New SqlConnection(installationDatabaseConnectionString)
 
-                    If sqlCon Is Nothing Then
+                    If String.IsNullOrEmpty(installationDatabaseConnectionString) Then
                         Throw New ApplicationException("The connection string to the installation database is not specified in the configuration settings. Please specify InstallationDatabase.DatabaseConnectionString.")
                     Else
                         sqlCon.Open()
@@ -86,10 +85,14 @@ Namespace InstallationDatabase
                             param = ServerUtilityFunctions.CreateCommandParameter(sqlCmd, DbType.String, ParameterDirection.Input, "@AccountExpirationDate", 23, Functions.InvariantDateFormat(ClientInstallationInfoUpdateRequest.AccountExpirationDate))
                         End If
                         ExecuteQuery(sqlCmd, 0)
+                        Installation.AcceptChanges()
                     End If
 
                 End If
 
+            Catch
+                If Update Then Installation.RejectChanges()
+                Throw
             Finally
                 If sqlCon IsNot Nothing Then
                     sqlCon.Close()

@@ -71,6 +71,7 @@ Namespace InstallationDatabase.FileSystemSupport
                     "The configuration file was not found at the following locations: " & String.Join(";", Me.PathsToFile))
             End If
 
+            ds.AcceptChanges()
             Return ds
         End Function
 
