@@ -48,7 +48,7 @@ Namespace InstallationDatabase.FileSystemSupport
                         For Each pathToFile As String In PathsToFile
                             ' If pathToFile is absolute, Path.Combine returns it unchanged, so the
                             ' same file is tested again.
-                            Dim configFilePath As String = Path.Combine(src.URI.AbsolutePath, pathToFile)
+                            Dim configFilePath As String = Path.Combine(src.URI.LocalPath, pathToFile)
                             If File.Exists(configFilePath) Then
                                 '*** Load the data file.
                                 ds.ReadXml(configFilePath)
