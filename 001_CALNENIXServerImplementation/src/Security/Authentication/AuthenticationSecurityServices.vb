@@ -177,7 +177,7 @@ Namespace Security.Authentication
                 If ldapServer IsNot Nothing Then
 
                     isActiveDirectory = ldapServer.IsActiveDirectory
-                    Dim nc As New System.DirectoryServices.Protocols.LdapConnection(New System.DirectoryServices.Protocols.LdapDirectoryIdentifier(ldapServer.ServerName, ldapServer.Port))
+                    Using nc As New System.DirectoryServices.Protocols.LdapConnection(New System.DirectoryServices.Protocols.LdapDirectoryIdentifier(ldapServer.ServerName, ldapServer.Port))
                     If ldapServer.UseSecureLDAP Then
                         nc.SessionOptions.SecureSocketLayer = True
                     End If
@@ -192,6 +192,9 @@ Namespace Security.Authentication
                         nc.SessionOptions.ProtocolVersion = ldapServer.LDAPVersion
                     End If
                     Password = CALNENIX.Common.Encryption.Decrypt(Password)
+                    If String.IsNullOrEmpty(Password) Then
+                        Throw New CALNENIX.Security.InvalidPasswordException("Password appears to be incorrect.")
+                    End If
                     ' Only Active Directory gets the domain in the credential. Other directories
                     ' bind with UserId exactly as given, so it must already be the name they
                     ' expect.
@@ -201,6 +204,7 @@ Namespace Security.Authentication
                         nc.Credential = New Net.NetworkCredential(UserId, Password)
                     End If
                     nc.Bind()
+                    End Using
                 Else
                     Throw New CALNENIX.Security.InvalidPasswordException(String.Format("LDAP server not configured for domain {0}.", Domain))
                 End If
