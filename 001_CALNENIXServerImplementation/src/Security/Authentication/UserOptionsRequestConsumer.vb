@@ -260,7 +260,7 @@ Namespace Security.Authentication
                 ' IsUserLocked must not exceed 6.
                 Command.CommandText = "SELECT COUNT(*) AS ATTEMPTS, MAX(A.SUCCESSFUL_FLAG) AS SUCCESSFUL_FLAG FROM (" + _
                     String.Format("SELECT TOP {0} ISNULL(SUCCESSFUL_FLAG, 'N') AS SUCCESSFUL_FLAG ", 6) + _
-                    "FROM PSM_USER_LOGIN_HISTORY(NOLOCK) LH, PSM_USER(NOLOCK) PU WHERE LH.USER_ID=PU.USER_ID AND LH.USER_ID=@USER_ID " + _
+                    "FROM PSM_USER_LOGIN_HISTORY(NOLOCK) LH, PSM_USER(NOLOCK) PU WHERE PU.USER_ID=@USER_ID AND LH.USER_ID=@HISTORY_USER_ID " + _
                     "AND LH.LOGIN_TIMESTAMP > ISNULL(PU.LOCKEDOUT_TIME, '1900-01-01T00:00:00') AND " + _
                     " LH.PSM_USER_LOGIN_HISTORY_ID != @CURRENT_LOGIN_HISTORY_ID AND " + _
                     String.Format("LH.LOGIN_TIMESTAMP > DATEADD(MINUTE, -{0}, GETDATE()) ORDER BY LOGIN_TIMESTAMP DESC ) A ", 30)
@@ -268,6 +268,7 @@ Namespace Security.Authentication
                 Parameter = ServerUtilityFunctions.CreateCommandParameter(Command, DbType.Int64, ParameterDirection.Input, "@CURRENT_LOGIN_HISTORY_ID", 512, CurrentLoginHistoryID)
 
                 Parameter = ServerUtilityFunctions.CreateCommandParameter(Command, DbType.String, ParameterDirection.Input, "@USER_ID", 30, UserID)
+                Parameter = ServerUtilityFunctions.CreateCommandParameter(Command, DbType.String, ParameterDirection.Input, "@HISTORY_USER_ID", 30, LimitUserId(UserID))
                 datareader = Command.ExecuteReader()
 
                 If datareader.Read Then
