@@ -41,11 +41,13 @@ Namespace DataAccess
 
         If configuredServer IsNot Nothing Then
 
+          Dim ldapConn As LdapConnection = Nothing
+
           Try
 
             isActiveDirectory = configuredServer.IsActiveDirectory
 
-            Dim ldapConn As New LdapConnection(New LdapDirectoryIdentifier(configuredServer.ServerName, configuredServer.Port))
+            ldapConn = New LdapConnection(New LdapDirectoryIdentifier(configuredServer.ServerName, configuredServer.Port))
 
             If configuredServer.UseSecureLDAP Then
               ldapConn.SessionOptions.SecureSocketLayer = True
@@ -109,6 +111,10 @@ Namespace DataAccess
 
           Catch ex As Exception
             responseMsg.ErrorMessage = ex.Message
+          Finally
+            If ldapConn IsNot Nothing Then
+              ldapConn.Dispose()
+            End If
           End Try
 
 
