@@ -64,9 +64,19 @@ Namespace DataAccess
               If ex.Number = 10054 OrElse ex.Number = 233 Then
 
                 If _Retries < 3 Then
-                  _Retries = _Retries + 1
-                  Result.Merge(Fetch(Request.SQL, Request.Name, Request.IsUdfRequest, CType(ImplMessage, MessageWithAccessToken).NetworkAccessToken))
-                  _Retries = 0
+                  Dim Retried As DataSet = Nothing
+                  Try
+                    Do While Retried Is Nothing
+                      _Retries = _Retries + 1
+                      Try
+                        Retried = Fetch(Request.SQL, Request.Name, Request.IsUdfRequest, CType(ImplMessage, MessageWithAccessToken).NetworkAccessToken)
+                      Catch retryEx As SqlClient.SqlException When (retryEx.Number = 10054 OrElse retryEx.Number = 233) AndAlso _Retries < 3
+                      End Try
+                    Loop
+                  Finally
+                    _Retries = 0
+                  End Try
+                  Result.Merge(Retried)
                 Else
                   Throw 'We've retried 3 times, just give up
                 End If
