@@ -244,6 +244,10 @@ Namespace DataAccess
                             End If
                         End Try
                     Next
+                Catch
+                    ' any failure leaving the batch aborts the changes
+                    CommitTransaction = False
+                    Throw
                 Finally
 
                     If Not Transaction.Connection Is Nothing Then
