@@ -12,7 +12,7 @@ Public Class CreateRelationshipIssue
         Severity = IssueSeverityEnum.None
         ResponseRequired = False
         Caption = "Relationship could not be created"
-        _CustomerName = CustomerName
+        _CustomerName = ProductName
         Message = "Relationship could not be created for customer " & CustomerName
     End Sub
 
