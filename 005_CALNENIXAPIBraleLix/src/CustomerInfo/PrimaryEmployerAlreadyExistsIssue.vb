@@ -33,7 +33,7 @@ Namespace CustomerInfo
          ' Set before oResponse is reused, so the first choice stays the default.
          Responses.DefaultResponse = oResponse
 
-         oResponse = New IssueResponse(CType(5, StandardResponseEnum), Nothing, "Make this primary employment record ?")
+         oResponse = New IssueResponse(CType(6, StandardResponseEnum), Nothing, "Make this primary employment record ?")
          Responses.Add(oResponse)
 
 
