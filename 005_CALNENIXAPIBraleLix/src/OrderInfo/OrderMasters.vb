@@ -46,7 +46,8 @@ Namespace OrderInfo
 
       ' ORD660_DONATION is mapped to ORD001, so the base class builds the normal acknowledgement
       ' data. The flag then makes GetReportDefinitionFile return the donation report. The flag is
-      ' never cleared in this class, so it stays set for the life of the collection.
+      ' reset on each call, so it reflects only the latest print request.
+      _boolCalledForDonationReport = False
       If CALNENIX.Common.Utilities.StringsEqual(CalledFrom, "ORD660_DONATION", True) Then
         _boolCalledForDonationReport = True
         CalledFrom = "ORD001"
