@@ -387,10 +387,6 @@ Namespace UserDefinedInfo
     End Function
     Public Shared ReadOnly Property SyncRoot() As Object
       Get
-        If _SyncRoot Is Nothing Then
-          _SyncRoot = New Object()
-        End If
-
         Return _SyncRoot
 
       End Get
@@ -442,7 +438,7 @@ Namespace UserDefinedInfo
 #Region "Member variables"
     Private Shared _RegistrationDefinitions As IUserDefinedRegCategoryDefinitions
     Private Shared _RegistrationDefinitionCriterias As IUserDefinedRegCategoryDefinitionCriterias
-    Private Shared _SyncRoot As Object
+    Private Shared _SyncRoot As Object = New Object()
     Private Shared _BusinessContext As BusinessContext
 
 #End Region
