@@ -71,11 +71,12 @@ Namespace Diagnostics
 		''' <param name="MessageSubject">Message subject.</param>
 		Public Shared Sub SendEmail(ByVal MessageText As String, ByVal MessageSubject As String)
 			Dim Client As SmtpClient
-			Dim Message As MailMessage
+			Dim Message As MailMessage = Nothing
 
 			' Only Host comes from appSettings. Port and credentials stay at the SmtpClient
 			' defaults, which are read from the mailSettings configuration if any is present.
 			Client = New SmtpClient()
+			Try
 
 			' Get the mail server computer name
 			Client.Host = GlobalConfigurationSettingsContainer.ConfigurationSettings.GetValue(DiagnosticsSettings.DiagnosticsMailServer)
@@ -103,6 +104,10 @@ Namespace Diagnostics
 
 			' Send the message
 			Client.Send(Message)
+			Finally
+				If Message IsNot Nothing Then Message.Dispose()
+				Client.Dispose()
+			End Try
 			Client = Nothing
 			Message = Nothing
 		End Sub	' SendEmail
