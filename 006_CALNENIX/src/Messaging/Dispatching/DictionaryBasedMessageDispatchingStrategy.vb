@@ -85,6 +85,9 @@ Namespace Messaging.Dispatching
                 ' With processors on "A" and "A.B", a message of type A.B.C goes to the "A.B" one.
                 ' With only "A.B.C" registered, type A.B finds nothing.
                 Dim result = currentRecord.MessageProcessor
+                If result Is Nothing AndAlso currentRecord.Qualificators.ContainsKey("*") Then
+                    result = currentRecord.Qualificators("*").MessageProcessor
+                End If
 
                 For Each element In name
                     If currentRecord.Qualificators.ContainsKey(element) Then
@@ -105,7 +108,7 @@ Namespace Messaging.Dispatching
         Public Function ProcessSync(message As IMessage) As IMessage Implements ISynchronousMessageProcessor.ProcessSync
             Try
                 Dim consumer = FindConsumer(message)
-                ' Nothing here means no prefix of the type's full name has a processor.
+                ' Nothing here means neither a prefix of the type's full name nor the wildcard has a processor.
                 If consumer Is Nothing Then
                     Throw New ConsumerNotFoundException(String.Format("The message ""{0}"" is not associated with any message consumers. Please check the configuration file to investigate whether the functionality unit responsible for processing these messages was enabled.", message.GetType().FullName))
                 End If
