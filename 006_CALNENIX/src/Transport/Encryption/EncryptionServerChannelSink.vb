@@ -94,11 +94,14 @@ Namespace Transport.Encryption
                         IV = GetIV(RequestHeaders)
                         RequestStream = ProcessDataRequest(RequestHeaders, RequestStream, Key, IV)
                     Catch ex As EncryptionSinkException
+                        ResponseHeaders = New TransportHeaders
                         ResponseStream = SerializeException(ex)
+                        Return ServerProcessing.Complete
                     End Try
 
                 Case Else
                     ' Unexpected/Unknown request type
+                    ResponseHeaders = New TransportHeaders
                     ResponseStream = SerializeException(New UnknownRequestTypeException)
                     Return ServerProcessing.Complete
             End Select
@@ -230,6 +233,7 @@ Namespace Transport.Encryption
 
         Formatter1 = New BinaryFormatter
         Formatter1.Serialize(MS, CSP)
+        MS.Position = 0
 
         Return MS
     End Function
@@ -245,6 +249,7 @@ Namespace Transport.Encryption
 
         Formatter1 = New BinaryFormatter
         Formatter1.Serialize(MS, TheException)
+        MS.Position = 0
 
         Return MS
     End Function
