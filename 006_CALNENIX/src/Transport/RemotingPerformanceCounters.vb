@@ -165,6 +165,9 @@ Namespace Transport
             _CompressedRequestsPerSecond.RemoveInstance()
             _TotalPublicKeyRequests.RemoveInstance()
             _PublicKeyRequestsPerSecond.RemoveInstance()
+            For Each counter As PerformanceCounter In New PerformanceCounter() {_TotalRequests, _TotalResponses, _EncryptedRequests, _CompressedRequests, _TotalRequestsPerSecond, _TotalResponsesPerSecond, _EncryptedRequestsPerSecond, _CompressedRequestsPerSecond, _TotalPublicKeyRequests, _PublicKeyRequestsPerSecond}
+                counter.Close()
+            Next
         End Sub
 
         Private Sub CreateCounters()
