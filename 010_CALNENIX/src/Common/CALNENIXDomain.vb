@@ -226,9 +226,12 @@ Namespace Common
         End Sub
 
         ''' <summary>
-        ''' Clears both references. After this, ApplicationDomain returns Nothing.
+        ''' Unloads the domain, then clears both references. After this, ApplicationDomain returns Nothing.
         ''' </summary>
         Protected Overridable Sub Dispose()
+            If _AppDomain IsNot Nothing Then
+                System.AppDomain.Unload(_AppDomain)
+            End If
             _AppDomain = Nothing
             _AppDomainSetup = Nothing
         End Sub
