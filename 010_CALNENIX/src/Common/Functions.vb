@@ -379,12 +379,12 @@ Namespace Common
 					Exit Sub
 
 				Else
-					' The SELECT branch runs only when "SELECT " starts at index 1, one character
-					' in; any other text is taken as a plain column list. For " SELECT a,b FROM
-					' t", FROM is at 12, so Substring(7, 5) gives " a,b ".
-					If pColumnLlist.IndexOf("SELECT ") = 1 Then
+					' The SELECT branch runs when "SELECT " starts at index 0 or 1; any other
+					' text is taken as a plain column list. For " SELECT a,b FROM
+					' t", FROM is at 12, so Substring(8, 4) gives "a,b ".
+					If pColumnLlist.IndexOf("SELECT ") = 0 OrElse pColumnLlist.IndexOf("SELECT ") = 1 Then
 						'Take the column names between SELECT and FROM
-						strFind = pColumnLlist.Substring(7, (pColumnLlist.IndexOf("FROM") - pColumnLlist.IndexOf("SELECT")) - 6)
+						strFind = pColumnLlist.Substring(pColumnLlist.IndexOf("SELECT ") + 7, (pColumnLlist.IndexOf("FROM") - pColumnLlist.IndexOf("SELECT ")) - 7)
 					Else
 						strFind = pColumnLlist
 					End If
@@ -410,7 +410,7 @@ Namespace Common
 				Next
 
 			Catch ex As Exception
-
+				Throw
 			End Try
 		End Sub
 
@@ -479,9 +479,9 @@ Namespace Common
             If String.Compare(Expression.ToString, String.Empty) = 0 Then
                 Return False
             Else
-                ' Any number of leading minus signs and dots is accepted, so "-" and "." match.
+                ' One optional leading minus sign and at most one dot are accepted, with at least one digit.
                 ' Group separators and a decimal comma do not, so "1,5" fails.
-                If Regex.IsMatch(Expression.ToString, "^-*\d*\.*\d*$") Then
+                If Regex.IsMatch(Expression.ToString, "^-?(\d+\.?\d*|\.\d+)$") Then
                     Return True
                 End If
                 Return False
