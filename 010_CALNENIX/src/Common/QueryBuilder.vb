@@ -121,7 +121,7 @@ Namespace Common
 
     Public Sub AddHaving(ByVal oColumn As DataColumn, Optional ByVal oValue As Object = Nothing, Optional ByVal strOperator As String = "=")
 
-        If Not oValue Is Nothing Then
+        If Not oValue Is Nothing And Not oValue Is DBNull.Value Then
             _havingList.Add(oColumn.ColumnName & strOperator & Quote(CType(oValue, String), oColumn.DataType.Name))
         End If
 
