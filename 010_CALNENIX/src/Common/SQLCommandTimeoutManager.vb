@@ -50,12 +50,12 @@ Namespace Common
     Private Shared Function GetStoredProcedureName(ByVal SQL As String) As String
         Dim StoredProceudure As String = String.Empty
         If Not Regex.IsMatch(SQL,
-                             "^\binsert\b|^\bupdate\b|^\bselect\b|^\bdelete\b|^\bset\b|^\bgrant\b|\bexec\b\s*[\(]\s*\'\binsert|update|delete|set|grant\b",
+                             "^\binsert\b|^\bupdate\b|^\bselect\b|^\bdelete\b|^\bset\b|^\bgrant\b|\bexec\b\s*[\(]\s*\'\b(?:insert|update|delete|set|grant)\b",
                              RegexOptions.IgnoreCase Or
                              RegexOptions.IgnorePatternWhitespace) Then
             Dim rx As Regex = New Regex("\b\w+\b", RegexOptions.IgnoreCase Or RegexOptions.IgnorePatternWhitespace)
             Dim matches As MatchCollection = rx.Matches(SQL)
-            If matches.Count > 1 AndAlso Regex.IsMatch(SQL, "\b^exec\b") Then
+            If matches.Count > 1 AndAlso Regex.IsMatch(SQL, "\b^exec\b", RegexOptions.IgnoreCase) Then
                 StoredProceudure = matches.Item(1).Value
             ElseIf matches.Count > 0 Then
                 StoredProceudure = matches.Item(0).Value
