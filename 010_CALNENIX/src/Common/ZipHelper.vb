@@ -24,6 +24,7 @@ Namespace Common
 
       Dim outputMemStream = New IO.MemoryStream()
       Using zipStream As New ZipOutputStream(outputMemStream)
+        zipStream.IsStreamOwner = False
         zipStream.SetLevel(compressionLevel)
 
         If fileNames Is Nothing OrElse fileNames.Count = 0 Then
@@ -52,6 +53,7 @@ Namespace Common
         ' Finish writes the central directory. Without it the bytes are not a readable zip.
         zipStream.Finish()
       End Using
+      outputMemStream.Seek(0, IO.SeekOrigin.Begin)
       Return outputMemStream
     End Function
 
