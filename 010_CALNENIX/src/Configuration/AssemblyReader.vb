@@ -60,12 +60,13 @@ Public Class AssemblyReader
 
         Dim screenAssembly As Assembly = Assembly.LoadFrom(fullpath)
 
-        Dim manifestResource As Stream = screenAssembly.GetManifestResourceStream("SCREEN DEFINITION.XML")
-        If manifestResource Is Nothing Then
-            Throw New Exception("Could not load the XML from the resource (Resource Name: SCREEN DEFINITION.XML)")
-        End If
         Dim xdoc As New XmlDocument
-        xdoc.Load(manifestResource)
+        Using manifestResource As Stream = screenAssembly.GetManifestResourceStream("SCREEN DEFINITION.XML")
+            If manifestResource Is Nothing Then
+                Throw New Exception("Could not load the XML from the resource (Resource Name: SCREEN DEFINITION.XML)")
+            End If
+            xdoc.Load(manifestResource)
+        End Using
         _ScreenObject = New ScreenObject() With {
             .FormPath = System.IO.Path.GetDirectoryName(fullpath),
             .IsLoadedFromAssembly = True,
