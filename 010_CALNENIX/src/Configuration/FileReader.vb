@@ -74,7 +74,6 @@ Public Class FileReader : Inherits ReaderBase
 
         Try
 
-            stream = New FileStream(Source.URI.LocalPath, FileMode.Create, FileAccess.Write, FileShare.Write)
             Dim reader As New XmlNodeReader(xml)
             doc.Load(reader)
 
@@ -83,7 +82,8 @@ Public Class FileReader : Inherits ReaderBase
                 File.SetAttributes(Source.URI.LocalPath, File.GetAttributes(Source.URI.LocalPath) And Not FileAttributes.ReadOnly)
             End If
 
-            doc.Save(Source.URI.LocalPath)
+            stream = New FileStream(Source.URI.LocalPath, FileMode.Create, FileAccess.Write, FileShare.Write)
+            doc.Save(stream)
             bResult = True
 
         Catch ex As Exception
