@@ -210,7 +210,8 @@ Public Class Manager
             ' should be on the local drive...
 
             If Type = ConfigurationSourceType.FileSystemFile AndAlso Path.GetDirectoryName(Uri).Length = 0 Then
-                lSource.URI = New System.Uri("file://" & Uri)
+                AddSource(Name, Path.GetFullPath(Uri), Type, Layer)
+                Exit Sub
 
                 ' If they want a file or folder but the path is relative...
             ElseIf (Type = ConfigurationSourceType.FileSystemFile OrElse Type = ConfigurationSourceType.FileSystemFolder) AndAlso Not Path.IsPathRooted(Uri) Then
@@ -365,7 +366,10 @@ Public Class Manager
             End If
         End If
 
-        If Debug Then
+        If Debug AndAlso xml IsNot Nothing Then
+            If CacheType(ItemType) = ConfigurationCacheType.Actual Then
+                xml = CType(xml.Clone(), XmlElement)
+            End If
             ' The debug record is imported into the result's document and appended as its last
             ' child.
             xml.AppendChild(xml.OwnerDocument.ImportNode(doc.DocumentElement, True))
