@@ -31,10 +31,12 @@ Public Class ResourceReader : Inherits ReaderBase
             End If
             If Not stream Is Nothing Then
 
-                Dim doc As New XmlDocument
-                doc.Load(stream)
+                Using stream
+                    Dim doc As New XmlDocument
+                    doc.Load(stream)
 
-                Return doc.DocumentElement
+                    Return doc.DocumentElement
+                End Using
             End If
 
         End If
