@@ -396,7 +396,7 @@ Namespace Configuration
             attribute.Value = xmlExlporerGroup.ParentNode.Attributes("Text").Value & "_PageGroup"
             pageNode.Attributes.Append(attribute)
 
-            attribute = doc.CreateAttribute("Text")
+            attribute = doc.CreateAttribute("Location")
             attribute.Value = "0,0"
             pageNode.Attributes.Append(attribute)
 
@@ -425,7 +425,7 @@ Namespace Configuration
             attribute.Value = xmlExlporerGroup.ParentNode.Attributes("Text").Value & "_" & PageName
             pgNode.Attributes.Append(attribute)
 
-            attribute = doc.CreateAttribute("Text")
+            attribute = doc.CreateAttribute("Location")
             attribute.Value = "0,0"
             pgNode.Attributes.Append(attribute)
 
