@@ -119,7 +119,7 @@ Public Class Settings
                                     ByVal [Property] As String,
                                     Optional ByVal PropertyType As SettingsPropertyTypeEnum = SettingsPropertyTypeEnum.String) As Object
 
-        Return GetValue(DEFAULT_SETTINGS_SECTION_NAME, Item, [Property], SettingsPropertyTypeEnum.String)
+        Return GetValue(Instance.SettingsSectionName, Item, [Property], PropertyType)
 
     End Function
 
@@ -196,7 +196,18 @@ Public Class Settings
                                               ByVal [Property] As String,
                                               ByVal PropertyType As SettingsPropertyTypeEnum) As Object
 
-        Return GetStringValue(Section, Item, [Property])
+        Dim sValue As String = GetStringValue(Section, Item, [Property])
+        Dim oConverted As Object = Nothing
+
+        Select Case PropertyType
+            Case SettingsPropertyTypeEnum.String : oConverted = sValue
+            Case SettingsPropertyTypeEnum.Boolean : oConverted = TypeConverter.ToBoolean(sValue)
+            Case SettingsPropertyTypeEnum.Integer : oConverted = TypeConverter.ToInteger(sValue)
+            Case SettingsPropertyTypeEnum.DateTime : oConverted = TypeConverter.ToDateTime(sValue)
+            Case SettingsPropertyTypeEnum.Decimal : oConverted = TypeConverter.ToDecimal(sValue)
+        End Select
+
+        Return oConverted
 
     End Function
 
