@@ -89,12 +89,12 @@ Namespace Configuration
         ''' <param name="xml"></param>
         Protected Overrides Sub OnBeforeSave(ByVal xml As XmlElement)
             Dim doc = New XmlDocument()
+            doc.Load(New XmlNodeReader(xml))
             ' Applies UnresolveTools then SimpleDisinherit, the reverse of the order in which
             ' OnAfterLoad applies ResolveTools and SimpleInheritance.
-            doc = XmlHelper.TransformXml(xml, DirectCast(Manager.Instance.GetObject("UnresolveTools.xslt", ConfigurationObjectType.Stylesheet), XmlElement), Nothing)
+            doc = XmlHelper.TransformXml(doc.DocumentElement, DirectCast(Manager.Instance.GetObject("UnresolveTools.xslt", ConfigurationObjectType.Stylesheet), XmlElement), Nothing)
             Dim newDoc = New XmlDocument()
             newDoc = XmlHelper.TransformXml(doc.DocumentElement, DirectCast(Manager.Instance.GetObject("SimpleDisinherit.xslt", ConfigurationObjectType.Stylesheet), XmlElement), Nothing)
-            newDoc.Load(New XmlNodeReader(xml))
             Dim result As XmlElement = DirectCast(xml.OwnerDocument.ImportNode(newDoc.DocumentElement, True), XmlElement)
             ' An element with no parent is left unchanged.
             If xml.ParentNode IsNot Nothing Then
