@@ -28,7 +28,9 @@ Public Class TypeConverter
             Case SettingsPropertyTypeEnum.Decimal
                 Return ToDecimal(Value, ToDecimal(DefaultValue))
             Case SettingsPropertyTypeEnum.DateTime
-                Return ToDateTime(Value)
+                Dim ParsedDate As DateTime
+                If Not Date.TryParse(Value, ParsedDate) Then Return ToDateTime(DefaultValue)
+                Return ParsedDate
             Case Else
                 Return Nothing
         End Select
@@ -84,9 +86,9 @@ Public Class TypeConverter
             'because the compiler's parsing of decimal constants
             'in code does not take into account the user's locale.
             If Value.IndexOf("%") > 0 Then
-                Return Decimal.Parse(Value.Replace("%", "")) / 100
+                Return Decimal.Parse(Value.Replace("%", ""), System.Globalization.CultureInfo.InvariantCulture) / 100
             Else
-                Return Decimal.Parse(Value)
+                Return Decimal.Parse(Value, System.Globalization.CultureInfo.InvariantCulture)
             End If
 
         Catch ex As Exception
