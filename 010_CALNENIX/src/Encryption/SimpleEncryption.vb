@@ -334,6 +334,18 @@ Public Class SimpleEncryption
             cipherTextBytes = Nothing
             passwordDerived = Nothing
             pwdKeyBytes = Nothing
+            If cryptoStream IsNot Nothing Then
+                Try
+                    cryptoStream.Dispose()
+                Catch cex As CryptographicException
+                End Try
+            End If
+            If decryptor IsNot Nothing Then
+                decryptor.Dispose()
+            End If
+            If rijndael IsNot Nothing Then
+                rijndael.Clear()
+            End If
             rijndael = Nothing
             decryptor = Nothing
             memoryStream = Nothing
@@ -384,9 +396,10 @@ Public Class SimpleEncryption
                         fstream = New FileStream("EncryptionKeys.Dat", FileMode.Open, FileAccess.Read)
                         binReader = New BinaryReader(fstream)
 
-                        _INITVECTOR = binReader.ReadString
+                        Dim initVector As String = binReader.ReadString
                         _SALTVALUE = binReader.ReadString
                         _PASSPHRASE = binReader.ReadString
+                        _INITVECTOR = initVector
 
                     Finally
                         If binReader IsNot Nothing Then
@@ -397,9 +410,9 @@ Public Class SimpleEncryption
                         End If
                     End Try
                 Else
-                    _INITVECTOR = "IV-PLACEHOLDER16"
                     _SALTVALUE = "SALT-PLACEHOLDER"
                     _PASSPHRASE = "PASSPHRASE-PLACEHOLDER"
+                    _INITVECTOR = "IV-PLACEHOLDER16"
                 End If
             End If
             Return (Not String.IsNullOrEmpty(_INITVECTOR))
