@@ -98,8 +98,8 @@ Public Class PingServerDialog
 
     Private Function PingServer(ByVal ServerName As String) As PingResults
         If Not _Cancel Then
-            Dim pinger As New Ping
-            Dim pingStatus As PingReply = pinger.Send(_ServerName, 1)
+            Using pinger As New Ping
+            Dim pingStatus As PingReply = pinger.Send(_ServerName, 1000)
             If pingStatus IsNot Nothing Then
                 Select Case pingStatus.Status
                     Case IPStatus.Success
@@ -112,6 +112,7 @@ Public Class PingServerDialog
             Else
                 Return New PingResults(-1, "")
             End If
+            End Using
         Else
             Return New PingResults(-1, "")
         End If
