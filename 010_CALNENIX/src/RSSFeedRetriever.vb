@@ -90,6 +90,11 @@ Public Class RSSFeeder
                 Next
 
 
+            Catch ex As WebException
+                If ex.Response IsNot Nothing Then
+                    ex.Response.Close()
+                End If
+                Continue For
             Catch ex As Exception
                 ' Any failure while fetching or parsing a feed silently skips the rest of that
                 ' feed. The Finally block still runs before the next one.
