@@ -8,6 +8,7 @@ Namespace Security.LDAPIntegration
 
 		' singleton
 		Private Shared _Servers As Dictionary(Of String, LDAPServer) = Nothing
+		Private Shared ReadOnly _ServersLock As New Object()
 
 		''' <summary>
 		''' Returns the server configured for a domain, loading it from the LDAPServers section on
@@ -19,6 +20,8 @@ Namespace Security.LDAPIntegration
 			If String.IsNullOrEmpty(Domain) Then 
 				Return Nothing
 			End If
+
+			SyncLock _ServersLock
 
 			If _Servers Is Nothing Then
 				_Servers = New Dictionary(Of String, LDAPServer)
@@ -41,6 +44,8 @@ Namespace Security.LDAPIntegration
 			End If
 
 			Return Nothing
+
+			End SyncLock
 
 		End Function
 
@@ -73,7 +78,6 @@ Namespace Security.LDAPIntegration
 					If DomainName.ToLower() = UserDomain.ToLower() Then
 
 						s = New LDAPServer
-						_Servers.Add(UserDomain, s)
 
 						' required attributes
 						If Not element.HasAttribute("ServerName") Then
@@ -139,6 +143,8 @@ Namespace Security.LDAPIntegration
 						Else
 							s.IsActiveDirectory = True ' default
 						End If
+
+						_Servers.Add(UserDomain, s)
 
 						Return True
 
