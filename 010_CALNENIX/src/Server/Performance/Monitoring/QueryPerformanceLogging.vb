@@ -2,7 +2,7 @@ Namespace Server.Performance.Monitoring
 ''' <summary>
 ''' Holds query time thresholds read once from configuration, writes event-log entries for slow or
 ''' unfiltered queries, and classifies command text as insert, update or delete. All state is
-''' Shared, so every caller sees the same thresholds and the same classification flags.
+''' Shared; every caller sees the same thresholds, and the classification flags are kept per thread.
 ''' </summary>
 <Serializable()> Public Class QueryPerformanceLogging
 
@@ -37,9 +37,9 @@ Namespace Server.Performance.Monitoring
     Private Shared _LogDeletesLongerThan As Long
     Private Shared _LogProceduresLongerThan As Long
 
-    Private Shared _IsInsertQuery As Boolean
-    Private Shared _IsUpdateQuery As Boolean
-    Private Shared _IsDeleteQuery As Boolean
+    <System.ThreadStatic()> Private Shared _IsInsertQuery As Boolean
+    <System.ThreadStatic()> Private Shared _IsUpdateQuery As Boolean
+    <System.ThreadStatic()> Private Shared _IsDeleteQuery As Boolean
 
 #End Region
 
@@ -341,8 +341,8 @@ Namespace Server.Performance.Monitoring
         ' FROM t" is classed as update. An InputQuery of Nothing throws, and nothing here catches
         ' it.
         If InputQuery.Trim().ToUpper().StartsWith("INSERT") OrElse InputQuery.ToUpper().Contains("INSERT") Then
-            ' At most one flag is ever True. Because the flags are Shared, they hold the result of
-            ' the most recent call from any thread.
+            ' At most one flag is ever True. Because the flags are kept per thread, they hold the
+            ' result of the most recent call on the calling thread.
             _IsInsertQuery = True
             _IsUpdateQuery = False
             _IsDeleteQuery = False
@@ -365,8 +365,8 @@ Namespace Server.Performance.Monitoring
 
 #Region "Method to calculate query status based on INSERT, UPDATE or DELETE query"
     ''' <summary>
-    ''' Reflects only the most recent ParseInsertUpdateDeleteQuery call; another call made anywhere
-    ''' in between replaces it.
+    ''' Reflects only the most recent ParseInsertUpdateDeleteQuery call on the same thread; another
+    ''' call made on that thread in between replaces it.
     ''' </summary>
     Public Shared ReadOnly Property IsInsertQuery() As Boolean
         Get
