@@ -87,9 +87,9 @@ Public Class BasicMilerelResourceDiscoveryStrategy
       Return aDic
     End If
     For Each sFileName In Directory.GetFiles(pathToSnapshot)
-      If sFileName.EndsWith(".dll") OrElse sFileName.EndsWith(".exe") OrElse sFileName.EndsWith(".exe.config") _
-     OrElse sFileName.EndsWith(".jpg") OrElse sFileName.EndsWith(".lic") OrElse sFileName.ToLower.EndsWith(".ruleapp") _
-     OrElse sFileName.EndsWith(".rule") OrElse sFileName.ToLower.EndsWith(".dat") Then
+      If sFileName.ToLowerInvariant.EndsWith(".dll") OrElse sFileName.ToLowerInvariant.EndsWith(".exe") OrElse sFileName.ToLowerInvariant.EndsWith(".exe.config") _
+     OrElse sFileName.ToLowerInvariant.EndsWith(".jpg") OrElse sFileName.ToLowerInvariant.EndsWith(".lic") OrElse sFileName.ToLowerInvariant.EndsWith(".ruleapp") _
+     OrElse sFileName.ToLowerInvariant.EndsWith(".rule") OrElse sFileName.ToLowerInvariant.EndsWith(".dat") Then
         AddResource(New SingleFileResourceDescriptor(sFileName, pathToSnapshot), aDic)
       End If
     Next
