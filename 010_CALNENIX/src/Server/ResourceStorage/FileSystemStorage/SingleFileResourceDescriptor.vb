@@ -20,13 +20,14 @@ Public Class SingleFileResourceDescriptor
 
   Public Sub New(fullFileName As String, pathToSnapshot As String)
     Dim resourceFileFullPath As String = Path.GetFullPath(fullFileName)
-    pathToSnapshot = Path.GetFullPath(pathToSnapshot)
+    pathToSnapshot = Path.GetFullPath(pathToSnapshot).TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar) & Path.DirectorySeparatorChar
 
-    If Not resourceFileFullPath.StartsWith(pathToSnapshot) Then
+    If Not resourceFileFullPath.StartsWith(pathToSnapshot, StringComparison.OrdinalIgnoreCase) Then
       Diagnostics.DiagnosticsServices.DiagnosticsLogging.Warn(CALNENIX.Diagnostics.DiagnosticsEventCategory.SecuredSystem, "The path to the resource does not match the path to the snapshot. This can cause dangerous problems. Snapshot path: {0}. File full path: {1}.", pathToSnapshot, resourceFileFullPath)
+      Throw New InvalidDataException(String.Format("Resource path {0} is outside of the snapshot folder {1}.", resourceFileFullPath, pathToSnapshot))
     End If
 
-    Me._FullRelativeUri = resourceFileFullPath.Substring(pathToSnapshot.Length + 1)
+    Me._FullRelativeUri = resourceFileFullPath.Substring(pathToSnapshot.Length)
 
     Using fStr As New FileStream(resourceFileFullPath, FileMode.Open, FileAccess.Read, FileShare.Read)
       Me._ExpectedSize = fStr.Length
