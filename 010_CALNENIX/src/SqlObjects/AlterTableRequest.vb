@@ -65,8 +65,8 @@ Namespace SqlObjects
         ''' Sections are written in a fixed order: altered columns, added columns, added
         ''' constraints, dropped columns, dropped constraints, constraint checking, triggers.
         ''' firstTime spans every section. Only the first item in the whole statement has no leading
-        ''' ", ". The ALTER COLUMN, ADD and DROP COLUMN keywords appear only when their section
-        ''' opens the statement.
+        ''' ", ". ALTER COLUMN is written before every altered column. ADD and DROP COLUMN are
+        ''' written once, before the first item of their section.
         ''' </summary>
         Protected Overrides Function BuildSQL() As String
 
@@ -87,12 +87,9 @@ Namespace SqlObjects
 
                 sql.Append(InsertTabs(0))
 
-                If firstTime = True Then
+                If Not firstTime Then sql.Append(", ")
 
-                    sql.Append("ALTER COLUMN ")
-                Else
-                    sql.Append(", ")
-                End If
+                sql.Append("ALTER COLUMN ")
 
                 sql.Append(cdef.ToString)
                 sql.Append(System.Environment.NewLine)
@@ -100,20 +97,18 @@ Namespace SqlObjects
                 firstTime = False
             Next
 
+            Dim sectionStart As Boolean = True
             For Each cdef As IColumnDefinition In Me.AddedColumns
                 sql.Append(InsertTabs(0))
 
-                If firstTime = True Then
-
-                    sql.Append("ADD ")
-                Else
-                    sql.Append(", ")
-                End If
+                If Not firstTime Then sql.Append(", ")
+                If sectionStart Then sql.Append("ADD ")
 
                 sql.Append(cdef.ToString)
                 sql.Append(System.Environment.NewLine)
 
                 firstTime = False
+                sectionStart = False
             Next
 
             ' Each added constraint must be a ConstraintDefinition, because the loop casts to that
@@ -130,21 +125,19 @@ Namespace SqlObjects
 
             Next
 
+            sectionStart = True
             For Each col As IColumn In Me.DroppedColumns
 
                 sql.Append(InsertTabs(0))
 
-                If firstTime = True Then
-
-                    sql.Append("DROP COLUMN ")
-                Else
-                    sql.Append(", ")
-                End If
+                If Not firstTime Then sql.Append(", ")
+                If sectionStart Then sql.Append("DROP COLUMN ")
 
                 sql.Append(col.Name)
                 sql.Append(System.Environment.NewLine)
 
                 firstTime = False
+                sectionStart = False
             Next
 
             For Each constraint As IConstraintDefinition In Me.DroppedConstraints
