@@ -69,7 +69,7 @@ Namespace SqlObjects
                 For Each Parameter In Parameters
                     .Append(Parameter.ParameterName)
                     .Append(QueryOperatorStringValue(Parameter.QueryOperator))
-                    .Append(Parameter.ParameterValue.ToString)
+                    .Append(Convert.ToString(Parameter.ParameterValue))
                     .Append(Environment.NewLine)
                 Next
             End With
