@@ -1,3 +1,5 @@
+Imports System.Runtime.Serialization
+
 Namespace SqlObjects
     ''' <summary>
     ''' Base for named SQL fragments. It holds Name and Alias, bracket-qualifies them, and raises
@@ -28,6 +30,12 @@ Namespace SqlObjects
         <NonSerialized()> Private _aliasChangedHandlers As New List(Of NameOrAliasChangedEventHandler)
 
         Protected Sub New()
+        End Sub
+
+        <OnDeserialized()>
+        Private Sub RestoreHandlerLists(ByVal context As StreamingContext)
+            _nameChangedHandlers = New List(Of NameOrAliasChangedEventHandler)
+            _aliasChangedHandlers = New List(Of NameOrAliasChangedEventHandler)
         End Sub
 
         Public Property Name As String Implements IBaseSQLObject.Name
@@ -70,7 +78,7 @@ Namespace SqlObjects
         ''' ends is returned as given.
         ''' </summary>
         Protected Function QualifiedObjectName(ByVal ObjectName As String) As String
-            Dim Result As String = Nothing
+            Dim Result As String = ObjectName
             If ObjectName.Trim.Length = 0 Then
                 Return ""
             ElseIf ObjectName.Trim.StartsWith("[") AndAlso ObjectName.Trim.EndsWith("]") Then
