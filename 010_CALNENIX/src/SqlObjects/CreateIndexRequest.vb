@@ -152,6 +152,8 @@ Namespace SqlObjects
                 sql.Append("SORT_IN_TEMPDB")
             End If
 
+            Me.IndentLevel -= 1
+
             Return sql.ToString
 
         End Function
