@@ -18,7 +18,7 @@ Namespace SqlObjects
         End Sub
 
         Public Sub New(ByVal Name As String, ByVal [Function] As IFunction)
-            Me.New()
+            MyBase.New(Name)
             Me.Function = [Function]
         End Sub
 
@@ -26,7 +26,7 @@ Namespace SqlObjects
         ''' Wraps the bare name in a new Function reference.
         ''' </summary>
         Public Sub New(ByVal Name As String, ByVal FunctionName As String)
-            Me.New()
+            MyBase.New(Name)
             Me.Function = New [Function](FunctionName)
         End Sub
 
