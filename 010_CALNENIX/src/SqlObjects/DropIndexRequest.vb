@@ -19,17 +19,20 @@ Public Class DropIndexRequest
     ''' </summary>
     Public Sub New(ByVal Name As String, ByVal Index As IIndex)
         Me.New()
+        Me.Name = Name
         Me.Index = Index
     End Sub
 
     Public Sub New(ByVal Name As String, ByVal IndexName As String, ByVal TableName As String)
         Me.New()
+        Me.Name = Name
         ' Builds both the Index and its Table from plain names.
         Me.Index = New Index(IndexName, TableName)
     End Sub
 
     Public Sub New(ByVal Name As String, ByVal IndexName As String, ByVal Table As Table)
         Me.New()
+        Me.Name = Name
         Me.Index = New Index(IndexName, Table)
     End Sub
 
