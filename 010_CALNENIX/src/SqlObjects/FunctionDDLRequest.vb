@@ -18,13 +18,13 @@ Public MustInherit Class FunctionDDLRequest
     ''' Wraps FunctionName in a new Function reference.
     ''' </summary>
     Public Sub New(ByVal Name As String, ByVal FunctionName As String, Optional ByVal FunctionAttributes As FunctionAttributes = FunctionAttributes.NONE)
-        Me.New()
+        MyBase.New(Name)
         Me.Function = New [Function](FunctionName)
         Me.FunctionAttributes = FunctionAttributes
     End Sub
 
     Public Sub New(ByVal Name As String, ByVal [Function] As [Function], Optional ByVal FunctionAttributes As FunctionAttributes = FunctionAttributes.NONE)
-        Me.New()
+        MyBase.New(Name)
         Me.Function = [Function]
         Me.FunctionAttributes = FunctionAttributes
     End Sub
