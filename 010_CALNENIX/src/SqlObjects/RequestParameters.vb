@@ -94,10 +94,11 @@ Public Class RequestParameters
 	Default Public ReadOnly Property Item(ByVal ParameterName As String) As IRequestParameter Implements IRequestParameters.Item
 		Get
             Dim PItem As IRequestParameter
+            Dim LookupName As String = New RequestParameter(ParameterName, String.Empty).ParameterName.ToString.ToLower
 			For Each PItem In MyBase.List
-				' The comparison is case-insensitive with no "@" handling, and the first match
-				' wins. A Nothing name on either side throws NullReferenceException.
-				If PItem.ParameterName.ToString.ToLower = ParameterName.ToString.ToLower Then
+				' The comparison is case-insensitive against the name as RequestParameter stores it,
+				' and the first match wins. A Nothing name on an item throws NullReferenceException.
+				If PItem.ParameterName.ToString.ToLower = LookupName Then
 					Return PItem
 				End If
 			Next
