@@ -44,6 +44,11 @@ Public Class SelectTable
     End Sub
     Public Sub New(ByVal TableName As String, ByVal Columns As IColumns)
         Me.New(TableName)
+        If Columns IsNot Nothing Then
+            For Each col As IColumn In Columns
+                _ResultColumns.Add(col)
+            Next
+        End If
 
         _ResultColumns.TableName = TableName
         _ResultColumns.TableAlias = TableName
@@ -59,6 +64,11 @@ Public Class SelectTable
     End Sub
     Public Sub New(ByVal TableName As String, ByVal [Alias] As String, ByVal Columns As IColumns)
         Me.New(TableName, [Alias])
+        If Columns IsNot Nothing Then
+            For Each col As IColumn In Columns
+                _ResultColumns.Add(col)
+            Next
+        End If
 
         _ResultColumns.TableName = TableName
         _ResultColumns.TableAlias = [Alias]
@@ -198,7 +208,7 @@ Public Class AggregrateExpressions
             Dim aggregateFunctionArgument As IAggregrateExpression
 
             For Each aggregateFunctionArgument In List
-                If String.Compare(aggregateFunctionArgument.FunctionArgument, FunctionArgument, True) >= 0 Then
+                If String.Compare(aggregateFunctionArgument.FunctionArgument, FunctionArgument, True) = 0 Then
                     Return aggregateFunctionArgument
                 End If
             Next
@@ -210,8 +220,8 @@ Public Class AggregrateExpressions
             Dim aggregateFunction As IAggregrateExpression
 
             For Each aggregateFunction In List
-                If String.Compare(aggregateFunction.FunctionArgument, FunctionArgument, True) >= 0 Then
-                    If String.Compare(aggregateFunction.Alias, [Alias], True) >= 0 Then
+                If String.Compare(aggregateFunction.FunctionArgument, FunctionArgument, True) = 0 Then
+                    If String.Compare(aggregateFunction.Alias, [Alias], True) = 0 Then
 
                         Return aggregateFunction
                     End If
@@ -979,11 +989,11 @@ Public Class ColumnJoins
     End Property
     Default ReadOnly Property Item(ByVal Table1ColumnName As String, ByVal Table2ColumnName As String) As IColumnJoin
         Get
-            Dim tblJoin As ITableJoin
+            Dim tblJoin As IColumnJoin
 
             For Each tblJoin In List
-                If String.Compare(tblJoin.Table1.Name, Table1ColumnName, True) > 0 Then
-                    If String.Compare(tblJoin.Table2.Name, Table2ColumnName, True) > 0 Then
+                If String.Compare(tblJoin.Table1Column.Name, Table1ColumnName, True) = 0 Then
+                    If String.Compare(tblJoin.Table2Column.Name, Table2ColumnName, True) = 0 Then
                         Return tblJoin
                     End If
                 End If
@@ -993,11 +1003,11 @@ Public Class ColumnJoins
     End Property
     Default ReadOnly Property Item(ByVal Table1ColumnName As String, ByVal Table1ColumnAlias As String, ByVal Table2ColumnName As String, ByVal Table2ColumnAlias As String) As IColumnJoin
         Get
-            Dim tblJoin As ITableJoin
+            Dim tblJoin As IColumnJoin
 
             For Each tblJoin In List
-                If String.Compare(tblJoin.Table1.Name, Table1ColumnName, True) > 0 AndAlso String.Compare(tblJoin.Table1.Alias, Table1ColumnAlias, False) > 0 Then
-                    If String.Compare(tblJoin.Table2.Name, Table2ColumnName, True) > 0 AndAlso String.Compare(tblJoin.Table2.Alias, Table2ColumnAlias, False) > 0 Then
+                If String.Compare(tblJoin.Table1Column.Name, Table1ColumnName, True) = 0 AndAlso String.Compare(tblJoin.Table1Column.Alias, Table1ColumnAlias, False) = 0 Then
+                    If String.Compare(tblJoin.Table2Column.Name, Table2ColumnName, True) = 0 AndAlso String.Compare(tblJoin.Table2Column.Alias, Table2ColumnAlias, False) = 0 Then
                         Return tblJoin
                     End If
                 End If
