@@ -165,7 +165,7 @@ Namespace SqlObjects
                     ' SelectAllColumns takes precedence. The table's individual result columns are
                     ' ignored and alias.* is written instead.
                     If selectTable.ResultColumns.SelectAllColumns Then
-                        If (tableCounter > 0) Then
+                        If (sb_Columns.Length > 0) Then
                             sb_Columns.Append(",")
                             sb_Columns.Append(Environment.NewLine)
                             MyBase.IndentLevel = 1
@@ -519,10 +519,10 @@ Namespace SqlObjects
                                     .Append(" And")
                                     .Append(MyBase.InsertTabs(0))
                                 End If
-                                If (CType(paramItem, ParameterItem).ParentheseOpen) Then
-                                    .Append("(")
-                                End If
                             End If
+                        End If
+                        If TypeOf paramItem Is ParameterItem AndAlso CType(paramItem, ParameterItem).ParentheseOpen Then
+                            .Append("(")
                         End If
 
                         ' Now the expression, qualified like the FROM clause: by the alias of the
