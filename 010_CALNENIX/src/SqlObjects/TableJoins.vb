@@ -79,10 +79,10 @@ Public Class TableJoins
 	'''   <see cref="CALNENIX.SqlObjects.ITableJoin"/> instance to remove.
 	''' </param>
 	Public Overloads Sub Remove(ByVal Item As ITableJoin) Implements ITableJoins.Remove
-		' Matching is on Name, and only the first match is removed. A name with no match leaves
+		' Matching is on JoinName, and only the first match is removed. A name with no match leaves
 		' the collection unchanged.
 		For i As Integer = 0 To Me.Count - 1
-			If Me.Item(i).Name = Item.Name Then
+			If Me.Item(i).JoinName = Item.JoinName Then
 				Me.RemoveAt(i)
 				' Exit For is required here. The loop bound was fixed at the old Count, so
 				' continuing after RemoveAt would index past the end and throw.
