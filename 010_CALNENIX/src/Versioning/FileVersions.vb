@@ -114,6 +114,7 @@ Namespace Versioning
                 ' FileMode.Create overwrites any existing manifest in the folder.
                 stream = New FileStream(PathName, FileMode.Create)
                 xs.Serialize(stream, Me)
+                Return True
             Finally
                 Try
                     If stream IsNot Nothing Then
