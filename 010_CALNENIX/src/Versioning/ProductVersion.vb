@@ -16,7 +16,7 @@ Namespace Versioning
 
 #Region "Property Variables"
 
-    Private _DownloadTimes As DownloadTimes
+    Private _DownloadTimes As DownloadTimes = New DownloadTimes(0)
 
     Private _VersionNumber As Long = -1
     Private _VersionHash As String = String.Empty
@@ -39,8 +39,8 @@ Namespace Versioning
       _MandatoryDownloadSizeInBytes = 0
       _MandatoryFileCount = 0
 
-      ' Save reads the MinimumDownloadTime properties, which use _DownloadTimes. So Save needs a
-      ' Read or an Update that found a manifest.
+      ' Save reads the MinimumDownloadTime properties, which use _DownloadTimes. Until a manifest
+      ' is found, _DownloadTimes holds zero times.
       If System.IO.File.Exists(VersionFile) Then
         Dim FileVersions As New FileVersions()
         FileVersions.Read(VersionFile)
@@ -107,6 +107,7 @@ Namespace Versioning
         xs = New XmlSerializer(Me.GetType)
         stream = New FileStream(TargetFilePath, FileMode.Create)
         xs.Serialize(stream, Me)
+        Return True
       Finally
         Try
           If (Not (stream) Is Nothing) Then
