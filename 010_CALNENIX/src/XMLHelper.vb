@@ -71,7 +71,7 @@ Public Class XMLHelper
   ''' </summary>
   Public Shared Sub MergeNodes(ByVal SourceElement As Xml.XmlElement, ByVal TargetParent As Xml.XmlElement, Optional ByVal KeyAttributeName As String = "id")
     Dim id As String = SourceElement.GetAttribute(KeyAttributeName)
-    Dim Match As Xml.XmlElement = CType(TargetParent.SelectSingleNode(".//*[@" & KeyAttributeName & "='" & id & "']"), Xml.XmlElement)
+    Dim Match As Xml.XmlElement = CType(TargetParent.SelectSingleNode(".//*[@" & KeyAttributeName & "=" & XPathLiteral(id) & "]"), Xml.XmlElement)
     If Match Is Nothing Then
       Match = TargetParent.OwnerDocument.CreateElement(SourceElement.Name)
       TargetParent.AppendChild(Match)
@@ -81,6 +81,12 @@ Public Class XMLHelper
       MergeNodes(childElement, Match, KeyAttributeName)
     Next
   End Sub
+
+  Private Shared Function XPathLiteral(ByVal Value As String) As String
+    If Not Value.Contains("'") Then Return "'" & Value & "'"
+    If Not Value.Contains("""") Then Return """" & Value & """"
+    Return "concat('" & Value.Replace("'", "', ""'"", '") & "')"
+  End Function
 
   ''' <summary>
   ''' GetElementsByTagName searches all descendants, so a deeper element can be returned. When none
