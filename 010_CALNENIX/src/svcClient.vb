@@ -67,12 +67,13 @@ Public Class svcClient
             ' Error statuses raise WebException from GetResponse. Any other non-OK success status
             ' returns Nothing.
             If httpResponse.StatusCode = Net.HttpStatusCode.OK Then
-                Dim Encoding As System.Text.Encoding = System.Text.Encoding.GetEncoding(httpResponse.CharacterSet)
+                Dim Encoding As System.Text.Encoding = If(String.IsNullOrEmpty(httpResponse.CharacterSet), System.Text.Encoding.UTF8, System.Text.Encoding.GetEncoding(httpResponse.CharacterSet))
                 Using SR As IO.StreamReader = New IO.StreamReader(httpResponse.GetResponseStream(), Encoding)
                     ' The body is parsed as XML whatever SourceFormatting says.
                     Result = XDocument.Load(SR)
                 End Using
             End If
+            httpResponse.Close()
             Return Result
         Catch webex As System.Net.WebException
             Throw webex
@@ -115,7 +116,7 @@ Public Class svcClient
             httpResponse = myWebRequest.GetResponse
             ' Unlike DoGet, there is no status check; the raw body text is returned for any
             ' non-error response.
-            Dim Encoding As System.Text.Encoding = System.Text.Encoding.GetEncoding(httpResponse.CharacterSet)
+            Dim Encoding As System.Text.Encoding = If(String.IsNullOrEmpty(httpResponse.CharacterSet), System.Text.Encoding.UTF8, System.Text.Encoding.GetEncoding(httpResponse.CharacterSet))
             Using SR As IO.StreamReader = New IO.StreamReader(httpResponse.GetResponseStream(), Encoding)
                 Result = SR.ReadToEnd()
             End Using
