@@ -37,12 +37,12 @@ Namespace WindowsSecurityIntegration
       If System.Environment.OSVersion.Platform <> PlatformID.Win32NT Then
         Dim server = CALNENIX.Security.LDAPIntegration.LDAPHelper.GetLDAPServer(domain)
         If server Is Nothing Then Throw New CALNENIX.Security.InvalidLoginException(String.Format("No domain controller is configured for domain {0}.", domain))
-        Dim connection As New System.DirectoryServices.Protocols.LdapConnection(New System.DirectoryServices.Protocols.LdapDirectoryIdentifier(server.ServerName, server.Port))
+        Using connection As New System.DirectoryServices.Protocols.LdapConnection(New System.DirectoryServices.Protocols.LdapDirectoryIdentifier(server.ServerName, server.Port))
         connection.SessionOptions.SecureSocketLayer = server.UseSecureLDAP
         connection.AuthType = System.DirectoryServices.Protocols.AuthType.Basic
         connection.Credential = New System.Net.NetworkCredential(account, password, domain)
         connection.Bind()
-        connection.Dispose()
+        End Using
         Return WindowsIdentity.GetCurrent().Impersonate()
       End If
 
