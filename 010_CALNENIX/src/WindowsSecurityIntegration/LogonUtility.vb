@@ -37,6 +37,7 @@ Namespace WindowsSecurityIntegration
       If System.Environment.OSVersion.Platform <> PlatformID.Win32NT Then
         Dim server = CALNENIX.Security.LDAPIntegration.LDAPHelper.GetLDAPServer(domain)
         If server Is Nothing Then Throw New CALNENIX.Security.InvalidLoginException(String.Format("No domain controller is configured for domain {0}.", domain))
+        If String.IsNullOrEmpty(password) Then Throw New CALNENIX.Security.InvalidPasswordException("Password appears to be incorrect.")
         Using connection As New System.DirectoryServices.Protocols.LdapConnection(New System.DirectoryServices.Protocols.LdapDirectoryIdentifier(server.ServerName, server.Port))
         connection.SessionOptions.SecureSocketLayer = server.UseSecureLDAP
         connection.AuthType = System.DirectoryServices.Protocols.AuthType.Basic
