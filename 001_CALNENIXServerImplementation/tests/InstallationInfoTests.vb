@@ -98,4 +98,17 @@ Imports CALNENIX.Server.ResourceStorage.InstallationDatabase
     Assert.IsTrue(CType(handler.Provider.GetResponseOrRaiseException(), ClientInstallationInfoUpdateResponse).Success)
     Assert.IsNull(TestEnvironment.Sql("CALNENIX_INSTALLATION", "SELECT DatabaseID FROM INST_USERDATABASE WHERE User_ID = @p0", "NEWUSER"))
   End Sub
+
+  ''' <summary>Without the installation database setting the grant is refused with that reason and the installation info keeps no trace of it.</summary>
+  <Test()> Public Sub UserAccessIsNotKeptWhenTheInstallationDatabaseIsNotConfigured()
+    TestEnvironment.Settings.Values.Remove("InstallationDatabase.DatabaseConnectionString")
+    Try
+      Dim ex = Assert.Throws(Of ApplicationException)(Sub() GlobalMessageDeliveryStrategyContainer.MessageProcessor.ProcessSync(New ClientInstallationInfoUpdateRequest() With {.UserId = "LOSTUSER", .Operation = "ADD", .AccountExpirationDate = New Date(2030, 1, 31)}))
+      StringAssert.Contains("InstallationDatabase.DatabaseConnectionString", ex.Message)
+    Finally
+      TestEnvironment.Settings.Values("InstallationDatabase.DatabaseConnectionString") = TestEnvironment.ConnectionString("CALNENIX_INSTALLATION")
+    End Try
+    Assert.AreEqual(0, GlobalInstallationInfoContainer.Instance.DataSet_Installation.DataTable_UserDatabase.Select("User_ID = 'LOSTUSER'").Length)
+    Assert.AreEqual(TestEnvironment.DatabaseName, Ask(TestEnvironment.Association).DataTable_Database(0).DatabaseName)
+  End Sub
 End Class
