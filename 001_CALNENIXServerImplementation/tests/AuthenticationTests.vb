@@ -88,6 +88,19 @@ Imports CALNENIX.Transport.RemoteTransport
     Assert.AreEqual("Y", TestEnvironment.Sql(TestEnvironment.DatabaseName, "SELECT LOCKED_FLAG FROM PSM_USER WHERE USER_ID = @p0", "locky"))
   End Sub
 
+  ''' <summary>A user ID longer than the 19 characters the login history keeps is locked after six refused passwords too.</summary>
+  <Test()> Public Sub RefusedPasswordsLockAnAccountWithALongUserId()
+    Const longId As String = "longuser_abcdefghijklmn"
+    Users.Create(longId, "Right1")
+    TestEnvironment.Sql(TestEnvironment.DatabaseName, "DELETE FROM PSM_USER_LOGIN_HISTORY WHERE USER_ID = @p0", longId.Substring(0, 19))
+    For attempt = 1 To 6
+      Assert.Throws(Of InvalidPasswordException)(Sub() Ping(Users.Client(longId, "Wrong1")))
+    Next
+
+    Dim ex = Assert.Throws(Of Exception)(Sub() Ping(Users.Client(longId, "Right1")))
+    StringAssert.Contains("locked", ex.Message)
+  End Sub
+
   <Test()> Public Sub LdapLoginChecksThePasswordInTheDirectory()
     ClientConfig(ldap:=True, activeDirectory:=False)
     Users.Create("JDOE", Nothing, TestEnvironment.LdapDomain & "\jdoe")
