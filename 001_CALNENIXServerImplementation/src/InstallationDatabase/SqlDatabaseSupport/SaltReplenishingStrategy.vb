@@ -32,7 +32,7 @@ Namespace InstallationDatabase.SqlDatabaseSupport
             Using sqlConnection As DbConnection = New Data.SqlClient.SqlConnection( _
                         ApplicationSettings.GlobalConfigurationSettingsContainer.ConfigurationSettings.GetValue( _
                             "InstallationDatabase.DatabaseConnectionString"))
-                If sqlConnection Is Nothing Then
+                If String.IsNullOrEmpty(sqlConnection.ConnectionString) Then
                     Throw New ApplicationException("The connection string to the installation database is not specified in the configuration settings. Please specify InstallationDatabase.DatabaseConnectionString.")
                 End If
 
