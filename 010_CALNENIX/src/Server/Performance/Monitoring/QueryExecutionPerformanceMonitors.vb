@@ -131,6 +131,9 @@ Namespace Server.Performance.Monitoring
         _DeleteQueryAverageTimeBase.RemoveInstance()
         _StoredProcedureAverageTimeBase.RemoveInstance()
         _SelectQueriesWithoutWhereClause.RemoveInstance()
+        For Each counter As System.Diagnostics.PerformanceCounter In New System.Diagnostics.PerformanceCounter() {_SelectQueriesPerSecond, _InsertQueriesPerSecond, _UpdateQueriesPerSecond, _DeleteQueriesPerSecond, _StoredProceduresPerSecond, _SelectQueryAverageTime, _InsertQueryAverageTime, _UpdateQueryAverageTime, _DeleteQueryAverageTime, _StoredProcedureAverageTime, _SelectQueryAverageTimeBase, _InsertQueryAverageTimeBase, _UpdateQueryAverageTimeBase, _DeleteQueryAverageTimeBase, _StoredProcedureAverageTimeBase, _SelectQueriesWithoutWhereClause}
+            counter.Close()
+        Next
 
     End Sub
 
