@@ -25,6 +25,12 @@ Namespace Server
     Assert.AreEqual("ORD660_Gift", donation.Attribute("ReportDefinitionFile").Value)
   End Sub
 
+  <Test()> Public Sub AnInvoicePrintedAfterADonationHasTheNormalLayout()
+    Dim orders As New OrderMasters("T5ORG", "T5UNIT")
+    orders.PrintACKorINV("Invoice", "INV", "ORD660_DONATION")
+    Assert.AreEqual("ORD001", Layout(orders.PrintACKorINV("Invoice", "INV", "ORD001")))
+  End Sub
+
   <Test()> Public Sub AnAppParameterIsFoundBySubsystemAndName()
     Assert.AreEqual("42", CALNENIX.CysaZa.GetAppParameterValue("USR", "T5_PARAMETER"))
     Assert.AreEqual("", CALNENIX.CysaZa.GetAppParameterValue("USR", "T5_ABSENT"))
