@@ -20,6 +20,12 @@ Namespace Server
     Assert.AreEqual("ORD660_Donation", donation.Attribute("ReportDefinitionFile").Value)
   End Sub
 
+  <Test()> Public Sub AnInvoicePrintedAfterAnIvrInvoiceHasTheNormalLayout()
+    Dim orders As New OrderMasters("T7ORG", "T7UNIT")
+    orders.PrintACKorINV("Invoice", "INV", "ORD660_IVC")
+    Assert.AreEqual("ORD001", XElement.Parse(orders.PrintACKorINV("Invoice", "INV", "ORD001")).Attribute("ReportDefinitionFile").Value)
+  End Sub
+
 End Class
 
 End Namespace
