@@ -580,7 +580,7 @@ Namespace PADSSAuditLogging
 
             ' Statements beginning with SELECT, SET or GRANT, and EXEC('SET ...') calls, return
             ' here with logging off.
-            If Regex.IsMatch(_EventDetails, "^\bselect\b|^\bset\b|^\bgrant\b|\bexec\b\s*[\(]\s*\'\bset|grant\b", RegexOptions.IgnoreCase Or RegexOptions.IgnorePatternWhitespace) Then
+            If Regex.IsMatch(_EventDetails, "^\bselect\b|^\bset\b|^\bgrant\b|\bexec\b\s*[\(]\s*\'\b(?:set|grant)\b", RegexOptions.IgnoreCase Or RegexOptions.IgnorePatternWhitespace) Then
                 'Ignore SELECT SET GRANT
                 Exit Sub
             End If
@@ -597,7 +597,7 @@ Namespace PADSSAuditLogging
             'Set Event Identifier Code
             'The object used to parse the table name
 
-            If PADSSAuditLoggingService.ConfigurationManager.IsSQLDMLEnabled AndAlso Regex.IsMatch(_EventDetails, "^\binsert\b|^\bupdate\b|^\bdelete\b|\bexec\b\s*[\(]\s*\'\binsert|update|delete\b", RegexOptions.IgnoreCase Or RegexOptions.IgnorePatternWhitespace) Then
+            If PADSSAuditLoggingService.ConfigurationManager.IsSQLDMLEnabled AndAlso Regex.IsMatch(_EventDetails, "^\binsert\b|^\bupdate\b|^\bdelete\b|\bexec\b\s*[\(]\s*\'\b(?:insert|update|delete)\b", RegexOptions.IgnoreCase Or RegexOptions.IgnorePatternWhitespace) Then
                 _EventType = EventType.SQLDML
                 'if insert: check SQL[0]="INSERT" SQL[1]="INTO", identifier is in SQL[2]
                 'if update: check SQL[0]="UPDATE", identifier is in SQL[1]
