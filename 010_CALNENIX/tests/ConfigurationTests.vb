@@ -3,6 +3,17 @@ Imports CALNENIX.Configuration
 ''' <summary>Config.xml settings and form definitions read through the layered Configuration.Manager.</summary>
 <TestFixture()> Public Class ConfigurationTests
 
+    <Test()> Public Sub ItemReadsAreConvertedToTheAskedTypeFromTheSetSection()
+        TestConfig.AddConfigFolder("<Section Name='Custom'><Item Name='Diagnostics' Level='4'/></Section>")
+        Assert.AreEqual(4, Settings.GetValue("Custom", "Diagnostics", "Level", CALNENIX.Enumerations.Configuration.SettingsPropertyTypeEnum.Integer))
+        Settings.Instance.SettingsSectionName = "Custom"
+        Try
+            Assert.AreEqual(4, Settings.GetValue("Diagnostics", "Level", CALNENIX.Enumerations.Configuration.SettingsPropertyTypeEnum.Integer))
+        Finally
+            Settings.Instance.SettingsSectionName = Nothing
+        End Try
+    End Sub
+
     <Test()> Public Sub LaterSourceWinsAndSectionsAreRead()
         TestConfig.AddConfigFolder("<Section Name='Settings'><Item Name='Diagnostics' TrapMissingWhereClause='false' Level='3'/></Section>")
         Assert.AreEqual(3, Settings.GetValue("Diagnostics.Level", CALNENIX.Enumerations.Configuration.SettingsPropertyTypeEnum.Integer))
