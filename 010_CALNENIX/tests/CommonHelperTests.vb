@@ -35,6 +35,18 @@ Imports CALNENIX.Common
         StringAssert.Contains("where 1=2", builder.SQL(True))
     End Sub
 
+    <Test()> Public Sub StoredProcedureGetsItsOwnTimeout()
+        Dim previous As CALNENIX.ApplicationSettings.IConfigurationSettings = CALNENIX.ApplicationSettings.GlobalConfigurationSettingsContainer.ConfigurationSettings
+        TestConfig.AddConfigFolder("<Section Name='Settings'><Item Name='SQLConnectionTimeOut' Default='30' GetUserSettings='90' GetUserData='60'/></Section>")
+        CALNENIX.ApplicationSettings.GlobalConfigurationSettingsContainer.ConfigurationSettings = New CALNENIX.Configuration.ApplicationSettingsProxy.CALNENIXConfigurationSettings()
+        Try
+            Assert.AreEqual(90, SQLCommandTimeoutManager.GetCommandTimeout("exec GetUserSettings"))
+            Assert.AreEqual(60, SQLCommandTimeoutManager.GetCommandTimeout("EXEC GetUserData"))
+        Finally
+            CALNENIX.ApplicationSettings.GlobalConfigurationSettingsContainer.ConfigurationSettings = previous
+        End Try
+    End Sub
+
     <Test()> Public Sub FileHashCurrencyAndAssemblyLookup()
         Dim file As String = Path.GetTempFileName()
         Try
