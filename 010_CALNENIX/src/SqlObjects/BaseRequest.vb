@@ -10,10 +10,6 @@ Namespace SqlObjects
 
         Public Property RequiredIsolationLevel As System.Data.IsolationLevel = System.Data.IsolationLevel.Unspecified Implements IBaseRequest.RequiredIsolationLevel
 
-        ''' <summary>
-        ''' New(Name) stores into this private field, not into the inherited Name property.
-        ''' </summary>
-        Private _Name As String
         Private _QueryParameters As IParameterItems = New ParameterItems
         Private _MaxRows As Long = -1
 
@@ -25,7 +21,7 @@ Namespace SqlObjects
 
         Public Sub New(ByVal Name As String)
             MyClass.New()
-            _Name = Name
+            Me.Name = Name
         End Sub
 
         Public Overridable ReadOnly Property Parameters As IParameterItems Implements IBaseRequest.Parameters
