@@ -21,19 +21,19 @@ Namespace SqlObjects
         End Sub
 
         Public Sub New(Name As String, Index As IIndex, Optional IndexAttributes As IndexAttributes = CALNENIX.SqlObjects.IndexAttributes.NONE)
-            Me.New()
+            MyBase.New(Name)
             Me.Index = Index
             Me.IndexAttributes = IndexAttributes
         End Sub
 
         Public Sub New(Name As String, IndexName As String, TableName As String, Optional IndexAttributes As IndexAttributes = CALNENIX.SqlObjects.IndexAttributes.NONE)
-            Me.New()
+            MyBase.New(Name)
             Me.Index = New Index(IndexName, TableName)
             Me.IndexAttributes = IndexAttributes
         End Sub
 
         Public Sub New(Name As String, IndexName As String, Table As Table, Optional IndexAttributes As IndexAttributes = CALNENIX.SqlObjects.IndexAttributes.NONE)
-            Me.New()
+            MyBase.New(Name)
             Me.Index = New Index(IndexName, Table)
             Me.IndexAttributes = IndexAttributes
         End Sub
