@@ -31,6 +31,31 @@ Public Class SqlTextTests
     End Sub
 
     <Test()>
+    Public Sub SelectWhoseFirstTableOnlyJoins()
+        Dim request As New SelectRequest("ORDERS")
+        request.Tables.Add("CUSTOMER", "c")
+        request.Tables.Add("ORDER_MASTER", "o")
+        request.Tables("o").ResultColumns.SelectAllColumns = True
+        Dim join As New TableJoin("j", "CUSTOMER", "c", "ORDER_MASTER", "o", JoinType.InnerJoin)
+        join.ColumnJoins.Add("MASTER_CUSTOMER_ID", "c", "SHIP_MASTER_CUSTOMER_ID", "o")
+        request.TableJoins.Add(join)
+        Assert.AreEqual(Lines("Select [o].*", "From" & vbTab & "[CUSTOMER] [c]", " Inner Join [ORDER_MASTER] [o]",
+                              "On" & vbTab & "([c].[MASTER_CUSTOMER_ID]  =  [o].[SHIP_MASTER_CUSTOMER_ID])"),
+                        Trimmed(request.SQL))
+    End Sub
+
+    <Test()>
+    Public Sub SelectWhereFirstConditionOpensAGroup()
+        Dim request As New SelectRequest("T")
+        request.Tables.Add("T")
+        request.Tables("T").ResultColumns.Add("X")
+        request.Parameters.Add(New ParameterItem("T", "A", "A", 1, ParameterDirection.Input, QueryOperatorType.Equals, ConjunctionType.And, True))
+        request.Parameters.Add(New ParameterItem("T", "B", "B", 2, ParameterDirection.Input, QueryOperatorType.Equals, ConjunctionType.Or, False, True))
+        Assert.AreEqual(Lines("Select [T].[X]", "From" & vbTab & "[T] [T]",
+                              "Where" & vbTab & "([T].[A]  =  @A", " Or" & vbTab & "[T].[B]  =  @B)"), Trimmed(request.SQL))
+    End Sub
+
+    <Test()>
     Public Sub SelectWithAggregateAndGroupBy()
         Dim request As New SelectRequest("TOTALS")
         request.Tables.Add("ORDER_DETAIL")
