@@ -617,6 +617,18 @@ Namespace Encryption
 
             TmpPassPhrase = Nothing
             TmpPlainText = Nothing
+            If tmpCryptoStream IsNot Nothing Then
+                Try
+                    tmpCryptoStream.Dispose()
+                Catch cex As CryptographicException
+                End Try
+            End If
+            If tmpDecoder IsNot Nothing Then
+                tmpDecoder.Dispose()
+            End If
+            If tmpRijndael IsNot Nothing Then
+                tmpRijndael.Clear()
+            End If
             tmpRijndael = Nothing
             tmpDecoder = Nothing
             tmpMemoryStream = Nothing
