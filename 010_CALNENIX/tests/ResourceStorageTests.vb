@@ -33,6 +33,17 @@ Imports CALNENIX.Server.ResourceStorage.FileSystemStorage
         CollectionAssert.AreEqual(expected, names)
     End Sub
 
+    <Test()> Public Sub UpperCaseExtensionsAreDelivered()
+        File.WriteAllText(Path.Combine(_Root, "13.FullSnapshot", "Tools.DLL"), "tools")
+        Dim found = New BasicMilerelResourceDiscoveryStrategy(_Root).ScanForAlwaysDeliveredResources(New SnapshotDescriptor("13.FullSnapshot"))
+        Assert.IsTrue(found.ContainsKey("Tools.DLL"))
+    End Sub
+
+    <Test()> Public Sub SnapshotPathWithTrailingSeparatorKeepsWholeNames()
+        Dim found = New BasicMilerelResourceDiscoveryStrategy(_Root).ScanForAlwaysDeliveredResources(New SnapshotDescriptor("13.FullSnapshot" & Path.DirectorySeparatorChar))
+        Assert.IsTrue(found.ContainsKey("Client.exe"))
+    End Sub
+
     <Test()> Public Sub OnlyChangedFilesAreListedAsMismatching()
         Dim strategy As New BasicMilerelResourceDiscoveryStrategy(_Root)
         Dim snapshot As New SnapshotDescriptor("13.FullSnapshot")
