@@ -26,6 +26,20 @@ Imports CALNENIX.Security.LDAPIntegration
         End Try
     End Sub
 
+    <Test()> Public Sub ServerWithoutPortIsRefusedOnEveryLookup()
+        Dim previous As IConfigurationSettings = GlobalConfigurationSettingsContainer.ConfigurationSettings
+        TestConfig.AddConfigFolder("<Section Name='LDAPServers'>" &
+            "<Server Domain='NoPort' ServerName='127.0.0.1' UseSecureLDAP='false' SearchFilter='(uid={0})' IDAttribute='uid'/>" &
+            "</Section>")
+        GlobalConfigurationSettingsContainer.ConfigurationSettings = New CALNENIX.Configuration.ApplicationSettingsProxy.CALNENIXConfigurationSettings()
+        Try
+            Assert.Throws(Of InvalidConfigurationException)(Sub() LDAPHelper.GetLDAPServer("NoPort"))
+            Assert.Throws(Of InvalidConfigurationException)(Sub() LDAPHelper.GetLDAPServer("NoPort"))
+        Finally
+            GlobalConfigurationSettingsContainer.ConfigurationSettings = previous
+        End Try
+    End Sub
+
     <Test()> Public Sub ActiveDirectorySubCodesAreDescribed()
         Assert.AreEqual("User account locked.", LDAPHelper.GetErrorDescription("80090308: LdapErr: DSID-0C09030B, comment: AcceptSecurityContext error, data 775, v893", True))
         Assert.AreEqual("Password expired.", LDAPHelper.GetErrorDescription("80090308: LdapErr: DSID-0C09030B, comment: AcceptSecurityContext error, data 532, v893", True))
