@@ -158,10 +158,9 @@ Namespace Versioning
                 ' Subfolders that fail this test are skipped together with everything beneath
                 ' them.
                 If FileVersions.ExcludeOnDemandDirectories(SubFolder) Then
-                    ' Turns the full path into a root-relative one, e.g. root "C:\V1" and
-                    ' "C:\V1\Bin\X" give "Bin\X". This relies on the root having no trailing
-                    ' separator.
-                    SubFolder = SubFolder.Replace(VersionRootPath & Path.DirectorySeparatorChar, String.Empty)
+                    ' Turns the full path into a root-relative one, e.g. root "C:\V1" or "C:\V1\"
+                    ' and "C:\V1\Bin\X" give "Bin\X".
+                    SubFolder = SubFolder.Replace(VersionRootPath.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar, String.Empty)
                     Me.AddFiles(VersionRootPath, SubFolder)
                 End If
             Next
