@@ -2,7 +2,7 @@ Option Explicit On
 Option Strict On
 
 
-''TSK-THA-2791 - SF Mapping objects
+'' SF Mapping objects
 Namespace ApplicationInfo
 
 	''' <summary>
@@ -11,7 +11,7 @@ Namespace ApplicationInfo
 	''' <remarks>
 	''' </remarks>
 	''' <history>
-	''' 	6/26/2018	Created-TSK-2791
+	''' 	6/26/2018	Created
 	''' </history>
     Public Interface IApplicationSfMapObjects
         Inherits CALNENIX.API.Core.IBusinessObjectCollection

@@ -8,7 +8,7 @@ Namespace ApplicationInfo
     ''' <remarks>
     ''' </remarks>
     ''' <history>
-    ''' 	6/4/2019	Created-BT-732
+    ''' 	6/4/2019	Created
     ''' </history>
     Public Interface IApplicationStandardLetters
         Inherits CALNENIX.API.Core.IBusinessObjectCollection

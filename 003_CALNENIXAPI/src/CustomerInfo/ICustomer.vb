@@ -211,7 +211,6 @@ Namespace CustomerInfo
         ''' <summary>
         ''' 17 values; 9 are Active; the rest are Inactive, and form a HIST.
         ''' History on Phone/Email/Fax.
-        ''' Print Transition. Deliverable #5
         ''' </summary>
         Property PrimaryPhoneLocationCode As Core.ICode
 
@@ -220,7 +219,6 @@ Namespace CustomerInfo
         ''' <summary>
         ''' 17 values; 9 are Active; the rest are Inactive, and form a HIST.
         ''' History on Phone/Email/Fax.
-        ''' Print Transition. Deliverable #5
         ''' </summary>
         Property PrimaryEmailLocationCode As Core.ICode
 
@@ -229,35 +227,19 @@ Namespace CustomerInfo
         ''' <summary>
         ''' 17 values; 9 are Active; the rest are Inactive, and form a HIST.
         ''' History on Phone/Email/Fax.
-        ''' Print Transition. Deliverable #5
         ''' </summary>
         Property PrimaryFaxLocationCode As Core.ICode
 
         Property PrimaryFaxLocationCodeString As String
 
-        ''' <summary>
-        ''' Print Transition. Deliverable #5
-        ''' </summary>
         Property PublishPrimaryFaxFlag As Boolean
 
-        ''' <summary>
-        ''' Print Transition. Deliverable #5
-        ''' </summary>
         Property PublishPrimaryPhoneFlag As Boolean
 
-        ''' <summary>
-        ''' Print Transition. Deliverable #5
-        ''' </summary>
         Property PublishPrimaryEmailFlag As Boolean
 
-        ''' <summary>
-        ''' Print Transition. Deliverable #5
-        ''' </summary>
         Property PublishHomePhoneFlag As Boolean
 
-        ''' <summary>
-        ''' Print Transition. Deliverable #5
-        ''' </summary>
         Property PublishWorkPhoneFlag As Boolean
 
         Property DefaultLanguageCode As String
@@ -1346,14 +1328,12 @@ Namespace CustomerInfo
         ''' </summary>
         ''' <param name="AddressId">Address Id</param>
         ''' <returns>array of IBusinessObject</returns>
-        ''' <remarks>Print Transition. Deliverable #5</remarks>
         Function GetAddressDetailArray(ByVal AddressId As Long) As Core.IBusinessObject()
 
         ''' <summary>
         '''Get a record of AddressDetail from the array based on the Address Type Code
         ''' </summary>
         ''' <returns>ICustomerAddressDetail object</returns>
-        ''' <remarks>Print Transition. Deliverable #5</remarks>
         Function GetAddressDetail(ByVal AddressDetailArray As Core.IBusinessObject(), ByVal AddressTypeCode As String) As ICustomerAddressDetail
 
         ''' <summary>
@@ -1386,7 +1366,6 @@ Namespace CustomerInfo
 
         ''' <summary>
         ''' Returns two sets of data for "Latest Interactions" Control in Customer Page
-        ''' Print Transition Deliverable #5
         ''' </summary>
         ''' <param name="Refresh">Defines whether to retrieve from Database or from the Dataset in Cache</param>
         ''' <returns>Returns the Dataset based on input parameter</returns>
@@ -1398,7 +1377,6 @@ Namespace CustomerInfo
         Function GetSSOLoginManager() As SSOLoginManager
         ''' <summary>
         ''' Returns two sets of data for "involvements" Control in Customer Page
-        ''' Print Transition Deliverable #5
         ''' </summary>
         ''' <param name="Refresh">Defines whether to retrieve from Database or from the Dataset in Cache</param>
         ''' <returns>Returns the Dataset based on input parameter</returns>
@@ -1410,7 +1388,6 @@ Namespace CustomerInfo
         ''' </summary>
         ''' <param name="CommunicationMethodCode">Communication Method Code</param>
         ''' <param name="IncludeInactiveRecords">Whether to filter based on Isactive, if true filter is applied.</param>
-        ''' <remarks>Print Transition. Deliverable #5</remarks>
         Sub SetFilterForReadonlyCommunicationList(ByVal CommunicationMethodCode As String, ByVal IncludeInactiveRecords As Boolean)
 
         ''' <summary>
@@ -1419,7 +1396,6 @@ Namespace CustomerInfo
         ''' </summary>
         ''' <param name="CommunicationMethodCode">Communication Method Code</param>
         ''' <returns>Boolean Value True/False based on the Communication Method Code passed as an input</returns>
-        ''' <remarks>Print Transition. Deliverable #5</remarks>
         Function IsFilterSetForReadonlyCommunicationList(ByVal CommunicationMethodCode As String) As Boolean
 
         ''' <summary>
@@ -1427,7 +1403,6 @@ Namespace CustomerInfo
         ''' on Input Communication Method Code
         ''' </summary>
         ''' <param name="CommunicationMethodCode">Communication Method Code</param>
-        ''' <remarks>Print Transition. Deliverable #5</remarks>
         Sub ResetReadonlyCommunicationList(ByVal CommunicationMethodCode As String)
 
 

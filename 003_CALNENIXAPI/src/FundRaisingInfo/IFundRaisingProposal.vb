@@ -44,7 +44,6 @@ Namespace FundRaisingInfo
 		Property FundString As String
 		Property Appeal As ICode
 		Property AppealString As String
-		' 866
 		Property ProposalId As String
 		ReadOnly Property ProposalCustomer As ICustomer
 		Property ContactEmailAddress As String

@@ -28,7 +28,6 @@ Namespace FundRaisingInfo
 		ReadOnly Property ProposalStatusCode As ICode
 		ReadOnly Property ProposalStatusCodeString As String
 		ReadOnly Property RequestedAmount As Decimal
-		' 866
 		ReadOnly Property ProposalId As String
 
 	End Interface

@@ -16,7 +16,7 @@ Namespace FundRaisingInfo
 		''' </summary>
 		Sub Fill(OrganizationId As String,
 																				OrganizationUnitId As String,
-																				ProposalId As String				'	 866
+																				ProposalId As String
 		)
 	End Interface
 End Namespace

@@ -68,17 +68,16 @@ Namespace FundRaisingInfo
     ReadOnly Property CapabilityScores As IFundRaisingCapabilityScores
     ReadOnly Property PlanTypeInfo As IFundRaisingMovesPlanType
     ReadOnly Property MovesStages As IFundRaisingProspectMovesPlanStages
-    Property MovesPlanStatusDate As DateTime            '872
-    Property ProjectedPlanCompletionDate As DateTime    ' 881
-    Property GiftAmount As Decimal                      ' 904
+    Property MovesPlanStatusDate As DateTime
+    Property ProjectedPlanCompletionDate As DateTime
+    Property GiftAmount As Decimal
     ''' <summary>
     ''' Date is the Visual Basic name for DateTime, so GiftDate has the same type as the other
     ''' dates.
     ''' </summary>
-    Property GiftDate As Date                           ' 904
+    Property GiftDate As Date
     ReadOnly Property LeadVolunteerCustomer As ICustomer
 
-    'AddedToFix #990,#877
     Property ReciprocalIDs As String
     ReadOnly Property LastFirstName As String
 

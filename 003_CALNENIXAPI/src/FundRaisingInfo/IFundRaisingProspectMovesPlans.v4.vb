@@ -13,7 +13,7 @@ Namespace FundRaisingInfo
     Sub Fill(
 			 FundRaisingProspectMovesPlanId As Long
 			)
-    '' MTK-Ticket #17110- MovesPlans_CustomerActivit
+    '' MovesPlans_CustomerActivit
     Overloads Function PlanExistsForProspect(MasterCustomerId As String, SubCustomerId As Integer, FundRaisingMovesPlanTemplateId As Long, ExcludeNewlyAddedPlan As Boolean) As Boolean
     ''' <summary>
     ''' The third argument picks the overload: a Long is read as a template id and a String as a

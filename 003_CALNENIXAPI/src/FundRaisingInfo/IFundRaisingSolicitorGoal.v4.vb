@@ -38,7 +38,7 @@ Namespace FundRaisingInfo
 		''' ActualDonationAmount has a setter as well as RecalculateActualGivingAmount. The contract
 		''' does not say which one wins.
 		''' </summary>
-		Property ActualDonationAmount As Decimal              '#625
+		Property ActualDonationAmount As Decimal
 		Property ExpectedDonationTypeCode As ICode
 		Property ExpectedDonationTypeCodeString As String
 		Sub RecalculateActualGivingAmount()

@@ -167,7 +167,6 @@ Namespace OrderInfo
         ReadOnly Property OrderFundRaisingDetail() As IOrderFundRaisingDetail
         ReadOnly Property OrderTransactions() As AccountingInfo.IARTransactions
         ReadOnly Property FacilityOrderDetails() As FacilityInfo.IFacilityOrderDetails
-        'US1192514 
         ReadOnly Property FacilityOrderDetailFoods() As FacilityInfo.IFacilityOrderDetailFoods
         ReadOnly Property FacilityOrderDetailOptions() As FacilityInfo.IFacilityOrderDetailOptions
         ReadOnly Property AddressHistories() As IOrderAddressHistories
@@ -279,7 +278,6 @@ Namespace OrderInfo
         ReadOnly Property ComponentQuantity() As Int32
         ReadOnly Property IsPricingRequired() As Boolean
         ReadOnly Property IsShortPayReject() As Boolean
-        'US727806
         ReadOnly Property IsPrerequisiteProductFulfilled() As Boolean
         ReadOnly Property IsPrerequisiteORProductFulfilled() As Boolean
         ReadOnly Property IsRequiredProductFulfilled() As Boolean
@@ -338,7 +336,7 @@ Namespace OrderInfo
         Property DisplayAdjustment() As Decimal
         Property DisplayCancellationAmount() As Decimal
         Property DisplayShipAmount() As Decimal
-        Property DisplayAgencyUnitDiscount() As Decimal '759929
+        Property DisplayAgencyUnitDiscount() As Decimal
         Property DisplayShipTaxAmount() As Decimal
         Property DisplaySalesTaxAmount() As Decimal
         Property DisplayTaxAmount() As Decimal
@@ -420,14 +418,13 @@ Namespace OrderInfo
         Property ShippingVatCategoryCodeString As String
         Property ShippingVatPercentage As Decimal
         Property IsProductQualifiedForBetterPrice() As Boolean
-        'US134947--Added New Property
+        ' Added New Property
         Property RateStructureQualificationMode As String
         ReadOnly Property TotalPaidBadge() As Int32
         ReadOnly Property IsAmbiguousProduct() As Boolean
         ReadOnly Property IsUnitPriceReadOnly As Boolean
         ReadOnly Property IsUnitDiscountReadOnly As Boolean
 
-        'US280186
         ReadOnly Property CanTransferSubscriptionToDigital() As Boolean
         ReadOnly Property CanTransferSubscriptionToPrint() As Boolean
 
@@ -439,10 +436,9 @@ Namespace OrderInfo
         ''' Nothing does not reach callers built against the old interface until they are rebuilt.
         ''' </summary>
         Function ValidateAdjustment(Optional ByVal AdditionalMsg As String = Nothing) As Boolean
-        'US495741 - Added IOrderDetailEftRejectedPayment reference to get LIst of records from a view
+        ' Added IOrderDetailEftRejectedPayment reference to get LIst of records from a view
         ReadOnly Property OrderDetailEftPaymentRejectedList() As IOrderDetailEftRejectedPaymentViewList
 
-        'US594754
         Property TransferFromOrderLineNumber() As Int32
         Property TransferFromOrder() As String
         Property TransferToOrder() As String
@@ -478,13 +474,13 @@ Namespace OrderInfo
         Property ExamCode As String
         ReadOnly Property ShipAddressDetailInfo() As CustomerInfo.ICustomerAddressDetail
 
-        'BR-14313 - Transfer line
+        ' Transfer line
         Property TransferDate() As Date
-        'US721835 - Issue Based Subscription
+        ' Issue Based Subscription
         Property StartIssueInfo As SubscriptionInfo.ISubscriptionIssue
         Property EndIssueInfo As SubscriptionInfo.ISubscriptionIssue
 
-        'US818465 Business Connect Data Model Enhancements
+        ' Business Connect Data Model Enhancements
         ReadOnly Property BoothRequestsByShow As ExhibitionInfo.IExhibitionBoothRequests
 
         Property SpaceReductionFee() As Decimal
@@ -496,23 +492,20 @@ Namespace OrderInfo
         Property OriginalBoothNumber As String
         ReadOnly Property IsLineValid As Boolean
         Property IsLineDirty As Boolean
-        'BR-24062 Defect
         Property TranscriptCreatedFlag As Boolean
         ReadOnly Property FundInfo() As FundRaisingInfo.IFundRaisingFund
         ReadOnly Property CampaignInfo() As FundRaisingInfo.IFundRaisingCampaign
         ReadOnly Property AppealInfo() As FundRaisingInfo.IFundRaisingAppeal
         ReadOnly Property SolicitorCustomer() As CustomerInfo.ICustomer
         ReadOnly Property SpaceCreditBalance() As Decimal
-        'US1178762
         Property CurrentAdjustmentAmount() As Decimal
         Property TypeOfAdjustment() As AdjustmentType
 
         ReadOnly Property OrderAdvertisingDetail() As IOrderAdvertisingDetail
         ReadOnly Property AdvertisingMedia() As AdvertisingInfo.IAdvertisingMedia
-        'US237974 : Deferred amount property
+        ' Deferred amount property
         ReadOnly Property DeferredAmount() As Decimal
         Property CopyScheduletoSubProducts() As Boolean
-        'US298628
         ReadOnly Property TotalLineCost() As Decimal
         ReadOnly Property PaymentsandRefunds() As Decimal
         ReadOnly Property TotalFinalBalance() As Decimal
@@ -525,18 +518,18 @@ Namespace OrderInfo
         ReadOnly Property TotalFinalBalancewithSubLine() As Decimal
         ReadOnly Property SubsystemString() As String
         ReadOnly Property IsMainLine() As Boolean
-        'US473745 Rate Card Change Enhancement
+        ' Rate Card Change Enhancement
         Property IsADVRateCardChanged() As Boolean
         ReadOnly Property FundraisingCredits() As FundRaisingInfo.IFundRaisingCredits
         ReadOnly Property FundraisingTaxCredits() As FundRaisingInfo.IFundRaisingCredits
         ReadOnly Property FundraisingSoftCredits() As FundRaisingInfo.IFundRaisingCredits
 
-        'US653125 Membership dues schedule basis from
+        ' Membership dues schedule basis from
         Property DuesScheduleBasisFrom() As Decimal
         'us634693
         Property ConsolidatedAssociateClassAutoCreatedFlag As Boolean
         Property IsAssociateClassProductExists() As Boolean
-        'US688721 - Add/Create a Meeting Registration
+        ' Add/Create a Meeting Registration
         ReadOnly Property IsConfirmationPrinted() As Boolean
         ReadOnly Property IsMeetingExpired() As Boolean
         Property IsMeetingCapacityOverriden() As Boolean
@@ -546,11 +539,9 @@ Namespace OrderInfo
         ReadOnly Property DCDFileDownLoadInfoList() As DigitalContentDeliveryInfo.IDigitalContentDeliverySendLogs
         ReadOnly Property LastDCDFileDownLoad() As DigitalContentDeliveryInfo.IDigitalContentDeliverySendLog
         'us720145
-        'US764429
         Property IsResetCACProducts() As Boolean
         Property IsMarkedForDelete() As Boolean
 
-        'US803064
         Property IsAssociateMembersEdited() As Boolean
 
         'DE15670
@@ -563,23 +554,21 @@ Namespace OrderInfo
         Function OnAgencyCommissionPercentChange() As Boolean
         Function OnManualAgencyCommissionFlagChange() As Boolean
         Function OnSalesCommissionPercentChange() As Boolean
-        'US536930
         Property IsShortPayOverriden() As Boolean
         ReadOnly Property IsLineTaxable() As Boolean
         Property IsRecalculatingOnCurrencyLock() As Boolean
         ReadOnly Property ResultingScheduleBalance() As Decimal
-        'US638230 - Payment Schedule Enhancement
+        ' Payment Schedule Enhancement
         Property ExpectedDownPayment() As Decimal
         Property ScheduleStartDate() As Date
         Property ScheduleEndDate() As Date
         Property SchedulePeriod() As Int32
         Property ScheduleAmount() As Decimal
-        'US671587
         Property IsPaymentScheduleProcessed() As Boolean
         Function OnAgencyDiscountPercentChange() As Boolean
         Property RecalculateAgencyDiscount() As Boolean
 
-        'US1192581 Hotel Reservation Bridge (Single line Entry)
+        ' Hotel Reservation Bridge (Single line Entry)
         Function GetQualifiedStructure() As String
         Function OnBaseUnitPriceChange() As Boolean
         ''' <summary>
@@ -595,7 +584,7 @@ Namespace OrderInfo
         Function IsExistingPremium(ByVal ProductId As Int64, ByVal Quantity As Int64) As Boolean
 
         ReadOnly Property OrderDetailHotels() As IOrderDetailHotels
-        ReadOnly Property IsHotelReservationFlag() As Boolean 'US93003
+        ReadOnly Property IsHotelReservationFlag() As Boolean
 
         Function CheckForPaymentSchedule() As Boolean
         ''' <summary>
@@ -611,24 +600,22 @@ Namespace OrderInfo
         Sub CreateExhibitionPaymentSchedule()
         Sub CreateMeetingRoomScheduleMaster()
 
-        'US1220278 Post to GL by Sales Territory - Receipt Entry
+        ' Post to GL by Sales Territory - Receipt Entry
         ReadOnly Property IsAgencyUnitDiscountReadOnly() As Boolean
 
-        'US947872 EDS Information in MBR Order Line
+        ' EDS Information in MBR Order Line
         ReadOnly Property IssuesArchivedFlag() As Boolean
 
         Function ValidateRoomBlocking() As Boolean
-        Function ReCalculateExistingOrderLinePctFee() As Boolean 'US627016 
+        Function ReCalculateExistingOrderLinePctFee() As Boolean
         Function ComputeSchedulePricing() As Boolean
 
-        'US1470585
         Function CreateMembershipAssociate(ByVal MasterCustomerId As String, ByVal SubCustomerId As Integer) As IOrderMembershipAssociate
 
         Function RemoveRateCodePackageComponents() As Boolean
 
         Function AddBoothShare(ByVal boothShareProductId As Long, ByVal shareShipMasterCustomerId As String, ByVal shareShipSubCustomerId As Integer) As Boolean
 
-        'US1456394
         Function CopyBoothRequestInformation(ByVal BoothRequestId As Long, ByVal ProductBoothId As Long) As Boolean
         ''' <summary>
         ''' The default of False is compiled into callers. Passing True is the only way to request
@@ -636,18 +623,12 @@ Namespace OrderInfo
         ''' </summary>
         Function IsOrderLineRenewable(Optional ByVal AddValidationIssue As Boolean = False) As Boolean
 
-        'US1480381
         Function GetZipLinkedProducts() As String
-        'US1409607
         Property IsReturnMode() As Boolean
-        'US1456373(1409607)
         Property IsWarehouseManuallyChanged() As Boolean
-        'US1470761 -- 11/29 
-        'US1525383 --12/05
         ReadOnly Property IsOrderLineInvoiced() As Boolean
-        'US818473 Business Connect: Order Entry
+        ' Business Connect: Order Entry
         Property ManualWarehouseFlag() As Boolean
-        'US963123
         ReadOnly Property RoomReservationInfo() As MeetingInfo.IMeetingRoomScheduleMaster
         Property MeetingRoomScheduleMasterId() As Long
         Property FacilityId() As String
@@ -657,7 +638,7 @@ Namespace OrderInfo
         ReadOnly Property DisplaySaleAmount As Decimal
         ReadOnly Property IsLineMBRZiplink As Boolean
 
-        'US853328 - Replacement Issue Process DataModel 
+        ' Replacement Issue Process DataModel
         ReadOnly Property IsReplacementIssueOrderLine As Boolean
         Property SplitFromLineNumber() As Integer
 
@@ -680,7 +661,6 @@ Namespace OrderInfo
         'DE28391
         Property EmailNotificationForDigitalSubscriptionFlag As Boolean
 
-        'US1049589
         Property TransferPrintDigitalCode As Core.ICode
         Property TransferPrintDigitalCodeString As String
 
@@ -692,20 +672,16 @@ Namespace OrderInfo
         ReadOnly Property IsDigitalSubscription As Boolean
 
 
-        'US993637
         Property RefreshDigitalEmailAddress As Boolean
         Property DigitalSubscriptionEmailAddress As String
 
-        'TI-1180925
         Property CanRecalculatePrice As Boolean
 
         Function TransferToAlternateEdition() As Boolean
         Function ResetDownloadPermission(ByVal FileId As Long) As Boolean
 
-        'TI-1355916
         Function IsBadgeAddAllowed() As Boolean
 
-        'US1427975
         Sub RemoveCCInfo()
         Sub RemoveDDInfo()
         Function OnAutoPayMethodCodeChange() As Boolean
@@ -731,7 +707,6 @@ Namespace OrderInfo
         ReadOnly Property TotalTxnAmount As Decimal
 
         Property CanMoveBackToProforma() As Boolean
-        ''US1429256
 
         Property CanMoveBackToScheduleFrequency() As Boolean
 
@@ -773,8 +748,7 @@ Namespace OrderInfo
         ReadOnly Property IsShipCustomerMember As Boolean
         ReadOnly Property TaxRatio As Decimal
 
-        'BR-35977 Discount Suppression by using a coupon
-        'US1585034
+        ' Discount Suppression by using a coupon
         Function ComputeCouponAmount() As Boolean
         Sub ApplyCouponAmount(ByVal CouponToApply As String)
         ''' <summary>
@@ -784,11 +758,9 @@ Namespace OrderInfo
         Function WriteOffGeneric(ByVal Amount As Decimal, ByVal TransactionDate As Date, ByVal WriteOffAccount As String, ByVal Comments As String) As AccountingInfo.IARTransactions
 
         Function ValidateRefundTXN() As Boolean
-        'BR-1156
         Function AddFundraisingCredit(ByVal IsSoftCredit As Boolean) As FundRaisingInfo.IFundRaisingCredit
         Function RemoveFundraisingCredit(ByVal FundRaisingCreditId As Long) As Boolean
 
-        'US1704459
         Sub SetConfirmationDateForMeetingLine(ByVal NewDate As Date)
 
         Function GetCustomerBasisHistory() As CustomerInfo.ICustomerBasisHistory
@@ -801,16 +773,14 @@ Namespace OrderInfo
 
         Function IsOrderLineAdjustable() As Boolean
 
-        'US1818695 - Dues Schedule Amount Recalculation not created for associated member
+        ' Dues Schedule Amount Recalculation not created for associated member
         Function RecalculateAssociateOrderLines() As Boolean
         Function ComputePricingForCACProduct(ByVal oCACDetail As IOrderDetail) As Boolean
         Function HasLinkedAssociateProduct() As Boolean
-        'US1992476
         Function RecalculateDuesSchedulePrice() As Boolean
         Function GetScheduleDetailForCustomer() As MembershipInfo.IMembershipDuesScheduleDetail
         Function ReGenerateCACProductLines() As Boolean
 
-        'US2769675
         Function GetSpaceCreditHistory() As DataSet
 
         ''' <summary>

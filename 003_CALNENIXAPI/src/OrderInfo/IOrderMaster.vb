@@ -1003,7 +1003,7 @@ Namespace OrderInfo
         Property LineLevelShipSubCustomerId() As Integer
 
         ''' <summary>
-        ''' FCS-1080. Used to identify whether Order containing a Free Shipping ID applied at line level through Marketcode ID, Copuon code or manually 
+        ''' Used to identify whether Order containing a Free Shipping ID applied at line level through Marketcode ID, Copuon code or manually
         ''' </summary>
         ''' <value></value>
         ''' <returns></returns>
@@ -1011,7 +1011,7 @@ Namespace OrderInfo
         Property QualifiedForFreeShipping() As Boolean
 
         ''' <summary>
-        ''' FCS-1080. Used to store the Free shipping ID for which the Shipping is to be waived off.
+        ''' Used to store the Free shipping ID for which the Shipping is to be waived off.
         ''' </summary>
         ''' <value></value>
         ''' <returns></returns>
@@ -1024,16 +1024,16 @@ Namespace OrderInfo
         ReadOnly Property IsOrderEligibleForFreeShipping() As Boolean
 
         ''' <summary>
-        ''' FCS-944 Used to track if the master ship address is changed
+        ''' Used to track if the master ship address is changed
         ''' </summary>
         Property IsMasterShipAddressChanged As Boolean
 
         ''' <summary>
-        ''' FCS-944 Used to track if the order method code is changed
+        ''' Used to track if the order method code is changed
         ''' </summary>
         Property IsOrderMethodCodeChanged As Boolean
         ''' <summary>
-        ''' FCS-1080. Used to identify if the Coupon Code has been entered
+        ''' Used to identify if the Coupon Code has been entered
         ''' </summary>
         ''' <value></value>
         ''' <returns></returns>
@@ -1041,7 +1041,7 @@ Namespace OrderInfo
         Property IsCouponCodeEntered() As Boolean
 
         ''' <summary>
-        ''' FCS-1080. Used to identify if the Marker Code has been entered
+        ''' Used to identify if the Marker Code has been entered
         ''' </summary>
         ''' <value></value>
         ''' <returns></returns>
@@ -1049,7 +1049,7 @@ Namespace OrderInfo
         Property IsMarketCodeEntered() As Boolean
 
         ''' <summary>
-        ''' FCS-1080. Used to store the Free Shipping ID which is being applied through the Marketcode ID
+        ''' Used to store the Free Shipping ID which is being applied through the Marketcode ID
         ''' </summary>
         ''' <value></value>
         ''' <returns></returns>
@@ -1057,7 +1057,7 @@ Namespace OrderInfo
         Property MarketCodeFreeShippingId() As String
 
         ''' <summary>
-        ''' FCS-1080. Used to store the Free Shipping ID which is being applied through the coupon code
+        ''' Used to store the Free Shipping ID which is being applied through the coupon code
         ''' </summary>
         ''' <value></value>
         ''' <returns></returns>
@@ -1065,7 +1065,7 @@ Namespace OrderInfo
         Property CouponFreeShippingId() As String
 
         ''' <summary>
-        ''' FCS-1080. Used to track Qualified free Shipping Id for the order
+        ''' Used to track Qualified free Shipping Id for the order
         ''' </summary>
         Property OrderQualifiedFreeShippingId() As String
 
@@ -1107,7 +1107,7 @@ Namespace OrderInfo
         ReadOnly Property CanApplyFreeManualShipping() As Boolean
 
         ''' <summary>
-        ''' FCS-2565. Questionnaires Order Details
+        ''' Questionnaires Order Details
         ''' </summary>
         ''' <value></value>
         ''' <returns></returns>
@@ -1148,7 +1148,7 @@ Namespace OrderInfo
         Property ExcludedChaptersFromWebJoin() As String
 
         ''' <summary>
-        ''' FCS-1811 to Store the Line No Of products other than subscription and member benefit products which are removed during renewal
+        ''' to Store the Line No Of products other than subscription and member benefit products which are removed during renewal
         ''' </summary>
         Property LinesRemovedDuringRenewal As String
 

@@ -7,7 +7,7 @@ Namespace SubscriptionInfo
 
 #Region " Subscription Audit stats "
 
-    'Bug # 21933 Start: Changes for the Subscription Audit File functionality
+    ' Changes for the Subscription Audit File functionality
     Public Interface ISubscriptionAuditStats
         Inherits IBusinessObject
 
@@ -124,9 +124,7 @@ Namespace SubscriptionInfo
         Property AuditRegionCodeString() As String
         Property AuditRegionSubCode() As ICode
         Property AuditRegionSubCodeString() As String
-        'Bug # 23975 20091006:  BEGIN
         ReadOnly Property Details() As ISubscriptionAuditStatsDetails
-        'Bug # 23975 20091006:  END        
     End Interface
 
     ''' <summary>
@@ -180,10 +178,9 @@ Namespace SubscriptionInfo
         Overloads Sub Remove(ByVal Item As ISubscriptionAuditStats)
 
     End Interface
-    'Bug # 21933 End
 
 
-    'BUG #19344:  REGION Bll for Audit reports 
+    ' REGION Bll for Audit reports
     Public Interface ISubscriptionAuditRegionMaster
         Inherits IBusinessObject
 
@@ -348,7 +345,7 @@ Namespace SubscriptionInfo
     End Interface
 
 
-    'Bug # 20729 Start :ENH: Sub Audit-New-renew file to accomodate multiple products
+    ' Sub Audit-New-renew file to accomodate multiple products
     Public Interface ISubscriptionAuditNewRenewal
         Inherits IBusinessObject
 
@@ -456,7 +453,6 @@ Namespace SubscriptionInfo
         ''' </summary>
         Overloads Sub Fill(ByVal SubAuditNewRenewalDetailId As Long)
     End Interface
-    'Bug # 20729 End : Enh: Sub Audit-New-renew file to accomodate multiple products
 
 #End Region
 
