@@ -26,9 +26,9 @@ Namespace CustomerInfo
          ResponseRequired = True
          Caption = "Primary Employer Already Exists"
          Message = "Primary employment already exists. What do you want to do ?"
-         ' Response codes are cast from plain integers. Whatever handles the chosen response has
-         ' to use the same values.
-         oResponse = New IssueResponse(CType(1, StandardResponseEnum), Nothing, "Make this primary and end existing primary employment record ?")
+         ' The middle choice's code 6 has no name in StandardResponseEnum. Whatever handles the chosen
+         ' response has to use the same value.
+         oResponse = New IssueResponse(StandardResponseEnum.Yes, Nothing, "Make this primary and end existing primary employment record ?")
          Responses.Add(oResponse)
          ' Set before oResponse is reused, so the first choice stays the default.
          Responses.DefaultResponse = oResponse
@@ -37,7 +37,7 @@ Namespace CustomerInfo
          Responses.Add(oResponse)
 
 
-         oResponse = New IssueResponse(CType(2, StandardResponseEnum), Nothing, "Make this non-primary ?")
+         oResponse = New IssueResponse(StandardResponseEnum.No, Nothing, "Make this non-primary ?")
          Responses.Add(oResponse)
 
       End Sub
