@@ -60,7 +60,6 @@ Namespace DataAccess
                 Throw New SQLQueryWithoutWhereClauseException
               End If
 
-              ' TKT-11075
               If ex.Number = 10054 OrElse ex.Number = 233 Then
 
                 If _Retries < 3 Then
