@@ -86,17 +86,17 @@ Public MustInherit Class TsqlFunction
 
     Protected MustOverride Function Calc(a() As Object) As Object
 
-    Protected Shared Function D(v As Object) As DateTime?
+    Protected Shared Function AsDate(v As Object) As DateTime?
         Dim r As DateTime
         If SqlValues.TryParseDate(v, r) Then Return r
         Return Nothing
     End Function
 
-    Protected Shared Function S(v As Object) As String
+    Protected Shared Function AsText(v As Object) As String
         Return SqlValues.ToText(v)
     End Function
 
-    Protected Shared Function N(v As Object) As Long
+    Protected Shared Function AsLong(v As Object) As Long
         Return Convert.ToInt64(v, CultureInfo.InvariantCulture)
     End Function
 
@@ -149,7 +149,7 @@ End Class
 Public Class FnDt : Inherits TsqlFunction
     Protected Overrides Function Calc(a() As Object) As Object
         If Not TypeOf a(0) Is String Then Return a(0)
-        Dim d0 = D(a(0))
+        Dim d0 = AsDate(a(0))
         Return If(d0.HasValue, SqlValues.FormatDate(d0.Value), a(0))
     End Function
 End Class
@@ -157,19 +157,19 @@ End Class
 <SqliteFunction(Name:="tsql_dateadd", Arguments:=3, FuncType:=FunctionType.Scalar)>
 Public Class FnDateAdd : Inherits TsqlFunction
     Protected Overrides Function Calc(a() As Object) As Object
-        Dim d0 = D(a(2))
+        Dim d0 = AsDate(a(2))
         If Not d0.HasValue OrElse SqlValues.IsNull(a(1)) Then Return Nothing
-        Return SqlValues.FormatDate(AddPart(S(a(0)), N(a(1)), d0.Value))
+        Return SqlValues.FormatDate(AddPart(AsText(a(0)), AsLong(a(1)), d0.Value))
     End Function
 End Class
 
 <SqliteFunction(Name:="tsql_datediff", Arguments:=3, FuncType:=FunctionType.Scalar)>
 Public Class FnDateDiff : Inherits TsqlFunction
     Protected Overrides Function Calc(a() As Object) As Object
-        Dim s0 = D(a(1)), e0 = D(a(2))
+        Dim s0 = AsDate(a(1)), e0 = AsDate(a(2))
         If Not s0.HasValue OrElse Not e0.HasValue Then Return Nothing
         Dim st = s0.Value, en = e0.Value
-        Select Case S(a(0)).ToUpperInvariant()
+        Select Case AsText(a(0)).ToUpperInvariant()
             Case "YEAR", "YY", "YYYY" : Return CLng(en.Year - st.Year)
             Case "QUARTER", "QQ", "Q" : Return CLng((en.Year - st.Year) * 4 + (en.Month - 1) \ 3 - (st.Month - 1) \ 3)
             Case "MONTH", "MM", "M" : Return CLng((en.Year - st.Year) * 12 + en.Month - st.Month)
@@ -186,21 +186,21 @@ End Class
 <SqliteFunction(Name:="tsql_datepart", Arguments:=2, FuncType:=FunctionType.Scalar)>
 Public Class FnDatePart : Inherits TsqlFunction
     Protected Overrides Function Calc(a() As Object) As Object
-        Dim d0 = D(a(1))
+        Dim d0 = AsDate(a(1))
         If Not d0.HasValue Then Return Nothing
-        Return Part(S(a(0)), d0.Value)
+        Return Part(AsText(a(0)), d0.Value)
     End Function
 End Class
 
 <SqliteFunction(Name:="tsql_datename", Arguments:=2, FuncType:=FunctionType.Scalar)>
 Public Class FnDateName : Inherits TsqlFunction
     Protected Overrides Function Calc(a() As Object) As Object
-        Dim d0 = D(a(1))
+        Dim d0 = AsDate(a(1))
         If Not d0.HasValue Then Return Nothing
-        Select Case S(a(0)).ToUpperInvariant()
+        Select Case AsText(a(0)).ToUpperInvariant()
             Case "MONTH", "MM", "M" : Return d0.Value.ToString("MMMM", CultureInfo.InvariantCulture)
             Case "WEEKDAY", "DW" : Return d0.Value.ToString("dddd", CultureInfo.InvariantCulture)
-            Case Else : Return Part(S(a(0)), d0.Value).ToString(CultureInfo.InvariantCulture)
+            Case Else : Return Part(AsText(a(0)), d0.Value).ToString(CultureInfo.InvariantCulture)
         End Select
     End Function
 End Class
@@ -209,7 +209,7 @@ End Class
 Public Class FnLen : Inherits TsqlFunction
     Protected Overrides Function Calc(a() As Object) As Object
         If SqlValues.IsNull(a(0)) Then Return Nothing
-        Return CLng(S(a(0)).TrimEnd(" "c).Length)
+        Return CLng(AsText(a(0)).TrimEnd(" "c).Length)
     End Function
 End Class
 
@@ -218,7 +218,7 @@ Public Class FnDataLength : Inherits TsqlFunction
     Protected Overrides Function Calc(a() As Object) As Object
         If SqlValues.IsNull(a(0)) Then Return Nothing
         If TypeOf a(0) Is Byte() Then Return CLng(CType(a(0), Byte()).Length)
-        Return CLng(S(a(0)).Length * 2)
+        Return CLng(AsText(a(0)).Length * 2)
     End Function
 End Class
 
@@ -226,10 +226,10 @@ End Class
 Public Class FnCharIndex : Inherits TsqlFunction
     Protected Overrides Function Calc(a() As Object) As Object
         If SqlValues.IsNull(a(0)) OrElse SqlValues.IsNull(a(1)) Then Return Nothing
-        Dim start = If(a.Length > 2 AndAlso Not SqlValues.IsNull(a(2)), Math.Max(1, CInt(N(a(2)))), 1)
-        Dim hay = S(a(1))
+        Dim start = If(a.Length > 2 AndAlso Not SqlValues.IsNull(a(2)), Math.Max(1, CInt(AsLong(a(2)))), 1)
+        Dim hay = AsText(a(1))
         If start > hay.Length Then Return 0L
-        Return CLng(hay.IndexOf(S(a(0)), start - 1, StringComparison.OrdinalIgnoreCase) + 1)
+        Return CLng(hay.IndexOf(AsText(a(0)), start - 1, StringComparison.OrdinalIgnoreCase) + 1)
     End Function
 End Class
 
@@ -237,8 +237,8 @@ End Class
 Public Class FnLeft : Inherits TsqlFunction
     Protected Overrides Function Calc(a() As Object) As Object
         If SqlValues.IsNull(a(0)) Then Return Nothing
-        Dim t = S(a(0))
-        Return t.Substring(0, CInt(Math.Max(0, Math.Min(t.Length, N(a(1))))))
+        Dim t = AsText(a(0))
+        Return t.Substring(0, CInt(Math.Max(0, Math.Min(t.Length, AsLong(a(1))))))
     End Function
 End Class
 
@@ -246,8 +246,8 @@ End Class
 Public Class FnRight : Inherits TsqlFunction
     Protected Overrides Function Calc(a() As Object) As Object
         If SqlValues.IsNull(a(0)) Then Return Nothing
-        Dim t = S(a(0))
-        Dim k = CInt(Math.Max(0, Math.Min(t.Length, N(a(1)))))
+        Dim t = AsText(a(0))
+        Dim k = CInt(Math.Max(0, Math.Min(t.Length, AsLong(a(1)))))
         Return t.Substring(t.Length - k)
     End Function
 End Class
@@ -272,14 +272,14 @@ End Class
 Public Class FnReplicate : Inherits TsqlFunction
     Protected Overrides Function Calc(a() As Object) As Object
         If SqlValues.IsNull(a(0)) Then Return Nothing
-        Return String.Concat(Enumerable.Repeat(S(a(0)), CInt(Math.Max(0, N(a(1))))))
+        Return String.Concat(Enumerable.Repeat(AsText(a(0)), CInt(Math.Max(0, AsLong(a(1))))))
     End Function
 End Class
 
 <SqliteFunction(Name:="tsql_space", Arguments:=1, FuncType:=FunctionType.Scalar)>
 Public Class FnSpace : Inherits TsqlFunction
     Protected Overrides Function Calc(a() As Object) As Object
-        Return New String(" "c, CInt(Math.Max(0, N(a(0)))))
+        Return New String(" "c, CInt(Math.Max(0, AsLong(a(0)))))
     End Function
 End Class
 
@@ -305,12 +305,12 @@ End Class
 <SqliteFunction(Name:="tsql_convert", Arguments:=-1, FuncType:=FunctionType.Scalar)>
 Public Class FnConvert : Inherits TsqlFunction
     Protected Overrides Function Calc(a() As Object) As Object
-        Dim t = TsqlType.Parse(S(a(0)))
+        Dim t = TsqlType.Parse(AsText(a(0)))
         Dim v = a(1)
         If SqlValues.IsNull(v) Then Return Nothing
         If t.IsString AndAlso a.Length > 2 AndAlso TypeOf v Is String AndAlso SqlValues.IsCanonicalDate(CStr(v)) Then
             Dim fmt As String
-            Select Case N(a(2))
+            Select Case AsLong(a(2))
                 Case 101 : fmt = "MM/dd/yyyy"
                 Case 103 : fmt = "dd/MM/yyyy"
                 Case 102 : fmt = "yyyy.MM.dd"
@@ -322,9 +322,9 @@ Public Class FnConvert : Inherits TsqlFunction
                 Case 126 : fmt = "yyyy-MM-ddTHH:mm:ss.fff"
                 Case Else : fmt = SqlValues.DateFormat
             End Select
-            v = D(v).Value.ToString(fmt, CultureInfo.InvariantCulture)
+            v = AsDate(v).Value.ToString(fmt, CultureInfo.InvariantCulture)
         End If
-        If t.IsString AndAlso Not S(a(0)).Contains("(") Then t.Length = 30
+        If t.IsString AndAlso Not AsText(a(0)).Contains("(") Then t.Length = 30
         Return SqlValues.ToSqlite(SqlValues.Coerce(v, t))
     End Function
 End Class
