@@ -989,12 +989,12 @@ Public Class ColumnJoins
     End Property
     Default ReadOnly Property Item(ByVal Table1ColumnName As String, ByVal Table2ColumnName As String) As IColumnJoin
         Get
-            Dim tblJoin As IColumnJoin
+            Dim colJoin As IColumnJoin
 
-            For Each tblJoin In List
-                If String.Compare(tblJoin.Table1Column.Name, Table1ColumnName, True) = 0 Then
-                    If String.Compare(tblJoin.Table2Column.Name, Table2ColumnName, True) = 0 Then
-                        Return tblJoin
+            For Each colJoin In List
+                If String.Compare(colJoin.Table1Column.Name, Table1ColumnName, True) = 0 Then
+                    If String.Compare(colJoin.Table2Column.Name, Table2ColumnName, True) = 0 Then
+                        Return colJoin
                     End If
                 End If
             Next
@@ -1003,12 +1003,12 @@ Public Class ColumnJoins
     End Property
     Default ReadOnly Property Item(ByVal Table1ColumnName As String, ByVal Table1ColumnAlias As String, ByVal Table2ColumnName As String, ByVal Table2ColumnAlias As String) As IColumnJoin
         Get
-            Dim tblJoin As IColumnJoin
+            Dim colJoin As IColumnJoin
 
-            For Each tblJoin In List
-                If String.Compare(tblJoin.Table1Column.Name, Table1ColumnName, True) = 0 AndAlso String.Compare(tblJoin.Table1Column.Alias, Table1ColumnAlias, False) = 0 Then
-                    If String.Compare(tblJoin.Table2Column.Name, Table2ColumnName, True) = 0 AndAlso String.Compare(tblJoin.Table2Column.Alias, Table2ColumnAlias, False) = 0 Then
-                        Return tblJoin
+            For Each colJoin In List
+                If String.Compare(colJoin.Table1Column.Name, Table1ColumnName, True) = 0 AndAlso String.Compare(colJoin.Table1Column.Alias, Table1ColumnAlias, False) = 0 Then
+                    If String.Compare(colJoin.Table2Column.Name, Table2ColumnName, True) = 0 AndAlso String.Compare(colJoin.Table2Column.Alias, Table2ColumnAlias, False) = 0 Then
+                        Return colJoin
                     End If
                 End If
             Next
