@@ -6,7 +6,7 @@ Imports System.Collections
 
 Namespace SqlObjects
 
-    ' The SqlObjects interfaces that I_Request.vb and the implementing classes name but do not declare.
+    ' SqlObjects interfaces that add no members to the interfaces they inherit.
 
     Public Interface IBaseCollection
         Inherits IList
