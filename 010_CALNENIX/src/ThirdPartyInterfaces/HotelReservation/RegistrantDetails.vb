@@ -2,7 +2,7 @@ Namespace ThirdPartyInterfaces.HotelReservation
 
     ''' <summary>
     ''' The registrant a hotel-reservation bridge is created for; carried by
-    ''' Server.HotelReservation.Messages.CreateBridgeRequest. No caller reads a member yet.
+    ''' Server.HotelReservation.Messages.CreateBridgeRequest.
     ''' </summary>
     <Serializable()>
     Public Class RegistrantDetails
