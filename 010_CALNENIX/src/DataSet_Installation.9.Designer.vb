@@ -1,5 +1,4 @@
-' Pieces of the typed DataSet DataSet_Installation that none of DataSet_Installation.Designer.vb and
-' .2 to .8 holds, written in the same generated style: the DataSet's SchemaChanged and
+' Part of the typed DataSet DataSet_Installation: the DataSet's SchemaChanged and
 ' GetTypedDataSetSchema, DataTable_EnvironmentDataTable, the head of DataTable_AssociationDataTable,
 ' the tail of DataTable_AppTypeRow, DataTable_AppInstanceRow, DataTable_UserDatabaseRow and the
 ' row-change event classes.
