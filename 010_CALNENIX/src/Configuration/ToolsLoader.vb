@@ -66,8 +66,7 @@ Namespace Configuration
             doc.Load(New XmlNodeReader(xml))
             Dim args As New XsltArgumentList
             args.AddParam("mode", "", _Mode)
-            Dim temp = New XmlDocument
-            temp = XmlHelper.TransformXml(doc.DocumentElement, DirectCast(Manager.Instance.GetObject("ResolveTools.xslt", ConfigurationObjectType.Stylesheet), XmlElement), args)
+            Dim resolved = XmlHelper.TransformXml(doc.DocumentElement, DirectCast(Manager.Instance.GetObject("ResolveTools.xslt", ConfigurationObjectType.Stylesheet), XmlElement), args)
             ' The argument list is reused, so "mode" is cleared first. With a non-empty Mode,
             ' SimpleInheritance gets no parameters.
             args.Clear()
@@ -75,7 +74,7 @@ Namespace Configuration
                 args.AddParam("artifacts", "", "none")
             End If
             ' Inheritance is resolved on the output of ResolveTools, not on the loaded XML.
-            doc = XmlHelper.TransformXml(temp.DocumentElement, DirectCast(Manager.Instance.GetObject("SimpleInheritance.xslt", ConfigurationObjectType.Stylesheet), XmlElement), args)
+            doc = XmlHelper.TransformXml(resolved.DocumentElement, DirectCast(Manager.Instance.GetObject("SimpleInheritance.xslt", ConfigurationObjectType.Stylesheet), XmlElement), args)
             Dim result As XmlElement = DirectCast(xml.OwnerDocument.ImportNode(doc.DocumentElement, True), XmlElement)
             ' An element with no parent is left unchanged.
             If xml.ParentNode IsNot Nothing Then
@@ -93,8 +92,7 @@ Namespace Configuration
             ' Applies UnresolveTools then SimpleDisinherit, the reverse of the order in which
             ' OnAfterLoad applies ResolveTools and SimpleInheritance.
             doc = XmlHelper.TransformXml(doc.DocumentElement, DirectCast(Manager.Instance.GetObject("UnresolveTools.xslt", ConfigurationObjectType.Stylesheet), XmlElement), Nothing)
-            Dim newDoc = New XmlDocument()
-            newDoc = XmlHelper.TransformXml(doc.DocumentElement, DirectCast(Manager.Instance.GetObject("SimpleDisinherit.xslt", ConfigurationObjectType.Stylesheet), XmlElement), Nothing)
+            Dim newDoc = XmlHelper.TransformXml(doc.DocumentElement, DirectCast(Manager.Instance.GetObject("SimpleDisinherit.xslt", ConfigurationObjectType.Stylesheet), XmlElement), Nothing)
             Dim result As XmlElement = DirectCast(xml.OwnerDocument.ImportNode(newDoc.DocumentElement, True), XmlElement)
             ' An element with no parent is left unchanged.
             If xml.ParentNode IsNot Nothing Then
