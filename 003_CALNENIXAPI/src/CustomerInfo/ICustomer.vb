@@ -1157,7 +1157,6 @@ Namespace CustomerInfo
         Function DeleteAgency() As Boolean
         ''' <summary>
         ''' This method is created for Orderhistory Views in Customer Details window
-        ''' in Phase III changes, ID 211
         ''' </summary>
         ''' <param name="DateFrom">From date of every month.</param>
         ''' <param name="DateTo">Last date of every month.</param>

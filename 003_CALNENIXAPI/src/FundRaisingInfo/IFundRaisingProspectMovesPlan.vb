@@ -53,7 +53,7 @@ Namespace FundRaisingInfo
     ''' return a single ICustomer.
     ''' </summary>
     ReadOnly Property ProspectCustomer As ICustomers
-    ReadOnly Property SolicitorCustomer As ICustomer      'MTK Ticket .Net-259 single entity dependency
+    ReadOnly Property SolicitorCustomer As ICustomer      'single entity dependency
     ReadOnly Property PrimaryContactCustomer As ICustomer
     ReadOnly Property FundRaisingCustomer As IFundRaisingCustomer
     ReadOnly Property CustomerInfo As ICustomer

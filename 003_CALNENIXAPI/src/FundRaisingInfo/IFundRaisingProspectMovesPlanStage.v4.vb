@@ -22,7 +22,6 @@ Namespace FundRaisingInfo
     ReadOnly Property ChangedBy As String
     ReadOnly Property ConcurrencyId As Long
 
-    'LineID TR00064-Moves Management 6/14/2018
     'Solicitor cust id required for capability scores assessment
     Property SolicitorMasterCustomerId As String
     Property SolicitorSubCustomerID As Integer

@@ -53,7 +53,7 @@ Namespace FundRaisingInfo
     Property ProspectMasterID As String
     Property ProspectSubId As Integer
     ReadOnly Property MovePlans As IFundRaisingProspectMovesPlans
-    Property FundRaisingCustomer As IFundRaisingCustomer    'MTK Ticket .Net-259 single entity dependency
+    Property FundRaisingCustomer As IFundRaisingCustomer    'single entity dependency
     '''' Reassignment Solicitor to another Solicitor
     ReadOnly Property ReassignedToSolicitor As IFundRaisingSolicitor
     Property ReassignedToSolicitorMasterCustomer As String

@@ -526,7 +526,6 @@ Namespace OrderInfo
 
         ' Membership dues schedule basis from
         Property DuesScheduleBasisFrom() As Decimal
-        'us634693
         Property ConsolidatedAssociateClassAutoCreatedFlag As Boolean
         Property IsAssociateClassProductExists() As Boolean
         ' Add/Create a Meeting Registration
@@ -538,13 +537,11 @@ Namespace OrderInfo
         ReadOnly Property DCDInfoList() As IOrderDetailECDInfoList
         ReadOnly Property DCDFileDownLoadInfoList() As DigitalContentDeliveryInfo.IDigitalContentDeliverySendLogs
         ReadOnly Property LastDCDFileDownLoad() As DigitalContentDeliveryInfo.IDigitalContentDeliverySendLog
-        'us720145
         Property IsResetCACProducts() As Boolean
         Property IsMarkedForDelete() As Boolean
 
         Property IsAssociateMembersEdited() As Boolean
 
-        'DE15670
         Property ShipSalesTerritory() As String
 
         ReadOnly Property Commissions() As IOrderDetailCommissions
@@ -651,14 +648,11 @@ Namespace OrderInfo
         Function IsAlternateEditionProductValid(ByVal ProductIdToValidate As Long) As Boolean
         Function TerminatePledge() As Boolean
 
-        'TI:1059180
         ReadOnly Property TotalAdjustmentWithSublines As Decimal
         ReadOnly Property TotalWriteoffsWithSubLine As Decimal
-        'TI:1041250
         ReadOnly Property PaymentsRefundsandTransfers As Decimal
         ReadOnly Property PaymentsRefundsandTransferswithSubLine As Decimal
 
-        'DE28391
         Property EmailNotificationForDigitalSubscriptionFlag As Boolean
 
         Property TransferPrintDigitalCode As Core.ICode
@@ -694,7 +688,7 @@ Namespace OrderInfo
         Property AllowForcedRecalculateDuesAmount() As Boolean
         ReadOnly Property AwardNominee As IOrderDetailAwardNominationView
 
-#Region "US1512225 -- Revisit points where recursive calls are made"
+#Region "Revisit points where recursive calls are made"
 
         ReadOnly Property IsMasterProductLine As Boolean
 
@@ -789,7 +783,6 @@ Namespace OrderInfo
         ''' </summary>
         Function SetCurrencyUnitPrice(ByVal Price As Decimal, ByVal FairMarketPrice As Decimal) As Boolean
 
-        'DE44297
         Function OnCycleBeginDateChange(ByVal NewValue As Date) As Boolean
         Function OnCycleEndDateChange(ByVal NewValue As Date) As Boolean
 
