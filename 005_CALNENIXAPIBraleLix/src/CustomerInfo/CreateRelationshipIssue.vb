@@ -7,12 +7,12 @@ Namespace CustomerInfo
 Public Class CreateRelationshipIssue
     Inherits IssueBase
 
-    Public Sub New(ByVal BusinessObject As IBusinessObject, ByVal UniqueKey As String, ByVal ProductName As String)
+    Public Sub New(ByVal BusinessObject As IBusinessObject, ByVal UniqueKey As String, ByVal CustomerName As String)
         MyBase.New(BusinessObject, UniqueKey)
         Severity = IssueSeverityEnum.None
         ResponseRequired = False
         Caption = "Relationship could not be created"
-        _CustomerName = ProductName
+        _CustomerName = CustomerName
         Message = "Relationship could not be created for customer " & CustomerName
     End Sub
 
