@@ -64,12 +64,10 @@ namespace CALNENIX.API.MelneRix.OrderInfo
          // Strips a ".RPT" or ".rpt" extension from whichever name was chosen, so
          // "ORD660_Donation.rpt" becomes "ORD660_Donation". A mixed-case extension such as ".Rpt"
          // is kept.
-         String lstrReportName = lstrReportDefination.Replace(".RPT", string.Empty).Replace(".rpt", string.Empty);
-         return lstrReportName;
+         return lstrReportDefination.Replace(".RPT", string.Empty).Replace(".rpt", string.Empty);
       }
       public override string PrintACKorINV(string ReportTitle, string Format, string CalledFrom, string OrderNumber = "", string WhereClause = "", DataSet poDSCollOrderLineNo = null, long TRSJobID = 0, DateTime ConfirmationDate = default(DateTime), string LineStatus = "", string InvoiceNo = "", string GroupBy = "")
       {
-         string vstrResult = string.Empty;
          // The flags are cleared on every call and set only for the two recognised codes,
          // so a call from another screen uses the default report choice.
          _boolCalledForDonationReport = false;
@@ -90,8 +88,7 @@ namespace CALNENIX.API.MelneRix.OrderInfo
             CalledFrom = "ORD001";
          }
 
-         vstrResult = base.PrintACKorINV(ReportTitle, Format, CalledFrom, OrderNumber, WhereClause, poDSCollOrderLineNo, TRSJobID, ConfirmationDate, LineStatus, InvoiceNo, GroupBy);
-         return vstrResult;
+         return base.PrintACKorINV(ReportTitle, Format, CalledFrom, OrderNumber, WhereClause, poDSCollOrderLineNo, TRSJobID, ConfirmationDate, LineStatus, InvoiceNo, GroupBy);
       }
    }
 

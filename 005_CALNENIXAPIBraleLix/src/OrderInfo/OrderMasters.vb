@@ -42,8 +42,6 @@ Namespace OrderInfo
     ''' <param name="poDSCollOrderLineNo">DataSet Collection of Order Line Nos - Used for Filtering</param>
     ''' <remarks>Returns the data for ACK and INV printing</remarks>
     Overrides Function PrintACKorINV(ReportTitle As String, Format As String, CalledFrom As String, Optional OrderNumber As String = "", Optional WhereClause As String = "", Optional poDSCollOrderLineNo As DataSet = Nothing, Optional TRSJobID As Long = 0, Optional ConfirmationDate As Date = Nothing, Optional LineStatus As String = "", Optional InvoiceNo As String = "", Optional GroupBy As String = "") As String
-      Dim str As String = String.Empty
-
       ' ORD660_DONATION is mapped to ORD001, so the base class builds the normal acknowledgement
       ' data. The flag then makes GetReportDefinitionFile return the donation report. The flag is
       ' reset on each call, so it reflects only the latest print request.
@@ -52,8 +50,7 @@ Namespace OrderInfo
         _boolCalledForDonationReport = True
         CalledFrom = "ORD001"
       End If
-      str = MyBase.PrintACKorINV(ReportTitle, Format, CalledFrom, OrderNumber, WhereClause, poDSCollOrderLineNo, TRSJobID, ConfirmationDate, LineStatus, InvoiceNo, GroupBy)
-      Return str
+      Return MyBase.PrintACKorINV(ReportTitle, Format, CalledFrom, OrderNumber, WhereClause, poDSCollOrderLineNo, TRSJobID, ConfirmationDate, LineStatus, InvoiceNo, GroupBy)
 
     End Function
 
