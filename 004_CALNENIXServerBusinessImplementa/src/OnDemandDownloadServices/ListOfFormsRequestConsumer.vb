@@ -18,8 +18,7 @@ Namespace OnDemandDownloadServices
 #Region "ISyncrhonousMessage Processor Members"
 
         Public Function ProcessSync(ByVal message As IMessage) As IMessage Implements ISynchronousMessageProcessor.ProcessSync
-            Dim responseMessage As IMessage = Me.BuildFileList(message)
-            Return responseMessage
+            Return Me.BuildFileList(message)
         End Function
 
 #End Region
