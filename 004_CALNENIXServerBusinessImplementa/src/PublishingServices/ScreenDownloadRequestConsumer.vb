@@ -40,7 +40,7 @@ Namespace PublishingServices
             Dim strFullRelativePath As String = InstallationInfoHelper.GetFullRelativeUri(ServerUtilityFunctions.FetchSeatInformationFromMessage(CType(objScreenDownloadRequest, IMessage)))
 
             Dim ResponseMessage As New ScreenDownloadResponse
-            Dim taskDefinitiontaskDefinitionFilePath As String = String.Empty
+            Dim taskDefinitionFilePath As String = String.Empty
             Dim dscrFilePath As String = String.Empty
             Dim cssDefinitionFilePath As String = String.Empty
 
@@ -48,12 +48,12 @@ Namespace PublishingServices
                 ResponseMessage.ConfigurationLayerType = ConfigurationLayerType.Base
                 If objScreenDownloadRequest.PublishingSource = PublishingSourceType.Web Then
                     screenDefinitionFilePath = GetWebFilePath(Path.Combine(strScreenRootFolderPath, strFullRelativePath), Path.ChangeExtension(objScreenDownloadRequest.ScreenName, "XML"))
-                    taskDefinitiontaskDefinitionFilePath = GetWebFilePath(Path.Combine(strScreenRootFolderPath, strFullRelativePath), Path.ChangeExtension(objScreenDownloadRequest.ScreenName, "TASKS"))
+                    taskDefinitionFilePath = GetWebFilePath(Path.Combine(strScreenRootFolderPath, strFullRelativePath), Path.ChangeExtension(objScreenDownloadRequest.ScreenName, "TASKS"))
                     cssDefinitionFilePath = GetWebFilePath(Path.Combine(strScreenRootFolderPath, strFullRelativePath), Path.ChangeExtension(objScreenDownloadRequest.ScreenName, "CSS"))
                     dscrFilePath = GetWebFilePath(Path.Combine(strScreenRootFolderPath, strFullRelativePath), Path.ChangeExtension(objScreenDownloadRequest.ScreenName, "RULEAPP"))
                 Else
                     screenDefinitionFilePath = Me.GetFilePath(Path.Combine(strScreenRootFolderPath, strFullRelativePath), Path.ChangeExtension(objScreenDownloadRequest.ScreenName, "XML"))
-                    taskDefinitiontaskDefinitionFilePath = Me.GetFilePath(Path.Combine(strScreenRootFolderPath, strFullRelativePath), Path.ChangeExtension(objScreenDownloadRequest.ScreenName, "TASKS"))
+                    taskDefinitionFilePath = Me.GetFilePath(Path.Combine(strScreenRootFolderPath, strFullRelativePath), Path.ChangeExtension(objScreenDownloadRequest.ScreenName, "TASKS"))
                     dscrFilePath = Me.GetFilePath(Path.Combine(strScreenRootFolderPath, strFullRelativePath), Path.ChangeExtension(objScreenDownloadRequest.ScreenName, "RULEAPP"))
                 End If
 
@@ -64,8 +64,8 @@ Namespace PublishingServices
                     End If
                 End If
 
-                If taskDefinitiontaskDefinitionFilePath.Length > 0 Then
-                    ResponseMessage.TaskDefinition = File.ReadAllBytes(taskDefinitiontaskDefinitionFilePath)
+                If taskDefinitionFilePath.Length > 0 Then
+                    ResponseMessage.TaskDefinition = File.ReadAllBytes(taskDefinitionFilePath)
                 End If
 
                 If dscrFilePath.Length > 0 Then
