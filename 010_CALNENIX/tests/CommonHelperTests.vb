@@ -61,7 +61,7 @@ Imports CALNENIX.Common
         Assert.Throws(Of FileNotFoundException)(Function() Utilities.LoadAssembly("Missing.dll", "X"))
     End Sub
 
-    <Test()> Public Sub ZipHelperFirstCommitFixtureRuns()
+    <Test()> Public Sub ZipHelperBuiltInFixtureRuns()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "calnenix-zip-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         Dim previous As String = Environment.CurrentDirectory
@@ -74,7 +74,7 @@ Imports CALNENIX.Common
         End Try
     End Sub
 
-    <Test()> Public Sub NotificationFirstCommitFixturesRun()
+    <Test()> Public Sub NotificationTrackingBuiltInFixturesRun()
         Call New CALNENIX.NotificationTracking.Test_NotificationInterval().TestIntervals()
         Call New CALNENIX.NotificationTracking.Test_NotificationTracker().CheckSpecificIntervals()
         Call New CALNENIX.NotificationTracking.Test_NotificationTracker().CheckPollTimeWithinInterval()

@@ -70,7 +70,7 @@ Imports CALNENIX.Server.ResourceStorage.FileSystemStorage
         Assert.AreEqual("client", File.ReadAllText(Path.Combine(_Root, "14.Copy", "Client.exe")))
     End Sub
 
-    <Test()> Public Sub FirstCommitFixtureRuns()
+    <Test()> Public Sub DiscoveryStrategyBuiltInFixtureRuns()
         Call New Test_BasicMilerelResourceDiscoveryStrategy().CheckBasicThings()
     End Sub
 
