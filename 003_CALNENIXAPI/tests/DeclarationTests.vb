@@ -25,7 +25,7 @@ Imports CALNENIX.API.Core
     Assert.Greater(interfaces, 1800)
   End Sub
 
-  ''' <summary>The interfaces the first commit declares twice are built once each.</summary>
+  ''' <summary>The interfaces the source declares twice are built once each.</summary>
   <Test()> Public Sub DuplicatedInterfacesAreBuiltOnce()
     Dim api As [Assembly] = GetType(IBusinessObject).Assembly
     For Each name As String In {"ApplicationInfo.IApplicationEftInfoList", "ApplicationInfo.IApplicationOrganizations", "ApplicationInfo.IApplicationSfMaps",
