@@ -196,18 +196,7 @@ Public Class Settings
                                               ByVal [Property] As String,
                                               ByVal PropertyType As SettingsPropertyTypeEnum) As Object
 
-        Dim sValue As String = GetStringValue(Section, Item, [Property])
-        Dim oConverted As Object = Nothing
-
-        Select Case PropertyType
-            Case SettingsPropertyTypeEnum.String : oConverted = sValue
-            Case SettingsPropertyTypeEnum.Boolean : oConverted = TypeConverter.ToBoolean(sValue)
-            Case SettingsPropertyTypeEnum.Integer : oConverted = TypeConverter.ToInteger(sValue)
-            Case SettingsPropertyTypeEnum.DateTime : oConverted = TypeConverter.ToDateTime(sValue)
-            Case SettingsPropertyTypeEnum.Decimal : oConverted = TypeConverter.ToDecimal(sValue)
-        End Select
-
-        Return oConverted
+        Return TypeConverter.ConvertStringValue(GetStringValue(Section, Item, [Property]), PropertyType)
 
     End Function
 
