@@ -74,6 +74,30 @@ Imports CALNENIX.Common
         End Try
     End Sub
 
+    ' The second item is due in the same pass as the first, whose action registers another item.
+    <Test()> Public Sub BroadcastPassRunsOnWhenAnItemIsRegisteredDuringIt()
+        Dim second As New RecordingBroadcastItem()
+        Dim first As New RecordingBroadcastItem() With {.OnRun = Sub() CALNENIX.NotificationTracking.BroadcastItemManager.AddItem(New RecordingBroadcastItem())}
+        CALNENIX.NotificationTracking.BroadcastItemManager.AddItem(first)
+        CALNENIX.NotificationTracking.BroadcastItemManager.AddItem(second)
+        Assert.IsTrue(second.Ran.WaitOne(5000))
+        Assert.Less((second.RanAt - first.RanAt).TotalMilliseconds, 500)
+    End Sub
+
+    Private Class RecordingBroadcastItem
+        Implements CALNENIX.NotificationTracking.IBroadcastItem
+        Public ReadOnly Ran As New Threading.ManualResetEvent(False)
+        Public RanAt As DateTime
+        Public OnRun As Action
+        Public ReadOnly Property NotificationTracker As CALNENIX.NotificationTracking.NotificationTracker = New CALNENIX.NotificationTracking.NotificationTracker(DateTime.MinValue) Implements CALNENIX.NotificationTracking.IBroadcastItem.NotificationTracker
+        Public ReadOnly Property NotificationInterval As CALNENIX.NotificationTracking.NotificationInterval = New CALNENIX.NotificationTracking.NotificationInterval("1h") Implements CALNENIX.NotificationTracking.IBroadcastItem.NotificationInterval
+        Public Sub DoAction() Implements CALNENIX.NotificationTracking.IBroadcastItem.DoAction
+            RanAt = DateTime.Now
+            If OnRun IsNot Nothing Then OnRun()
+            Ran.Set()
+        End Sub
+    End Class
+
     <Test()> Public Sub NotificationTrackingBuiltInFixturesRun()
         Call New CALNENIX.NotificationTracking.Test_NotificationInterval().TestIntervals()
         Call New CALNENIX.NotificationTracking.Test_NotificationTracker().CheckSpecificIntervals()

@@ -24,10 +24,13 @@ Namespace NotificationTracking
         ''' No null or duplicate check; an item added twice is checked twice per tick.
         ''' </summary>
         Shared Sub AddItem(ByVal broadcastItem As IBroadcastItem)
-            _items.Add(broadcastItem)
+            SyncLock _syncRoot
+                _items.Add(broadcastItem)
+            End SyncLock
         End Sub
 
         Private Shared Sub TimerCallback(ByVal state As Object)
+            Dim items As Object()
             ' Check if a process is already running, then set flag
             SyncLock _syncRoot
                 ' Test and set happen under one lock, so of two overlapping ticks only one runs a
@@ -36,13 +39,16 @@ Namespace NotificationTracking
                     Return
                 Else
                     _inProgress = True
+                    ' The pass runs over a copy, so an item registered meanwhile waits for the
+                    ' next tick.
+                    items = _items.ToArray()
                 End If
             End SyncLock
 
-            ' The Finally clears the flag even when enumeration or IsOccurred throws; without it
-            ' every later tick would return early and no item would run again.
+            ' The Finally clears the flag even when IsOccurred throws; without it every later
+            ' tick would return early and no item would run again.
             Try
-                For Each item As IBroadcastItem In _items
+                For Each item As IBroadcastItem In items
                     If item.NotificationTracker.IsOccurred(item.NotificationInterval) Then
                         ' Stamped before DoAction, so an action that throws or runs long still
                         ' counts as done and is not retried on every following tick.
