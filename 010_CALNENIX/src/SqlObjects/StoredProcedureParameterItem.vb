@@ -171,12 +171,11 @@ Namespace SqlObjects
                 ElseIf TypeOf value Is Char Then
                     SetParameterValue(CChar(value))
                 Else
-                    ' Other values are stored unchanged unless their text parses as a date, in
-                    ' which case the date is stored in sortable form.
-                    Dim parsedDate As DateTime
-                    If DateTime.TryParse(CStr(value), parsedDate) Then
+                    ' Other values are stored unchanged unless they are dates, which are stored
+                    ' in sortable form.
+                    If TypeOf value Is DateTime Then
                         ' DateTime.MinValue is ignored, leaving the previous value in place.
-                        If value <> DateTime.MinValue Then SetParameterValue(parsedDate)
+                        If CDate(value) <> DateTime.MinValue Then SetParameterValue(CDate(value))
                     Else
                         MyBase.ParameterValue = value
                     End If

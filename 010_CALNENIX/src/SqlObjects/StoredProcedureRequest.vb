@@ -139,14 +139,14 @@ Namespace SqlObjects
 
                     .Append(paramItem.SQLParameterName)
                     .Append(" = ")
-                    ' Nothing or an empty string becomes Null, so an empty string cannot be passed
-                    ' as a value. Other values are quoted, with embedded single quotes doubled:
-                    ' O'Brien becomes 'O''Brien'.
-                    If ((paramItem.ParameterValue Is Nothing)) OrElse (paramItem.ParameterValue.Length = 0) Then
+                    ' Nothing, DBNull or an empty string becomes Null, so an empty string cannot be
+                    ' passed as a value. Other values are quoted, with embedded single quotes
+                    ' doubled: O'Brien becomes 'O''Brien'.
+                    If ((paramItem.ParameterValue Is Nothing)) OrElse (paramItem.ParameterValue.ToString.Length = 0) Then
                         .Append("Null")
                     Else
                         .Append("'")
-                        .Append(CStr(paramItem.ParameterValue).Replace("'", "''"))
+                        .Append(paramItem.ParameterValue.ToString.Replace("'", "''"))
                         .Append("'")
                     End If
 

@@ -116,6 +116,19 @@ Public Class SqlTextTests
     End Sub
 
     <Test()>
+    Public Sub StoredProcedureParameterKeepsNullBytesAndDecimals()
+        Dim request As New StoredProcedureRequest("P_Save")
+        For Each value As Object In New Object() {DBNull.Value, 12.5D, New Byte() {1, 2}}
+            Dim item As New StoredProcedureParameterItem("P" & request.InvocationParameters.Count)
+            item.ParameterValue = value
+            Assert.AreEqual(value, item.ParameterValue)
+            request.InvocationParameters.Add(item)
+        Next
+        StringAssert.StartsWith(Lines("[dbo].[P_Save]", "@P0 = Null,", "@P1 = '12.5',"), Trimmed(request.SQL))
+        Assert.AreEqual("2005-07-30T12:31:00", New StoredProcedureParameterItem("D", New DateTime(2005, 7, 30, 12, 31, 0)).ParameterValue)
+    End Sub
+
+    <Test()>
     Public Sub CreateTable()
         Dim request As New CreateTableRequest("create", "NOTE")
         request.AddedColumns.Add(New ColumnDefinition("NOTE", "NOTE_ID", New DataTypeDefinition(SqlDataTypes.int), ColumnAttributes.NOT_NULL))
