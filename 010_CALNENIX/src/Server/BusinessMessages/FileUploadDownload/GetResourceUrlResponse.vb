@@ -2,11 +2,9 @@ Imports CALNENIX.Messaging
 Imports CALNENIX.Messaging.Authentication
 
 Namespace Server.BusinessMessages.FileUploadDownload
-    ''' <summary>
-    ''' Has no fields beyond those inherited from MessageWithAccessToken.
-    ''' </summary>
     <Serializable()> Public Class GetResourceUrlResponse
         Inherits MessageWithAccessToken
 
+        Public Property ResourceUrl As String
     End Class
 End Namespace
