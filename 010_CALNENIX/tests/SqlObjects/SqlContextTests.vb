@@ -97,6 +97,11 @@ Public Class SqlContextTests
         Dim returned As DataRow = data.Tables("ParameterReturnValues").Rows(0)
         Assert.AreEqual("@Count", returned("ParameterName"))
         Assert.AreEqual("2", returned("ParameterValue").ToString())
+
+        request = New StoredProcedureRequest(_Procedure)
+        request.InvocationParameters.Add(New StoredProcedureParameterItem("Text") With {.ParameterValue = DBNull.Value})
+        request.InvocationParameters.Add(New StoredProcedureParameterItem("Count", "-1", ParameterDirection.InputOutput))
+        Assert.AreEqual("0", Execute(request).ResultSet.Unpack().Tables("ParameterReturnValues").Rows(0)("ParameterValue").ToString())
     End Sub
 
     <Test()>

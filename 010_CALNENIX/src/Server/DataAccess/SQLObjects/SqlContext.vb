@@ -391,7 +391,7 @@ Namespace Server.DataAccess.SQLObjects
 
                         ' Both Nothing and a value equal to the current culture's text of
                         ' Date.MinValue are sent as DBNull.
-                        If parameterValue Is Nothing OrElse parameterValue = Date.MinValue.ToString Then
+                        If parameterValue Is Nothing OrElse parameterValue.ToString = Date.MinValue.ToString Then
                             sqlParam.Value = DBNull.Value
                         Else
                             sqlParam.Value = parameterValue
