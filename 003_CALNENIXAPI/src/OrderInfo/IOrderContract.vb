@@ -103,7 +103,7 @@ Namespace OrderInfo
         ''' <summary>
         ''' The percentage agreed upon in the contract to be paid by the customer.
         ''' </summary>
-        Property ContractPercentage As Boolean
+        Property ContractPercentage As Decimal
         ''' <summary>
         ''' Indicates if the contract will always be printed with the advertisement.
         ''' </summary>
