@@ -29,8 +29,8 @@ Public Interface IOrderExhibitionBoothHistory
     Property NewBoothProductId As Long
     Property NewBoothTypeCode As ICode
     Property NewBoothTypeCodeString As String
-    Property NewLength As Integer
-    Property NewWidth As Integer
+    Property NewLength As Decimal
+    Property NewWidth As Decimal
     Property NewAdjustmentSquareUnits As Decimal
     Property NewSquareUnits As Decimal
 
