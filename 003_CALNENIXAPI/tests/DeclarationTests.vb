@@ -38,4 +38,14 @@ Imports CALNENIX.API.Core
     Assert.AreEqual(2, GetType(CALNENIX.API.NotificationServiceInfo.INotificationserviceNotificationAlternateTemplates).GetMethods().Count(Function(m) m.Name = "Fill"))
   End Sub
 
+  ''' <summary>Members that carry amounts and results have the types and passing that hold them.</summary>
+  <Test()> Public Sub AmountsAndResultsKeepTheirValues()
+    Assert.AreEqual(GetType(Decimal), GetType(CALNENIX.API.OrderInfo.IOrderContract).GetProperty("ContractPercentage").PropertyType)
+    For Each name As String In {"NewLength", "NewWidth"}
+      Assert.AreEqual(GetType(Decimal), GetType(CALNENIX.API.OrderInfo.IOrderExhibitionBoothHistory).GetProperty(name).PropertyType, name)
+    Next
+    Dim passedBack As String() = (From a In GetType(CALNENIX.API.MarketingInfo.IMarketingMarketMaster).GetMethod("CalculateResults").GetParameters() Where a.ParameterType.IsByRef Select a.Name).ToArray()
+    Assert.AreEqual({"ProspectResult", "CustomerResult", "TotalAmount", "TotalNoOfOrders", "TotalNoOfPeople", "Responses", "ListEffectiveNess"}, passedBack)
+  End Sub
+
 End Class

@@ -38,16 +38,16 @@ Namespace MarketingInfo
 		ReadOnly Property IsCodeValid() As Boolean
 		ReadOnly Property MarketUsageList() As IMarketingMarketUsageViewList
         ''' <summary>
-        ''' Every parameter is ByVal, so the arguments are inputs only. The caller's variables,
-        ''' including the Result and Total ones, keep their values after the call. The amounts are
+        ''' The results, totals, Responses and ListEffectiveNess are ByRef: the calculation
+        ''' hands them back in the caller's variables. The other parameters are inputs. The amounts are
         ''' Doubles, unlike the Decimal MarketingCost: a Decimal passed as ListCost widens
         ''' implicitly and can lose precision.
         ''' </summary>
-        Sub CalculateResults(ProspectResult As Long, CustomerResult As Long, TotalAmount As Double, _
-                             ListCost As Double, TotalNoOfOrders As Long, TotalNoOfPeople As Long, _
+        Sub CalculateResults(ByRef ProspectResult As Long, ByRef CustomerResult As Long, ByRef TotalAmount As Double, _
+                             ListCost As Double, ByRef TotalNoOfOrders As Long, ByRef TotalNoOfPeople As Long, _
                              CustomerClass As String, CustomerStatus As String, RecordType As String, _
                              Subsystem As String, ListCode As String, MarketCode As String, _
-                             FromDate As Date, ToDate As Date, Responses As Long, ListEffectiveNess As Double)
+                             FromDate As Date, ToDate As Date, ByRef Responses As Long, ByRef ListEffectiveNess As Double)
         Property QualifiesForFreeShippingFlag() As Boolean
         Property FreeShippingId() As String
         ReadOnly Property FreeShippingInfo() As IOrderFreeShipping
