@@ -48,6 +48,15 @@ Namespace Server
     Assert.AreEqual("", second.RegistrationCategory)
   End Sub
 
+  <Test()> Public Sub ReadingCanDeleteOfASystemSetCategoryLeavesItValid()
+    Dim category = DirectCast(New User.UserDefinedInfo.UserDefinedRegistrationCategories("T5ORG", "T5UNIT").AddNew(), UserDefinedRegistrationCategory)
+    category.ManualFlag = False
+    Assert.IsFalse(category.CanDelete)
+    Assert.IsFalse(category.CanDelete)
+    category.Validate()
+    Assert.AreEqual(0, category.ValidationIssues.Count)
+  End Sub
+
   <Test()> Public Sub ANewCategoryDefinitionIsSortedAfterTheOthers()
     Dim definitions As New User.UserDefinedInfo.UserDefinedRegCategoryDefinitions("T5ORG", "T5UNIT")
     definitions.Filter.Add("OrganizationId", "T5ORG")

@@ -40,11 +40,13 @@ Partial Public Class UserDefinedRegistrationCategory
 
     ''' <summary>
     ''' The base checks run first. This Assert then raises or clears the multiple-manual-category
-    ''' issue, so revalidating after a correction removes the earlier error.
+    ''' issue, so revalidating after a correction removes the earlier error. The delete issue a read
+    ''' of CanDelete filed is cleared, so it does not keep the object invalid.
     ''' </summary>
     Public Overrides Sub Validate()
         MyBase.Validate()
         MultipleManualRegistrationCateoryIssue.Assert(IsMultipleManualCategoriesExists(), Me)
+        InvalidRegistrationCategoryDeleteIssue.Assert(False, Me)
     End Sub
 
 #Region "get/set"
@@ -71,7 +73,7 @@ Partial Public Class UserDefinedRegistrationCategory
 
     ''' <summary>
     ''' Reading this property has a side effect: on a system-set row (ManualFlag False) it adds the
-    ''' delete issue. Nothing in this class removes that issue again.
+    ''' delete issue, under one key however often it is read. Validate removes it again.
     ''' </summary>
     Public Overrides ReadOnly Property CanDelete As Boolean
         Get
