@@ -20,10 +20,10 @@ Imports CALNENIX.Server.BusinessMessages.DataAccess
     add.WaitForExit()
   End Sub
 
-  Private Shared Function Lookup(ByVal password As String) As GetLDAPDataResponse
+  Private Shared Function Lookup(ByVal password As String, Optional ByVal keyword As String = "alice") As GetLDAPDataResponse
     Return CType(TestEnvironment.Send(New GetLDAPDataRequest() With {.GetTargetOUs = True, .Domain = "example",
       .UserName = "cn=admin,dc=example,dc=org", .Password = CALNENIX.Common.Encryption.Encrypt(password, EncyryptionAlgorithms.TripleDES),
-      .Keyword = "alice", .TargetOU = "ou=people,dc=example,dc=org"}), GetLDAPDataResponse)
+      .Keyword = keyword, .TargetOU = "ou=people,dc=example,dc=org"}), GetLDAPDataResponse)
   End Function
 
   <Test()> Public Sub LookupReturnsTheMatchingUsersAttributes()
@@ -37,6 +37,14 @@ Imports CALNENIX.Server.BusinessMessages.DataAccess
     Assert.AreEqual("Alice Archer", alice.Name)
     Assert.AreEqual("alice@example.org", alice.Email)
     Assert.AreEqual("+1 555 0100", alice.Fax)
+  End Sub
+
+  <Test()> Public Sub KeywordWithAsteriskOrParenthesesIsMatchedLiterally()
+    For Each keyword In New String() {"ali*", "alice (sales)"}
+      Dim response = Lookup("secret", keyword)
+      Assert.IsNull(response.ErrorMessage, keyword)
+      Assert.AreEqual(0, response.Users.Count, keyword)
+    Next
   End Sub
 
   <Test()> Public Sub WrongBindPasswordComesBackAsErrorMessage()

@@ -72,7 +72,7 @@ Namespace DataAccess
             End If
 
             Dim filter As String
-            filter = String.Format(configuredServer.SearchFilter, requestMsg.Keyword) 'Build the filter dynamically based on what user input initially in GUI
+            filter = String.Format(configuredServer.SearchFilter, If(requestMsg.Keyword, String.Empty).Replace("\", "\5c").Replace("*", "\2a").Replace("(", "\28").Replace(")", "\29").Replace(ChrW(0), "\00")) 'Build the filter dynamically based on what user input initially in GUI, the keyword escaped (RFC 4515) so it is matched literally
             Dim attributes As String
             attributes = $"{configuredServer.IDAttribute},cn,mail,facsimiletelephonenumber"
             Dim attributesToReturn() As String = attributes.Split(New String() {","}, StringSplitOptions.RemoveEmptyEntries).Select(Function(p) p.Trim()).ToArray()
