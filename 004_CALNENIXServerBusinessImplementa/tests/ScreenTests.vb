@@ -1,5 +1,6 @@
 Imports System.IO
 Imports CALNENIX.Enumerations.Configuration
+Imports CALNENIX.Server.BusinessMessages.FileUploadDownload
 Imports CALNENIX.Server.BusinessMessages.OnDemandScreens
 Imports CALNENIX.Server.BusinessMessages.PublishingServices
 
@@ -49,6 +50,16 @@ Imports CALNENIX.Server.BusinessMessages.PublishingServices
     Dim download = CType(TestEnvironment.Send(New ScreenDownloadRequest() With {.ScreenName = "Members", .PublishingSource = PublishingSourceType.WinForms}), ScreenDownloadResponse)
     CollectionAssert.AreEqual(definition, download.ScreenDefinition)
     Assert.AreEqual(ConfigurationLayerType.Custom, download.ConfigurationLayerType)
+  End Sub
+
+  <Test()> Public Sub ScreenDownloadsReadNoFileOutsideTheScreenFolder()
+    File.WriteAllText(Path.Combine(TestEnvironment.WorkFolder, "Notes.XML"), "<Notes/>")
+    File.WriteAllBytes(Path.Combine(TestEnvironment.WorkFolder, "Notes.dll"), New Byte() {77, 90})
+    Dim upward = String.Join(Path.DirectorySeparatorChar, Enumerable.Repeat("..", 8)) & Path.DirectorySeparatorChar & "Notes"
+    For Each name In New String() {upward, Path.Combine(TestEnvironment.WorkFolder, "Notes")}
+      Assert.Throws(Of IOOperationException)(Sub() TestEnvironment.Send(New ScreenDownloadRequest() With {.ScreenName = name, .PublishingSource = PublishingSourceType.WinForms}), name)
+    Next
+    Assert.Throws(Of UnauthorizedAccessException)(Sub() TestEnvironment.Send(New OnDemandScreenDownloadRequest("Notes", "..\..\..\..\..", TestEnvironment.Seat(Users.Login))))
   End Sub
 
   <Test()> Public Sub ScreenInformationOfOneLayerListsThatLayersScreensOnly()

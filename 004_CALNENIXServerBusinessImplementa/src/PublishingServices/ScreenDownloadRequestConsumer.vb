@@ -131,10 +131,14 @@ Namespace PublishingServices
         End Function
 
         ''' <summary>
-        ''' The extension asked for (XML, DLL...) may differ in case from the stored file's on a case-sensitive file system
+        ''' The extension asked for (XML, DLL...) may differ in case from the stored file's on a case-sensitive file system;
+        ''' a name that leads out of the folder is refused
         ''' </summary>
         Private Shared Function FindFileIgnoringCase(ByVal Folder As String, ByVal FileName As String) As String
             Dim candidate As String = Path.Combine(Folder, FileName)
+            If Not Path.GetFullPath(candidate).StartsWith(Path.GetFullPath(Folder) & Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase) Then
+                Throw New UnauthorizedAccessException(String.Format("The screen name {0} does not resolve to a location inside the screen folder.", FileName))
+            End If
             If Not File.Exists(candidate) AndAlso Directory.Exists(Folder) Then
                 For Each existing As String In Directory.GetFiles(Folder)
                     If String.Equals(Path.GetFileName(existing), FileName, StringComparison.OrdinalIgnoreCase) Then Return existing
