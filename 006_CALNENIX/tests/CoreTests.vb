@@ -128,6 +128,13 @@ End Class
     CollectionAssert.AreNotEqual(stored, PasswordHashsumCalculationHelper.CalculatePasswordDatabaseHashsum(Nothing, "jdoe", "Secret"))
   End Sub
 
+  <Test()> Public Sub DatabaseSaltChangesTheStoredHash()
+    Dim unsalted = PasswordHashsumCalculationHelper.CalculatePasswordDatabaseHashsum(Nothing, "jdoe", "secret")
+    Dim salted = PasswordHashsumCalculationHelper.CalculatePasswordDatabaseHashsum(New Byte() {1, 2, 3}, "jdoe", "secret")
+    CollectionAssert.AreNotEqual(unsalted, salted)
+    CollectionAssert.AreNotEqual(salted, PasswordHashsumCalculationHelper.CalculatePasswordDatabaseHashsum(New Byte() {4, 5, 6}, "jdoe", "secret"))
+  End Sub
+
   <Test()> Public Sub QuotesAndEmptyFieldsAreRefused()
     Assert.Throws(Of ApplicationSecurityException)(Sub() PasswordHashsumCalculationHelper.CalculatePasswordDatabaseHashsum(Nothing, "j'doe", "secret"))
     Assert.Throws(Of ArgumentException)(Sub() PasswordHashsumCalculationHelper.CalculatePasswordDatabaseHashsum(Nothing, "jdoe", ""))

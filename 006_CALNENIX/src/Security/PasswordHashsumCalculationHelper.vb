@@ -24,7 +24,8 @@ Public Class PasswordHashsumCalculationHelper
       If login.Contains("'") OrElse login.Contains("""") Then Throw New ApplicationSecurityException("The password must not contain quotation characters such as ' or """)
       Dim alg As HMACSHA1 = New HMACSHA1(Encoding.UTF32.GetBytes(password))
       Try
-         Return alg.ComputeHash(Encoding.UTF32.GetBytes(login))
+         ' A given salt goes before the login; without one the hash is the same as before.
+         Return alg.ComputeHash(If(databaseSalt, New Byte() {}).Concat(Encoding.UTF32.GetBytes(login)).ToArray())
       Finally
          alg.Clear()
       End Try
