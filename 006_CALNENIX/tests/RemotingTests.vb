@@ -1,4 +1,8 @@
 Imports System.IO
+Imports System.Runtime.Remoting.Channels
+Imports System.Runtime.Serialization
+Imports System.Runtime.Serialization.Formatters.Binary
+Imports System.Security.Cryptography
 Imports System.Threading
 Imports CALNENIX.ApplicationSettings
 Imports CALNENIX.ExecutionEnvironment
@@ -8,6 +12,7 @@ Imports CALNENIX.Messaging.Asynchronous
 Imports CALNENIX.Messaging.Delivery
 Imports CALNENIX.Messaging.Dispatching
 Imports CALNENIX.Remoting
+Imports CALNENIX.Transport.Encryption
 Imports CALNENIX.Transport.RemoteTransport
 
 Public Class WaitingHandler
@@ -133,5 +138,51 @@ End Class
     Assert.IsTrue(host.WaitForExit(10000))
     Assert.AreEqual(1, host.ExitCode)
     StringAssert.Contains("CALNENIX.NoSuchSetupStrategy", errors)
+  End Sub
+End Class
+
+''' <summary>
+''' Stands for the transport sink under the client's encryption sink: answers every request with a code byte and one
+''' serialized object, as the server's encryption sink does.
+''' </summary>
+Public Class AnsweringSink
+  Implements IClientChannelSink
+  Private ReadOnly _answer As Byte()
+
+  Public Sub New(ByVal code As Byte, ByVal content As Object)
+    Dim stream As New MemoryStream()
+    stream.WriteByte(code)
+    Call New BinaryFormatter().Serialize(stream, content)
+    _answer = stream.ToArray()
+  End Sub
+
+  Public Sub ProcessMessage(ByVal msg As Runtime.Remoting.Messaging.IMessage, ByVal requestHeaders As ITransportHeaders, ByVal requestStream As Stream, ByRef responseHeaders As ITransportHeaders, ByRef responseStream As Stream) Implements IClientChannelSink.ProcessMessage
+    responseStream = New MemoryStream(_answer)
+  End Sub
+
+  Public Sub AsyncProcessRequest(ByVal sinkStack As IClientChannelSinkStack, ByVal msg As Runtime.Remoting.Messaging.IMessage, ByVal headers As ITransportHeaders, ByVal stream As Stream) Implements IClientChannelSink.AsyncProcessRequest
+    Throw New NotSupportedException()
+  End Sub
+
+  Public Sub AsyncProcessResponse(ByVal sinkStack As IClientResponseChannelSinkStack, ByVal state As Object, ByVal headers As ITransportHeaders, ByVal stream As Stream) Implements IClientChannelSink.AsyncProcessResponse
+    Throw New NotSupportedException()
+  End Sub
+
+  Public Function GetRequestStream(ByVal msg As Runtime.Remoting.Messaging.IMessage, ByVal headers As ITransportHeaders) As Stream Implements IClientChannelSink.GetRequestStream
+    Return Nothing
+  End Function
+
+  Public ReadOnly Property NextChannelSink As IClientChannelSink Implements IClientChannelSink.NextChannelSink
+  Public ReadOnly Property Properties As IDictionary Implements IChannelSinkBase.Properties
+End Class
+
+<TestFixture()> Public Class KeyExchangeTests
+
+  <Test()> Public Sub TheKeyAnswerIsReadOnlyAsAKeyOrAnException()
+    Dim encryption As New MilerelAsymmetricEncryption()
+    Assert.IsTrue(encryption.RequestPublicKey(Nothing, New AnsweringSink(1, New RSACryptoServiceProvider(1024).ExportCspBlob(False))).PublicOnly)
+    Assert.Throws(Of UnknownRequestTypeException)(Sub() encryption.RequestPublicKey(Nothing, New AnsweringSink(2, New UnknownRequestTypeException())))
+    Assert.Throws(Of SerializationException)(Sub() encryption.RequestPublicKey(Nothing, New AnsweringSink(2, New Version(1, 0))))
+    Assert.Throws(Of SerializationException)(Sub() encryption.RequestPublicKey(Nothing, New AnsweringSink(1, New Version(1, 0))))
   End Sub
 End Class

@@ -138,6 +138,7 @@ Namespace Transport.Encryption
             Response = BR.ReadByte
             If (Response = TypeOfResponse.Exception) Then
                 Formatter1 = New BinaryFormatter()
+                Formatter1.Binder = New ResponseBinder(GetType(Exception))
                 Throw CType(Formatter1.Deserialize(Stream), Exception)
             End If
             Return Response
@@ -147,8 +148,27 @@ Namespace Transport.Encryption
             Dim Formatter1 As BinaryFormatter
 
             Formatter1 = New BinaryFormatter()
+            Formatter1.Binder = New ResponseBinder(GetType(Byte()))
             Return Formatter1.Deserialize(ResponseStream)
         End Function
+
+        ''' <summary>
+        ''' Binds only the types of the kind the server sends in its answer (an exception, or the key's bytes).
+        ''' </summary>
+        Private Class ResponseBinder
+            Inherits System.Runtime.Serialization.SerializationBinder
+            Private _Expected As Type
+
+            Public Sub New(Expected As Type)
+                _Expected = Expected
+            End Sub
+
+            Public Overrides Function BindToType(AssemblyName As String, TypeName As String) As Type
+                Dim Found As Type = Type.GetType(TypeName & ", " & AssemblyName)
+                If (Found Is Nothing OrElse Not _Expected.IsAssignableFrom(Found)) Then Throw New System.Runtime.Serialization.SerializationException("Unexpected type in the server's answer: " & TypeName)
+                Return Found
+            End Function
+        End Class
 #End Region
 
 #End Region
