@@ -21,9 +21,10 @@ Imports CALNENIX.Diagnostics
           Threading.Thread.Sleep(100)
         End Try
       Next
-      DiagnosticsLoggingServices.SendEmail("The nightly import stopped.", "ignored")
+      DiagnosticsLoggingServices.SendEmail("The nightly import stopped.", "Import stopped")
       Dim mail = File.ReadAllText(Directory.GetFiles(Path.Combine(mailbox, "new"))(0))
       StringAssert.Contains("The nightly import stopped.", mail)
+      StringAssert.Contains(": Import stopped", mail)
       StringAssert.Contains("To: admin@example.org", mail)
       StringAssert.Contains("support@example.org", mail)
     Finally

@@ -97,9 +97,9 @@ Namespace Diagnostics
 
 			' Set the mail message subject and message body text
 			Dim applicationSoftLinkName As String = ApplicationName & " On " & System.Environment.MachineName
-			' The subject is the AppDomain friendly name plus the machine name, for example
-			' "Service.exe On HOST1".
-			Message.Subject = applicationSoftLinkName
+			' The subject is the caller's subject after the AppDomain friendly name plus the machine
+			' name, for example "Service.exe On HOST1: Import stopped".
+			Message.Subject = applicationSoftLinkName & ": " & MessageSubject
 			Message.Body = MessageText
 
 			' Send the message
