@@ -41,6 +41,12 @@ Imports CALNENIX.Enumerations.Cryptography
         Assert.AreEqual("track data", enc.Decrypt(enc.Encrypt("track data", EncyryptionAlgorithms.TripleDES), EncyryptionAlgorithms.TripleDES))
     End Sub
 
+    <Test()> Public Sub CommonEncryptionEncryptsBooleansAndIntegersAsText()
+        TestConfig.AddConfigFolder("<Section Name='Settings'><Item Name='EncryptionLibrary' EncryptionMethod='Simple'/></Section>")
+        Assert.AreEqual("True", CALNENIX.Common.Encryption.Decrypt(CALNENIX.Common.Encryption.Encrypt(True)))
+        Assert.AreEqual("42", CALNENIX.Common.Encryption.Decrypt(CALNENIX.Common.Encryption.Encrypt(42)))
+    End Sub
+
     <Test()> Public Sub ComplexEncryptionKeysAreSavedAndRoundTrip()
         Dim setup As New ComplexEncryption()
         setup.Encoding = CALNENIX.Enumerations.Encryption.EncryptionEncoding.ENCODING_ASCII

@@ -25,9 +25,9 @@ Namespace Common
     End Function
 
     ''' <summary> Encrypt an object.</summary>
-    Public Overloads Shared Function Encrypt(IntegerToEncrypt As Integer) As Integer
+    Public Overloads Shared Function Encrypt(IntegerToEncrypt As Integer) As String
         LoadReflectedEncryption()
-        Return CInt(_ReflectedEncryption.Encrypt(IntegerToEncrypt))
+        Return _ReflectedEncryption.Encrypt(IntegerToEncrypt)
     End Function
 
 
@@ -35,9 +35,9 @@ Namespace Common
     ''' <param name="BooleanToEncrypt"> The Boolean Object to Encrypt</param>
     ''' <returns>An Encrypted Boolean value as a string format.  Test for "true" or "false" before converting back to a boolean. </returns>
 
-    Public Overloads Shared Function Encrypt(BooleanToEncrypt As Boolean) As Boolean
+    Public Overloads Shared Function Encrypt(BooleanToEncrypt As Boolean) As String
         LoadReflectedEncryption()
-        Return CBool(_ReflectedEncryption.Encrypt(BooleanToEncrypt))
+        Return _ReflectedEncryption.Encrypt(BooleanToEncrypt)
     End Function
 
 
