@@ -65,7 +65,7 @@ Public Class OnDemandScreenDownloadRequestConsumer
         ' the client names the sub-folder with Windows separators (Config\Forms\Custom)
         strFullFilePath = Path.Combine(strFullFilePath, RelativePath.Replace("\"c, Path.DirectorySeparatorChar))
         ' the sub-folder and the screen name come from the client: the file they name stays inside the seat's storage folder
-        If Not Path.GetFullPath(Path.Combine(strFullFilePath, FileName)).StartsWith(Path.GetFullPath(Path.Combine(strAutoUpdaterRootPath, strFullRelativeUri)) & Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase) Then
+        If Not PublishingServices.ScreenUploadRequestConsumer.IsInsideFolder(Path.Combine(strAutoUpdaterRootPath, strFullRelativeUri), Path.Combine(strFullFilePath, FileName)) Then
             Throw New UnauthorizedAccessException(String.Format("The screen {0} in {1} does not resolve to a location inside the seat's storage folder.", FileName, RelativePath))
         End If
 

@@ -136,7 +136,7 @@ Namespace PublishingServices
         ''' </summary>
         Private Shared Function FindFileIgnoringCase(ByVal Folder As String, ByVal FileName As String) As String
             Dim candidate As String = Path.Combine(Folder, FileName)
-            If Not Path.GetFullPath(candidate).StartsWith(Path.GetFullPath(Folder) & Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase) Then
+            If Not ScreenUploadRequestConsumer.IsInsideFolder(Folder, candidate) Then
                 Throw New UnauthorizedAccessException(String.Format("The screen name {0} does not resolve to a location inside the screen folder.", FileName))
             End If
             If Not File.Exists(candidate) AndAlso Directory.Exists(Folder) Then

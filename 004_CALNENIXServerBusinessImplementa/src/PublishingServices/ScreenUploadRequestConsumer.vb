@@ -72,7 +72,7 @@ Namespace PublishingServices
             Return uploadResponse
         End Function
 
-        Private Shared Function IsInsideFolder(baseFolder As String, candidate As String) As Boolean
+        Friend Shared Function IsInsideFolder(baseFolder As String, candidate As String) As Boolean
             Dim fullBase As String = Path.GetFullPath(If(String.IsNullOrEmpty(baseFolder), ".", baseFolder))
             If Not fullBase.EndsWith(Path.DirectorySeparatorChar.ToString()) Then
                 fullBase &= Path.DirectorySeparatorChar
