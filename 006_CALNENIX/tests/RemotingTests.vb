@@ -143,11 +143,13 @@ End Class
 
 ''' <summary>
 ''' Stands for the transport sink under the client's encryption sink: answers every request with a code byte and one
-''' serialized object, as the server's encryption sink does.
+''' serialized object, as the server's encryption sink does, and keeps the request's first byte read from where the
+''' stream stands, as a transport sink sends it.
 ''' </summary>
 Public Class AnsweringSink
   Implements IClientChannelSink
   Private ReadOnly _answer As Byte()
+  Public RequestCode As Integer = -1
 
   Public Sub New(ByVal code As Byte, ByVal content As Object)
     Dim stream As New MemoryStream()
@@ -157,6 +159,7 @@ Public Class AnsweringSink
   End Sub
 
   Public Sub ProcessMessage(ByVal msg As Runtime.Remoting.Messaging.IMessage, ByVal requestHeaders As ITransportHeaders, ByVal requestStream As Stream, ByRef responseHeaders As ITransportHeaders, ByRef responseStream As Stream) Implements IClientChannelSink.ProcessMessage
+    RequestCode = requestStream.ReadByte()
     responseStream = New MemoryStream(_answer)
   End Sub
 
@@ -180,7 +183,9 @@ End Class
 
   <Test()> Public Sub TheKeyAnswerIsReadOnlyAsAKeyOrAnException()
     Dim encryption As New MilerelAsymmetricEncryption()
-    Assert.IsTrue(encryption.RequestPublicKey(Nothing, New AnsweringSink(1, New RSACryptoServiceProvider(1024).ExportCspBlob(False))).PublicOnly)
+    Dim sink As New AnsweringSink(1, New RSACryptoServiceProvider(1024).ExportCspBlob(False))
+    Assert.IsTrue(encryption.RequestPublicKey(Nothing, sink).PublicOnly)
+    Assert.AreEqual(0, sink.RequestCode)
     Assert.Throws(Of UnknownRequestTypeException)(Sub() encryption.RequestPublicKey(Nothing, New AnsweringSink(2, New UnknownRequestTypeException())))
     Assert.Throws(Of SerializationException)(Sub() encryption.RequestPublicKey(Nothing, New AnsweringSink(2, New Version(1, 0))))
     Assert.Throws(Of SerializationException)(Sub() encryption.RequestPublicKey(Nothing, New AnsweringSink(1, New Version(1, 0))))

@@ -125,6 +125,7 @@ Namespace Transport.Encryption
             MS = New MemoryStream
             BW = New BinaryWriter(MS)
             BW.Write(0) ' RSA Key Request code.
+            MS.Position = 0
 
             Return MS
         End Function
