@@ -85,6 +85,7 @@ Imports CALNENIX.Enumerations.Cryptography
         TestConfig.AddConfigFolder("<Section Name='Settings'><Item Name='EncryptionLibrary' EncryptionMethod='Complex'/></Section>")
         Using reflected As New EncryptionReflection()
             Assert.AreEqual(CALNENIX.Enumerations.Encryption.EncyryptionAlgorithms.SHA1, reflected.Algorithm)
+            Assert.IsTrue(reflected.Save())
         End Using
         TestConfig.AddConfigFolder("<Section Name='Settings'><Item Name='EncryptionLibrary' EncryptionMethod='Simple'/></Section>")
         Using reflected As New EncryptionReflection()

@@ -372,6 +372,7 @@ Namespace Encryption
         Me.Row("DateUpdated") = DateTime.Now
         Me.Dataset.WriteXml(_FileName, XmlWriteMode.WriteSchema)
         Me.Dataset.AcceptChanges()
+        Return True
     End Function
 
     ''' <summary> Encrypt a string. </summary>

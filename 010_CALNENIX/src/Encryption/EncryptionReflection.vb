@@ -596,7 +596,7 @@ Namespace Encryption
         End Function
         Public Function Save() As Boolean Implements IEncryptionSetup.Save
             If _EncryptionInstalled Then
-                _EncryptionSetup.Save()
+                Return _EncryptionSetup.Save()
             End If
 
         End Function
