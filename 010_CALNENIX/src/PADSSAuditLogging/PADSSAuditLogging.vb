@@ -589,8 +589,9 @@ Namespace PADSSAuditLogging
             Dim RemoveJunk As Regex
 
             ' Splits the text into words. For example, "INSERT INTO Orders (ID) VALUES (1)" gives
-            ' INSERT, INTO, Orders, ID, VALUES, 1.
-            RemoveJunk = New Regex("\b\w+\b", RegexOptions.IgnoreCase Or RegexOptions.IgnorePatternWhitespace)
+            ' INSERT, INTO, Orders, ID, VALUES, 1. A word followed by a dot, such as the schema in
+            ' dbo.Orders or [dbo].[Orders], is left out, so the table or procedure name keeps its place.
+            RemoveJunk = New Regex("\b\w+\b(?!\]?\.)", RegexOptions.IgnoreCase Or RegexOptions.IgnorePatternWhitespace)
 
             Results = RemoveJunk.Matches(_EventDetails)
 
@@ -637,7 +638,7 @@ Namespace PADSSAuditLogging
                 _EventType = EventType.SQLStoredProcedure
 
                 'Get the procedure name
-                If Results.Count > 1 AndAlso Regex.IsMatch(_EventDetails, "\b^exec\b", RegexOptions.IgnoreCase) Then
+                If Results.Count > 1 AndAlso Regex.IsMatch(_EventDetails, "\b^exec(?:ute)?\b", RegexOptions.IgnoreCase) Then
                     _EventIdentifierCode = Results(1).Value
                 ElseIf Results.Count > 0 Then
                     _EventIdentifierCode = Results(0).Value

@@ -50,6 +50,18 @@ Public Class PADSSAuditLoggingServiceTests
     End Sub
 
     <Test()>
+    Public Sub SchemaQualifiedStatementsAreAuditedUnderTheirTableOrProcedure()
+        For Each sql As String In New String() {"INSERT INTO [dbo].[CUSTOMER] (MASTER_CUSTOMER_ID) VALUES ('000500')",
+                                                "UPDATE CALNENIX.dbo.CUSTOMER SET LABEL_NAME = 'Doe'",
+                                                "DELETE FROM dbo.CUSTOMER WHERE MASTER_CUSTOMER_ID = '000500'",
+                                                "EXECUTE dbo.CUS_SAVE @MasterCustomerId = '000500'"}
+            Dim parsed As New SQLParser(sql)
+            Assert.IsTrue(parsed.IsLoggingEnabled, sql)
+            StringAssert.StartsWith("CUS", parsed.EventIdentifierCode, sql)
+        Next
+    End Sub
+
+    <Test()>
     Public Sub SectionWithoutWebServiceUriTurnsLoggingOff()
         Dim saved As IConfigurationSettings = GlobalConfigurationSettingsContainer.ConfigurationSettings
         Dim settings As New XmlDocument
