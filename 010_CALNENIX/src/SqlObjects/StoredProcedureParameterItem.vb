@@ -39,8 +39,8 @@ Namespace SqlObjects
 
         Public Sub New(ParameterName As String, ParameterValue As Short)
             Me.New(ParameterName)
-            ' Numbers are formatted with ToString in the current culture, so 1.5 may become "1,5"
-            ' under a culture with a decimal comma. The same applies to the numeric
+            ' Fractional numbers (Single, Double) are formatted in the invariant culture, so 1.5
+            ' stays "1.5" under a culture with a decimal comma. The same applies to the numeric
             ' SetParameterValue overloads.
             Me.ParameterValue = ParameterValue.ToString
         End Sub
@@ -72,7 +72,7 @@ Namespace SqlObjects
 
         Public Sub New(ParameterName As String, ParameterValue As Single)
             Me.New(ParameterName)
-            Me.ParameterValue = ParameterValue.ToString
+            Me.ParameterValue = ParameterValue.ToString(CultureInfo.InvariantCulture)
         End Sub
 
         Public Sub New(ParameterName As String, ParameterValue As Single, ParameterDirection As ParameterDirection)
@@ -82,7 +82,7 @@ Namespace SqlObjects
 
         Public Sub New(ParameterName As String, ParameterValue As Double)
             Me.New(ParameterName)
-            Me.ParameterValue = ParameterValue.ToString
+            Me.ParameterValue = ParameterValue.ToString(CultureInfo.InvariantCulture)
         End Sub
 
         Public Sub New(ParameterName As String, ParameterValue As Double, ParameterDirection As ParameterDirection)
@@ -229,7 +229,7 @@ Namespace SqlObjects
         Public Sub SetParameterValue(Value As Double) _
             Implements IStoredProcedureParameterItem.SetParameterValue
             Try
-                MyBase.ParameterValue = Value.ToString
+                MyBase.ParameterValue = Value.ToString(CultureInfo.InvariantCulture)
             Catch ex As Exception
                 Throw
             End Try
@@ -265,7 +265,7 @@ Namespace SqlObjects
         Public Sub SetParameterValue(Value As Single) _
             Implements IStoredProcedureParameterItem.SetParameterValue
             Try
-                MyBase.ParameterValue = Value.ToString
+                MyBase.ParameterValue = Value.ToString(CultureInfo.InvariantCulture)
             Catch ex As Exception
                 Throw
             End Try

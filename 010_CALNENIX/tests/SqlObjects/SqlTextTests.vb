@@ -126,6 +126,16 @@ Public Class SqlTextTests
         Next
         StringAssert.StartsWith(Lines("[dbo].[P_Save]", "@P0 = Null,", "@P1 = '12.5',"), Trimmed(request.SQL))
         Assert.AreEqual("2005-07-30T12:31:00", New StoredProcedureParameterItem("D", New DateTime(2005, 7, 30, 12, 31, 0)).ParameterValue)
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Assert.AreEqual("1.5", New StoredProcedureParameterItem("F", 1.5).ParameterValue)
+            Dim fraction As New StoredProcedureParameterItem("S")
+            fraction.ParameterValue = 2.5F
+            Assert.AreEqual("2.5", fraction.ParameterValue)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     <Test()>
