@@ -39,9 +39,8 @@ Namespace SqlObjects
 
         Public Sub New(ParameterName As String, ParameterValue As Short)
             Me.New(ParameterName)
-            ' Fractional numbers (Single, Double) are formatted in the invariant culture, so 1.5
-            ' stays "1.5" under a culture with a decimal comma. The same applies to the numeric
-            ' SetParameterValue overloads.
+            ' Single and Double values go through their SetParameterValue overloads, which format
+            ' them in the invariant culture, so 1.5 stays "1.5" under a culture with a decimal comma.
             Me.ParameterValue = ParameterValue.ToString
         End Sub
 
@@ -72,7 +71,7 @@ Namespace SqlObjects
 
         Public Sub New(ParameterName As String, ParameterValue As Single)
             Me.New(ParameterName)
-            Me.ParameterValue = ParameterValue.ToString(CultureInfo.InvariantCulture)
+            Me.ParameterValue = ParameterValue
         End Sub
 
         Public Sub New(ParameterName As String, ParameterValue As Single, ParameterDirection As ParameterDirection)
@@ -82,7 +81,7 @@ Namespace SqlObjects
 
         Public Sub New(ParameterName As String, ParameterValue As Double)
             Me.New(ParameterName)
-            Me.ParameterValue = ParameterValue.ToString(CultureInfo.InvariantCulture)
+            Me.ParameterValue = ParameterValue
         End Sub
 
         Public Sub New(ParameterName As String, ParameterValue As Double, ParameterDirection As ParameterDirection)
